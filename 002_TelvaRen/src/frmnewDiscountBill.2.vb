@@ -1,0 +1,5 @@
+Partial Public Class frmnewDiscountBill
+    Inherits System.Windows.Forms.Form
+
+
+End Class

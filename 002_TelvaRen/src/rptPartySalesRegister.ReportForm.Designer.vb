@@ -1,0 +1,158 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmPartySalesReport
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents lblHeader As System.Windows.Forms.Label
+    Friend WithEvents cmdShow As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents pnlBorder As System.Windows.Forms.Panel
+    Friend WithEvents pnlControls As System.Windows.Forms.Panel
+    Friend WithEvents dtpFrom As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTo As System.Windows.Forms.DateTimePicker
+    Friend WithEvents cmdExit As System.Windows.Forms.Button
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmPartySalesReport))
+        Me.pnlBorder = New System.Windows.Forms.Panel
+        Me.pnlControls = New System.Windows.Forms.Panel
+        Me.cmdExit = New System.Windows.Forms.Button
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.dtpTo = New System.Windows.Forms.DateTimePicker
+        Me.dtpFrom = New System.Windows.Forms.DateTimePicker
+        Me.cmdShow = New System.Windows.Forms.Button
+        Me.lblHeader = New System.Windows.Forms.Label
+        Me.pnlBorder.SuspendLayout()
+        Me.pnlControls.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'pnlBorder
+        '
+        Me.pnlBorder.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.pnlBorder.Controls.Add(Me.pnlControls)
+        Me.pnlBorder.Controls.Add(Me.lblHeader)
+        Me.pnlBorder.Location = New System.Drawing.Point(0, 0)
+        Me.pnlBorder.Name = "pnlBorder"
+        Me.pnlBorder.Size = New System.Drawing.Size(424, 144)
+        Me.pnlBorder.TabIndex = 0
+        '
+        'pnlControls
+        '
+        Me.pnlControls.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.pnlControls.Controls.Add(Me.cmdExit)
+        Me.pnlControls.Controls.Add(Me.Label2)
+        Me.pnlControls.Controls.Add(Me.Label1)
+        Me.pnlControls.Controls.Add(Me.dtpTo)
+        Me.pnlControls.Controls.Add(Me.dtpFrom)
+        Me.pnlControls.Controls.Add(Me.cmdShow)
+        Me.pnlControls.Location = New System.Drawing.Point(0, 48)
+        Me.pnlControls.Name = "pnlControls"
+        Me.pnlControls.Size = New System.Drawing.Size(424, 152)
+        Me.pnlControls.TabIndex = 1
+        '
+        'cmdExit
+        '
+        Me.cmdExit.BackgroundImage = CType(resources.GetObject("cmdExit.BackgroundImage"), System.Drawing.Image)
+        Me.cmdExit.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdExit.Location = New System.Drawing.Point(120, 56)
+        Me.cmdExit.Name = "cmdExit"
+        Me.cmdExit.Size = New System.Drawing.Size(96, 24)
+        Me.cmdExit.TabIndex = 5
+        Me.cmdExit.Text = "Exit"
+        '
+        'Label2
+        '
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.Location = New System.Drawing.Point(208, 16)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(24, 16)
+        Me.Label2.TabIndex = 4
+        Me.Label2.Text = "To"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(8, 16)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(41, 13)
+        Me.Label1.TabIndex = 3
+        Me.Label1.Text = "From"
+        '
+        'dtpTo
+        '
+        Me.dtpTo.CustomFormat = "dd-MMM-yyyy"
+        Me.dtpTo.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpTo.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpTo.Location = New System.Drawing.Point(240, 16)
+        Me.dtpTo.Name = "dtpTo"
+        Me.dtpTo.Size = New System.Drawing.Size(160, 21)
+        Me.dtpTo.TabIndex = 2
+        '
+        'dtpFrom
+        '
+        Me.dtpFrom.CustomFormat = "dd-MMM-yyyy"
+        Me.dtpFrom.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpFrom.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpFrom.Location = New System.Drawing.Point(64, 16)
+        Me.dtpFrom.Name = "dtpFrom"
+        Me.dtpFrom.Size = New System.Drawing.Size(136, 21)
+        Me.dtpFrom.TabIndex = 1
+        '
+        'cmdShow
+        '
+        Me.cmdShow.BackgroundImage = CType(resources.GetObject("cmdShow.BackgroundImage"), System.Drawing.Image)
+        Me.cmdShow.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdShow.Location = New System.Drawing.Point(8, 56)
+        Me.cmdShow.Name = "cmdShow"
+        Me.cmdShow.Size = New System.Drawing.Size(96, 24)
+        Me.cmdShow.TabIndex = 0
+        Me.cmdShow.Text = "Show"
+        '
+        'lblHeader
+        '
+        Me.lblHeader.BackColor = System.Drawing.Color.CornflowerBlue
+        Me.lblHeader.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.lblHeader.Location = New System.Drawing.Point(0, 0)
+        Me.lblHeader.Name = "lblHeader"
+        Me.lblHeader.Size = New System.Drawing.Size(424, 48)
+        Me.lblHeader.TabIndex = 0
+        '
+        'frmPartySalesReport
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(7, 15)
+        Me.ClientSize = New System.Drawing.Size(424, 144)
+        Me.Controls.Add(Me.pnlBorder)
+        Me.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.Name = "frmPartySalesReport"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "frmPartySalesReport"
+        Me.pnlBorder.ResumeLayout(False)
+        Me.pnlControls.ResumeLayout(False)
+        Me.pnlControls.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class
