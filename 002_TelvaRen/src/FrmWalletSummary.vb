@@ -18,7 +18,7 @@ Public Class FrmWalletSummary
         ctr(2) = pnlBorder
         ctr(3) = Me
     End Sub
-    Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr) As Object
+    Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object) As Object
         ctr(1).BackgroundImage = Image.FromFile(imgpath)
         ctr(2).BackgroundImage = Image.FromFile(imgpath)
         ctr(3).BackgroundImage = Image.FromFile(imgpath)

@@ -29,7 +29,7 @@ Public Class RptFrmCardDetailReport
         ctr(2) = pnlBorder
         ctr(3) = Me
     End Sub
-    Function BackImage(ByVal frm As System.Windows.Forms.Form, ByVal imgpath As String, ByRef ctr) As Object
+    Function BackImage(ByVal frm As System.Windows.Forms.Form, ByVal imgpath As String, ByRef ctr As Object) As Object
         ctr(1).BackgroundImage = System.Drawing.Bitmap.FromFile(imgpath)
         ctr(2).BackgroundImage = System.Drawing.Bitmap.FromFile(imgpath)
         ctr(3).BackgroundImage = System.Drawing.Bitmap.FromFile(imgpath)

@@ -39,7 +39,7 @@ Public Class frmAccountDisplay
     ''' <summary>
     ''' Each of the three controls loads its own copy of the image from file.
     ''' </summary>
-    Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr) As Object
+    Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object) As Object
         ctr(1).BackgroundImage = Image.FromFile(imgpath)
         ctr(2).BackgroundImage = Image.FromFile(imgpath)
         ctr(3).BackgroundImage = Image.FromFile(imgpath)

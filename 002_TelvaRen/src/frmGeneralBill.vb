@@ -117,7 +117,7 @@ Public Class frmGeneralBill
     ''' <summary>
     ''' Loads the same image once for each control in ctr(0) to ctr(3); a missing file throws.
     ''' </summary>
-    Function BackImage(ByVal frm As System.Windows.Forms.Form, ByVal imgpath As String, ByRef ctr) As Object
+    Function BackImage(ByVal frm As System.Windows.Forms.Form, ByVal imgpath As String, ByRef ctr As Object) As Object
         'frm is the calling form
         ctr(0).BackgroundImage = Drawing.Image.FromFile(imgpath)
         ctr(1).BackgroundImage = Drawing.Image.FromFile(imgpath)

@@ -38,7 +38,7 @@ Public Class frmInward
         ctr(7) = pnlButton
 
     End Sub
-    Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr) As Object
+    Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object) As Object
         ctr(1).BackgroundImage = Image.FromFile(imgpath)
         ctr(2).BackgroundImage = Image.FromFile(imgpath)
         ctr(3).BackgroundImage = Image.FromFile(imgpath)
@@ -133,7 +133,7 @@ Public Class frmInward
 
         If (DT.Rows.Count > 0) Then
             For i = 0 To DT.Rows.Count - 1
-                Lst = New ListViewItem(DT.Rows(i).Item(Displayfld(0)))
+                Lst = New ListViewItem(CStr(DT.Rows(i).Item(Displayfld(0))))
                 Lst.SubItems.Add(DT.Rows(i).Item(Displayfld(1)))
                 Lst.SubItems.Add(Format(CDate(DT.Rows(i).Item(Displayfld(2))), "dd-MMM-yyyy"))
                 Lst.SubItems.Add(DT.Rows(i).Item(Displayfld(3)))

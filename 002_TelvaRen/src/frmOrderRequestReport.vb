@@ -91,7 +91,7 @@ Public Class frmOrderRequestReport
         ctr(2) = pnlBorder
         ctr(3) = Me
     End Sub
-    Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr) As Object
+    Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object) As Object
         ' Each call loads its own copy of the image from disk.
         ctr(1).BackgroundImage = Image.FromFile(imgpath)
         ctr(2).BackgroundImage = Image.FromFile(imgpath)

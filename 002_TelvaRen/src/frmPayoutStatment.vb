@@ -31,7 +31,7 @@ Public Class FrmPayoutStatment
     ''' Each control gets its own Image loaded from imgpath. If the file is missing, FromFile throws
     ''' here.
     ''' </summary>
-    Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr) As Object
+    Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object) As Object
         ctr(1).BackgroundImage = System.Drawing.Image.FromFile(imgpath)
         ctr(2).BackgroundImage = System.Drawing.Image.FromFile(imgpath)
         ctr(3).BackgroundImage = System.Drawing.Image.FromFile(imgpath)

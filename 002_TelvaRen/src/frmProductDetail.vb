@@ -101,7 +101,7 @@ Public Class frmProductDetail
         ctr(3) = Me
     End Sub
 
-    Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr) As Object
+    Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object) As Object
         'It accepts bakimage and controls and set image to back and control transparent
         ctr(1).BackgroundImage = Image.FromFile(imgpath)
         ctr(2).BackgroundImage = Image.FromFile(imgpath)

@@ -71,7 +71,7 @@ Public Class frmSalesReturnRecv
 
 
     End Sub
-    Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr) As Object
+    Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object) As Object
         ctr(1).BackgroundImage = Image.FromFile(imgpath)
         ctr(2).BackgroundImage = Image.FromFile(imgpath)
         ctr(3).BackgroundImage = Image.FromFile(imgpath)

@@ -60,7 +60,7 @@ Public Class frmTaxRegistration
         ctr(3) = Me
 
     End Sub
-    Public Function BackImage(ByVal frm As System.Windows.Forms.Form, ByVal imgpath As String, ByRef ctr) As Object
+    Public Function BackImage(ByVal frm As System.Windows.Forms.Form, ByVal imgpath As String, ByRef ctr As Object) As Object
         ' Each control loads its own copy of the image file; a missing file throws here.
         ctr(1).BackgroundImage = System.Drawing.Image.FromFile(imgpath)
         ctr(2).BackgroundImage = System.Drawing.Image.FromFile(imgpath)

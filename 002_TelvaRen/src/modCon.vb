@@ -12,7 +12,7 @@ Module modCon
     Public AppPath As String
     Public GroupDs As New DataSet
     Public MemberDs As New DataSet
-    Public MyWs As New Bispl
+    Public MyWs As New Dordetix
     Public ctr(7) As Windows.Forms.Control
     Public SCard As BisplSobmSCard.SCard = New SCardClass
     Public MinBillAmt As Double
@@ -41,7 +41,7 @@ Module modCon
     Public Sub path()
         AppPath = Application.StartupPath
         AppPath = Replace(AppPath, "bin", "Image")
-        AppPath = AppPath + "\"
+        AppPath = AppPath + IO.Path.DirectorySeparatorChar
     End Sub
 
     Public Function GridClear(ByVal Row As Integer, ByVal Col As Integer, ByVal GrdName As FlexCell.Grid)
@@ -131,7 +131,7 @@ Module modCon
 
     Public Sub Con()
         Dim InvServer As String
-        InvServer = "203.0.113.10"
+        InvServer = My.Settings.InvServer
         cnn = New SqlConnection("user id=YOUR_DB_USER;data source=" + InvServer + ";persist security info=True;initial catalog=VelraTecNewInventory;password=YOUR_DB_PASSWORD")
         Try
             cnn.Open()
@@ -140,7 +140,7 @@ Module modCon
         End Try
     End Sub
     Public Sub WebCon()
-        CnnWeb = New SqlConnection("user id=YOUR_DB_USER;data source=203.0.113.20,1533;persist security info=True;initial catalog=VelraTec;password=YOUR_DB_PASSWORD")
+        CnnWeb = New SqlConnection("user id=YOUR_DB_USER;data source=" + My.Settings.WebServer + ";persist security info=True;initial catalog=VelraTec;password=YOUR_DB_PASSWORD")
         Try
             CnnWeb.Open()
         Catch myEx As System.Exception
@@ -148,7 +148,7 @@ Module modCon
         End Try
     End Sub
 
-    Public Function LoadGroup(ByVal cmb As ComboBox, ByRef GroupCd() As String, Optional ByVal SelectedGroupId As String = "")
+    Public Function LoadGroup(ByVal cmb As Windows.Forms.ComboBox, ByRef GroupCd() As String, Optional ByVal SelectedGroupId As String = "")
         Dim i As Integer
         Dim da As SqlDataAdapter, dt As New DataTable
 

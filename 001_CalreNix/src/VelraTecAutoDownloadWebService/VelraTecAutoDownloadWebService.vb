@@ -25,7 +25,7 @@ Namespace VelraTecAutoDownloadWebService
         '''<remarks/>
         Public Sub New()
             MyBase.New
-            Me.Url = "http://203.0.113.10/CalreNix/service1.asmx"
+            Me.Url = Global.CalreNix.My.MySettings.Default.CalreNix_VelraTecAutoDownloadWebService_Service1
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 Me.UseDefaultCredentials = true
                 Me.useDefaultCredentialsSetExplicitly = false
@@ -278,6 +278,14 @@ Namespace VelraTecAutoDownloadWebService
             End Get
         End Property
     End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.4927")>  _
+    Public Delegate Sub GetFileListCompletedEventHandler(ByVal sender As Object, ByVal e As GetFileListCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.4927")>  _
+    Public Delegate Sub SetAuthenticationCompletedEventHandler(ByVal sender As Object, ByVal e As SetAuthenticationCompletedEventArgs)
     
     '''<remarks/>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.4927")>  _

@@ -43,6 +43,31 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")> _
+        Public ReadOnly Property InvServer() As String
+            Get
+                Return CType(Me("InvServer"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")> _
+        Public ReadOnly Property WebServer() As String
+            Get
+                Return CType(Me("WebServer"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl), _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8765/myWebService/bisplservice.asmx")> _
+        Public ReadOnly Property TelvaRen_ZalvolorOnlineWebService_Dordetix() As String
+            Get
+                Return CType(Me("TelvaRen_ZalvolorOnlineWebService_Dordetix"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -55,7 +55,7 @@ Namespace ZalvolorOnlineWebService
         
         Public Sub New()
             MyBase.New
-            Me.Url = "http://203.0.113.10/myWebService/bisplservice.asmx"
+            Me.Url = Global.TelvaRen.My.MySettings.Default.TelvaRen_ZalvolorOnlineWebService_Dordetix
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 Me.UseDefaultCredentials = true
                 Me.useDefaultCredentialsSetExplicitly = false

@@ -1,0 +1,5 @@
+#!/bin/sh
+# Starts the services, then TelvaRen (its login window) under Mono.
+ROOT=$(cd "$(dirname "$0")/.." && pwd)
+"$ROOT/scripts/services.sh" || exit 1
+cd "$ROOT/002_TelvaRen/bin" && MONO_IOMAP=all PATH="$ROOT/scripts/bin:$PATH" exec mono TelvaRen.exe
