@@ -1,0 +1,119 @@
+Imports System.Reflection
+Imports System.Threading
+
+' Drives the program's own forms on one UI thread, as a user would, and answers its message boxes:
+' each box's text is kept in Messages and its first button (or the button whose text is Answer) is pressed.
+Public Module UI
+    Public ReadOnly Messages As New List(Of String)
+    Public Answer As String
+    Private Runner As Control
+    Private UIThread As Thread
+    Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.IgnoreCase
+
+    Private Sub Pump(ByVal ready As Object)
+        Runner = New Control()
+        Runner.CreateControl()
+        Dim t As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler t.Tick, AddressOf CloseBoxes
+        t.Start()
+        CType(ready, ManualResetEvent).Set()
+        Application.Run()
+    End Sub
+
+    Private Sub CloseBoxes(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                SyncLock Messages
+                    Messages.Add(CStr(f.GetType().GetField("msgbox_text", Flags).GetValue(f)))
+                End SyncLock
+                Dim buttons = CType(f.GetType().GetField("buttons", Flags).GetValue(f), Button())
+                Dim b = buttons.FirstOrDefault(Function(x) x IsNot Nothing AndAlso Answer IsNot Nothing AndAlso x.Text.Replace("&", "") = Answer)
+                If b Is Nothing Then b = buttons(0)
+                b.PerformClick()
+            End If
+        Next
+    End Sub
+
+    ' Runs the action on the UI thread; its exceptions come back to the test.
+    Public Sub Run(ByVal action As Action)
+        If UIThread Is Nothing OrElse Not UIThread.IsAlive Then
+            Dim ready As New ManualResetEvent(False)
+            UIThread = New Thread(AddressOf Pump)
+            UIThread.SetApartmentState(ApartmentState.STA)
+            UIThread.IsBackground = True
+            UIThread.Start(ready)
+            ready.WaitOne()
+        End If
+        Dim err As Exception = Nothing
+        Runner.Invoke(New MethodInvoker(Sub()
+                                            Try
+                                                action()
+                                            Catch ex As Exception
+                                                err = ex
+                                            End Try
+                                        End Sub))
+        If err IsNot Nothing Then Throw New Exception(err.Message, err)
+    End Sub
+
+    ' Lets the UI thread handle what is queued (timers, focus, paint) for a while.
+    Public Sub Idle(Optional ByVal ms As Integer = 300)
+        Dim until = DateTime.Now.AddMilliseconds(ms)
+        While DateTime.Now < until
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+    End Sub
+
+    Public Function TakeMessages() As String
+        SyncLock Messages
+            Dim s = String.Join(" | ", Messages)
+            Messages.Clear()
+            Return s
+        End SyncLock
+    End Function
+
+    ' A member of a form or module by name (controls are Friend in the program).
+    Public Function Member(ByVal owner As Object, ByVal name As String) As Object
+        Dim t As Type = If(TypeOf owner Is Type, CType(owner, Type), owner.GetType())
+        Dim target As Object = If(TypeOf owner Is Type, Nothing, owner)
+        While t IsNot Nothing
+            Dim p = t.GetProperty(name, Flags Or BindingFlags.DeclaredOnly)
+            If p IsNot Nothing Then Return p.GetValue(target, Nothing)
+            Dim f = t.GetField(name, Flags Or BindingFlags.DeclaredOnly)
+            If f IsNot Nothing Then Return f.GetValue(target)
+            t = t.BaseType
+        End While
+        Throw New MissingMemberException(name)
+    End Function
+
+    Public Function Program(ByVal moduleName As String) As Type
+        Return GetType(TelvaRen.frmMain).Assembly.GetType("TelvaRen." & moduleName, True, True)
+    End Function
+
+    Public Function Main() As Form
+        Return CType(Member(Program("modObj"), "ObjMain"), Form)
+    End Function
+
+    ' Opens the login window, types the login and presses Login.
+    Public Function Login(ByVal user As String, ByVal pass As String) As Form
+        Dim f As New TelvaRen.frmZALVOLOROnlineSplash()
+        f.Show()
+        Idle(100)
+        Member(f, "txtLoginName").Text = user
+        Member(f, "txtPassword").Text = pass
+        CType(Member(f, "cmdLogin"), Button).PerformClick()
+        Idle(100)
+        Return f
+    End Function
+
+    ' Clicks a menu item of the main window (MenuItem or ToolStripMenuItem).
+    Public Sub Menu(ByVal name As String)
+        Dim m = Member(Main(), name)
+        If TypeOf m Is ToolStripItem Then CType(m, ToolStripItem).PerformClick() Else CType(m, MenuItem).PerformClick()
+        Idle(100)
+    End Sub
+
+    Public Function Child(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+End Module
