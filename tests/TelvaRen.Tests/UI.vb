@@ -94,6 +94,19 @@ Public Module UI
         Return CType(Member(Program("modObj"), "ObjMain"), Form)
     End Function
 
+    ' Hides every window of the program and gives it a new main window, as a new start would.
+    ' (Closing frmMain would end the test run: its Closing handler calls Application.Exit.)
+    Public Sub Fresh()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Hide()
+        Next
+        Program("modObj").GetField("ObjMain").SetValue(Nothing, New TelvaRen.frmMain())
+        Program("modCon").GetField("GroupDs").SetValue(Nothing, New DataSet())
+        Program("modCon").GetField("MemberDs").SetValue(Nothing, New DataSet())
+        TakeMessages()
+        Answer = Nothing
+    End Sub
+
     ' Opens the login window, types the login and presses Login.
     Public Function Login(ByVal user As String, ByVal pass As String) As Form
         Dim f As New TelvaRen.frmZALVOLOROnlineSplash()
