@@ -257,6 +257,10 @@ Public Class frmMain
     End Sub
 
     Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        ' Application.Exit raises Closing again under Mono, which does not guard against re-entry.
+        Static Exiting As Boolean
+        If Exiting Then Exit Sub
+        Exiting = True
         Call UpdateLoginStatus()
         ' Called after the logout rows are written, so the status is stored before the application
         ' ends.

@@ -8,7 +8,7 @@ Public Class StartTests
             Run(Sub()
                     Fresh()
                     Dim splash = Login(CStr(r(1)), "pass1")
-                    Assert.Equal("", TakeMessages().Replace("Stock Not Available", ""))
+                    Assert.Equal("", TakeMessages())
                     Assert.True(Main().Visible, "main window for " & CStr(r(1)))
                     Assert.False(splash.Visible)
                     Assert.Equal(CInt(r(0)), CInt(Member(Program("modCon"), "LId")))
@@ -35,4 +35,95 @@ Public Class StartTests
                 Assert.False(Main().Visible)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub LoginAccountChangesThePassword()
+        Try
+            Run(Sub()
+                    Fresh()
+                    Login("cps1", "pass1")
+                    Menu("MnuLoginAcc")
+                    Dim f = Child(Of TelvaRen.frmnNewUser)()
+                    Member(f, "txtUserName").Text = "wrong"
+                    CType(Member(f, "cmdSave"), Button).PerformClick()
+                    Assert.Equal("Invalid Password.", TakeMessages())
+                    Member(f, "txtUserName").Text = "pass1"
+                    Member(f, "txtPwd").Text = "new1"
+                    CType(Member(f, "cmdSave"), Button).PerformClick()
+                    Assert.Equal("Password Changed Successfully.", TakeMessages())
+                    Fresh()
+                    Login("cps1", "pass1")
+                    Assert.Equal("Invalid Password.", TakeMessages())
+                    Login("cps1", "new1")
+                    Assert.True(Main().Visible)
+                End Sub)
+        Finally
+            Db.Exec("Update M_UserMaster Set Passw='pass1' Where FCode='cps1'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExitWritesTheLogoutAndEnds()
+        Run(Sub()
+                Fresh()
+                Login("epc1", "pass1")
+                Db.Exec("Update M_UserMaster Set LoginStatus='Y' Where FCode='epc1'")
+                Menu("mnuExit")
+                Assert.Equal("N", CStr(Db.Scalar("Select LoginStatus from M_UserMaster Where FCode='epc1'")))
+                Assert.Empty(Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateRunsCalreNixWhichDownloadsAndRestarts()
+        Dim bin = Application.StartupPath
+        Dim folder = IO.Path.GetFullPath(IO.Path.Combine(bin, "../../stubs/WebService/CalreNix/update"))
+        IO.Directory.CreateDirectory(folder)
+        IO.File.WriteAllText(IO.Path.Combine(folder, "update-note.txt"), "4.7")
+        IO.File.Delete(IO.Path.Combine(bin, "update-note.txt"))
+        Try
+            Db.Exec("Update M_VersionInfo Set VersionNo=@p0", "4.7")
+            Run(Sub()
+                    Fresh()
+                    Dim f As New TelvaRen.frmZALVOLOROnlineSplash()
+                    f.Show()
+                    Idle(100)
+                    Assert.Equal("Software has been changed please click on Update button for new Software", TakeMessages())
+                    Assert.False(CType(Member(f, "cmdLogin"), Button).Enabled)
+                    CType(Member(f, "cmdUpdate"), Button).PerformClick()
+                End Sub)
+            Threading.Thread.Sleep(2000)
+            Assert.True(KillStarted("CalreNix.exe"), "CalreNix started")
+        Finally
+            Db.Exec("Update M_VersionInfo Set VersionNo=@p0", "4.6")
+        End Try
+        ' The updater itself, as it runs once started: it fetches each listed file and starts TelvaRen again.
+        Run(Sub()
+                Dim r As New CalreNix.frmReadBinary()
+                r.Show()
+                Assert.Contains("Software has been Updated Successfully.", TakeMessages())
+            End Sub)
+        Assert.Equal("4.7", IO.File.ReadAllText(IO.Path.Combine(bin, "update-note.txt")))
+        Threading.Thread.Sleep(2000)
+        Assert.True(KillStarted("TelvaRen.exe"), "TelvaRen started again")
+        IO.File.Delete(IO.Path.Combine(folder, "update-note.txt"))
+        IO.File.Delete(IO.Path.Combine(bin, "update-note.txt"))
+    End Sub
+
+    ' Ends the programs started with this file name (under Mono their process name is mono's).
+    Private Shared Function KillStarted(ByVal exe As String) As Boolean
+        Dim found = False
+        For Each p In Process.GetProcesses()
+            Dim cmd = ""
+            Try
+                cmd = IO.File.ReadAllText("/proc/" & p.Id & "/cmdline")
+            Catch
+            End Try
+            If cmd.Contains(exe) AndAlso p.Id <> Process.GetCurrentProcess().Id Then
+                p.Kill()
+                found = True
+            End If
+        Next
+        Return found
+    End Function
 End Class

@@ -116,6 +116,9 @@ Public Module UI
         Member(f, "txtPassword").Text = pass
         CType(Member(f, "cmdLogin"), Button).PerformClick()
         Idle(100)
+        SyncLock Messages
+            Messages.Remove("Stock Not Available") ' LoadMasters' note for a party that holds no stock yet
+        End SyncLock
         Return f
     End Function
 
