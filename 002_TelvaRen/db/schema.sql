@@ -50,7 +50,7 @@ CREATE TABLE M_TaxMaster (
 CREATE TABLE M_BatchMaster (
   ProdId citext NOT NULL, BatchNo citext NOT NULL, SupplierCode citext NOT NULL, BatchBy citext,
   MfgDate timestamp, ExpDate timestamp, IsExpired citext, Mrp numeric, Costing numeric, Tax numeric,
-  Dp numeric, Bv numeric, Remarks citext, Company citext, ActiveStatus citext,
+  Dp numeric, Bv numeric, Remarks citext, Company citext, ActiveStatus citext DEFAULT 'Y',
   PRIMARY KEY (SupplierCode, ProdId, BatchNo));
 CREATE TABLE M_BarCodeMaster (
   GenerateDate timestamp, GenerateBy citext, SupplierCode citext, ProdId citext, BatchNo citext,
@@ -213,7 +213,8 @@ CREATE VIEW "v#newpayoutstatement" AS
          round(coalesce((SELECT sum(b.PvValue) FROM TrnBillMain b
                    WHERE b.SoldBy = dl.PartyCode AND b.SessId = s.SessId AND b.ActiveStatus = 'Y'), 0)
            * coalesce(pd.Commission, 0) / 100, 2) AS TotalPVCom,
-         s.StartDate, coalesce(s.EndDate, now()::timestamp) AS EndDate
+         s.StartDate, coalesce(s.EndDate, now()::timestamp) AS EndDate,
+         NULL::bytea AS FirmLogo, NULL::bytea AS Firm1Logo
   FROM M_SessnMaster s
   CROSS JOIN M_LedgerMaster l
   JOIN M_LedgerMaster dl ON dl.RequestTo = l.PartyCode

@@ -90,6 +90,9 @@ INSERT INTO Im_CurrentStock (SupplierCode, RefNo, StockDate, FCode, ProdId, Batc
   ('sup1', 'OPENING', '2024-04-01', 'depot1', 'HC10002', 'B001', 1000, 'O', 'Opening Stock', 'Y'),
   ('sup1', 'OPENING', '2024-04-01', 'depot1', 'HC10003', 'B001', 1000, 'O', 'Opening Stock', 'Y');
 
+INSERT INTO M_OfferType (OfferId, OfferType) VALUES (1, 'TimePeriod'), (2, 'TillStockEnd');
+INSERT INTO M_OfferProductType (OpId, OfferProductType) VALUES (1, 'With Batch Product'), (2, 'Without Batch Product');
+
 INSERT INTO M_PaymodeMaster (PId, PayMode) VALUES
   (1, 'Cash'), (2, 'Cheque'), (3, 'NEFT/RTGS'), (4, 'Card'), (5, 'Demand Draft');
 INSERT INTO M_CompanyMaster (CompName, CompAdd, CompCstNo, CompCIN) VALUES

@@ -113,8 +113,7 @@ Public Class frmStockReceive
     End Sub
     Private Sub dtGR_CellChange(ByVal Sender As Object, ByVal e As FlexCell.Grid.CellChangeEventArgs) Handles dtGR.CellChange
         MsgBox(dtGR.Cell(GrRw, 1).Text)
-        ' A ticked checkbox cell reads as the text "True".
-        If dtGR.Cell(GrRw, 1).Text = "True" Then
+        If dtGR.Cell(GrRw, 1).Text = "1" Then
             LoadBillDetail()
             dtInward.Focus()
             dtInward.Cell(rw, 1).SetFocus()

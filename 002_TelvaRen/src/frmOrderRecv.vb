@@ -36,7 +36,7 @@ Public Class frmOrderRecv
             Cnt = 1
             For a = 0 To Ds.Tables("TrnOrderMain").Rows.Count - 1
                 dtGR.Rows = Ds.Tables("TrnOrderMain").Rows.Count + 1
-                dtGR.Cell(Cnt, 2).Text = "RBCORD/" & Ds.Tables("TrnOrderMain").Rows(a).Item("OrderBy") & "/" & Ds.Tables("TrnOrderMain").Rows(a).Item("OrderNo")
+                dtGR.Cell(Cnt, 2).Text = "EZORD/" & Ds.Tables("TrnOrderMain").Rows(a).Item("OrderBy") & "/" & Ds.Tables("TrnOrderMain").Rows(a).Item("OrderNo")
                 dtGR.Cell(Cnt, 3).Text = Ds.Tables("TrnOrderMain").Rows(a).Item("OrderBy")
                 dtGR.Cell(Cnt, 4).Text = Ds.Tables("TrnOrderMain").Rows(a).Item("PartyName")
                 dtGR.Cell(Cnt, 5).Text = Ds.Tables("TrnOrderMain").Rows(a).Item("OrderDate")

@@ -113,8 +113,10 @@ Public Module TSql
             s.Sql = Join(o)
             s.Verb = first
             s.Names = New Dictionary(Of String, String)
-            For Each k In t
-                If k.Kind = TK.Word OrElse k.Kind = TK.Ident Then s.Names(k.Text.ToLowerInvariant()) = k.Text
+            For x = 0 To t.Count - 1
+                Dim k = t(x)
+                If k.Kind = TK.Ident AndAlso s.Names.ContainsKey(k.Text.ToLowerInvariant()) Then Continue For ' [x] is lower-cased already
+                If k.Kind = TK.Word OrElse k.Kind = TK.Ident OrElse (k.Kind = TK.Str AndAlso x > 0 AndAlso t(x - 1).IsW("as")) Then s.Names(k.Text.ToLowerInvariant()) = k.Text
             Next
         End If
         Return s
@@ -312,7 +314,7 @@ Public Module TSql
                 Continue While
             End If
             If k.Kind = TK.Str AndAlso o.Count > 0 AndAlso o.Last().IsW("as") Then
-                o.Add(New Tok(TK.Ident, k.Text)) ' as 'Alias' -> as "Alias"
+                o.Add(New Tok(TK.Ident, k.Text.ToLowerInvariant())) ' as 'Alias' -> as "alias", as [Alias] is
                 i += 1
                 Continue While
             End If
