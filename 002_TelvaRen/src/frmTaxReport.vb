@@ -50,7 +50,7 @@ Public Class frmTaxReport
             If GroupDs.Tables("M_CatMaster").Rows.Count > 0 Then
                 ' The loop writes CatCd(i + 1) so LCat(cmbCategory.SelectedIndex) gives the code
                 ' of the chosen category.
-                For i As Integer = 0 To GroupDs.Tables("M_CatMaster").Rows.Count - 2
+                For i As Integer = 0 To GroupDs.Tables("M_CatMaster").Rows.Count - 1
                     cmb.Items.Add(GroupDs.Tables("M_CatMaster").Rows(i).Item("CatName"))
                     ReDim Preserve CatCd(i + 1)
                     CatCd(i + 1) = GroupDs.Tables("M_CatMaster").Rows(i).Item("CatId")
