@@ -1,0 +1,166 @@
+Imports System.IO
+Imports System.Reflection
+Imports FlexCell
+
+' Transaction > Billing (frmBill) and Transaction > General Bill (frmGeneralBill), as depot1 bills.
+Public Class BillingTests
+    Private Shared ReadOnly SmsFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "stubs", "WebService", "sms", "messages.txt")
+
+    ' A key pressed in a control: its KeyDown handlers run, then what the control itself does with it.
+    Private Shared Sub Key(ByVal c As Control, ByVal k As Keys)
+        c.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+        Idle(50)
+    End Sub
+
+    ' Types text into a grid cell and presses Enter there.
+    Private Shared Sub Enter(ByVal g As Grid, ByVal r As Integer, ByVal c As Integer, ByVal text As String)
+        g.Focus()
+        g.Cell(r, c).SetFocus()
+        If text IsNot Nothing Then g.Cell(r, c).Text = text
+        Key(g, Keys.Enter)
+    End Sub
+
+    Private Shared Function Lines(ByVal f As Form) As Grid
+        Return CType(Member(f, "dtInward"), Grid)
+    End Function
+
+    Private Shared Function Stock(ByVal prod As String) As Integer
+        Return CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where FCode='depot1' and ProdId=@p0", prod))
+    End Function
+
+    Private Shared Function Bills() As Integer
+        Return CInt(Db.Scalar("Select Count(*) from TrnBillMain where SoldBy='depot1'"))
+    End Function
+
+    ' Opens Billing as depot1, picks category PUC and the party found by typing "Jaipur".
+    Private Shared Function OpenBill() As TelvaRen.frmBill
+        Fresh()
+        Login("depot1", "pass1")
+        Menu("mnuBilling")
+        TakeMessages()
+        Dim f = Child(Of TelvaRen.frmBill)()
+        Dim cat = CType(Member(f, "cmbCategory"), Windows.Forms.ComboBox)
+        cat.SelectedValue = 2
+        Key(cat, Keys.Enter)
+        Member(f, "txtPartyName").Text = "Jaipur"
+        Key(CType(Member(f, "txtPartyName"), Control), Keys.Enter)
+        Dim lvw = CType(Member(f, "lvwParty"), ListView)
+        lvw.Items(0).Selected = True
+        Key(lvw, Keys.Enter)
+        Return f
+    End Function
+
+    ' Product code in column 1, the batch from the list in column 2, the quantity in column 8.
+    Private Shared Sub AddLine(ByVal f As TelvaRen.frmBill, ByVal r As Integer, ByVal prod As String, ByVal qty As String)
+        Dim g = Lines(f)
+        Enter(g, r, 1, prod)
+        Enter(g, r, 2, Nothing)
+        Enter(g, r, 8, qty)
+    End Sub
+
+    <Fact>
+    Public Sub BillingSavesBillStockVoucherAndSms()
+        Dim stockBefore = Stock("HC10001")
+        Dim sent = If(File.Exists(SmsFile), File.ReadAllLines(SmsFile).Length, 0)
+        Dim billNo As String = Nothing
+        Run(Sub()
+                Dim f = OpenBill()
+                Assert.Equal("puc1", Member(f, "txtPartyCode").Text)
+                CType(Member(f, "rbWithoutCForm"), RadioButton).PerformClick()
+                AddLine(f, 1, "HC10001", "5")
+                Dim g = Lines(f)
+                ' DP 280 less the PUC commission of 10% (252), without its 5% VAT: 240.
+                Assert.Equal({"Aloe Vera Juice", "240.00", "5", "1200", "60", "1260"},
+                             {g.Cell(1, 4).Text, g.Cell(1, 6).Text, g.Cell(1, 8).Text, g.Cell(1, 12).Text, g.Cell(1, 13).Text, g.Cell(1, 14).Text})
+                Assert.Equal("1260", Member(f, "txtPayable").Text)
+                Assert.Equal("", TakeMessages())
+                CType(Member(f, "cmbSave"), Button).PerformClick()
+                Dim msgs = TakeMessages()
+                Assert.StartsWith("Are you sure you want to Save this Bill | Record Saved and BillNo is: CNF/depot1/", msgs)
+                billNo = msgs.Substring(msgs.IndexOf("CNF/")).Split(" "c)(0)
+            End Sub)
+        Assert.Equal(stockBefore - 5, Stock("HC10001"))
+        Assert.Equal(5, CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where RefNo=@p0 and FCode='puc1'", billNo)))
+        Assert.Equal("PUC1 P 1200 60 1260", CStr(Db.Scalar("Select Fcode+' '+Ftype+' '+Cast(Cast(Amount as int) as varchar)+' '+Cast(Cast(TaxAmount as int) as varchar)+' '+Cast(Cast(NetPayable as int) as varchar) from TrnBillMain where BillNo=@p0", billNo)))
+        Assert.Equal("HC10001 B001 5 VAT", CStr(Db.Scalar("Select ProductId+' '+BatchNo+' '+Cast(Cast(Qty as int) as varchar)+' '+TaxType from TrnBillDetails where BillNo=@p0", billNo)))
+        Assert.Equal(1260, CInt(Db.Scalar("Select Amount from TrnVoucher where RefNo=@p0 and DrTo='puc1' and CrTo='depot1'", billNo)))
+        Dim sms = File.ReadAllLines(SmsFile)
+        Assert.Equal(sent + 1, sms.Length)
+        Assert.Contains("Bill No. " & billNo & " with Amount 1260", sms.Last())
+    End Sub
+
+    <Fact>
+    Public Sub BillingRefusesQuantityOverStockAndEmptyParty()
+        Dim count = Bills()
+        Run(Sub()
+                Dim f = OpenBill()
+                AddLine(f, 1, "HC10002", "999999")
+                Assert.Equal("Stock Not available plz adjust Qty", TakeMessages())
+                Assert.Equal("", Lines(f).Cell(1, 8).Text)
+                Enter(Lines(f), 1, 8, "2")
+                TakeMessages()
+                Member(f, "txtPartyName").Text = ""
+                CType(Member(f, "cmbSave"), Button).PerformClick()
+                Assert.StartsWith("Are you sure you want to Save this Bill | Please Enter Party Name", TakeMessages())
+            End Sub)
+        Assert.Equal(count, Bills())
+    End Sub
+
+    ' General Bill: its menu item stays disabled, so the test runs the item's handler as its click would.
+    Private Shared Function OpenGeneralBill(ByVal customer As String) As TelvaRen.frmGeneralBill
+        Fresh()
+        Login("depot1", "pass1")
+        TakeMessages()
+        Dim item = CType(Member(Main(), "mnuGeneralBill"), MenuItem)
+        Assert.False(item.Enabled)
+        Main().GetType().GetMethod("mnuGeneralBill_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main(), {item, EventArgs.Empty})
+        Idle(100)
+        Dim f = Child(Of TelvaRen.frmGeneralBill)()
+        Member(f, "txtPartyName").Text = customer
+        If customer <> "" Then Key(CType(Member(f, "txtPartyName"), Control), Keys.Enter)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub GeneralBillSavesWalkInBillAndLowersStock()
+        Dim stockBefore = Stock("HC10003")
+        Dim billNo As String = Nothing
+        Run(Sub()
+                Dim f = OpenGeneralBill("Walk In Customer")
+                Dim code = Member(f, "txtPartyCode").Text
+                Assert.StartsWith("WC", code)
+                Dim g = Lines(f)
+                ' Batch/product in column 1, the quantity in column 6.
+                Enter(g, 1, 1, "B001/HC10003")
+                Enter(g, 1, 6, "3")
+                ' DP 96 x 3 = 288 with 12.5% VAT: 36.
+                Assert.Equal({"Herbal Tea", "96", "288", "36", "324"}, {g.Cell(1, 4).Text, g.Cell(1, 5).Text, g.Cell(1, 8).Text, g.Cell(1, 9).Text, g.Cell(1, 10).Text})
+                Assert.Equal("", TakeMessages())
+                CType(Member(f, "cmbSave"), Button).PerformClick()
+                Dim msgs = TakeMessages()
+                Assert.StartsWith("Record Saved and BillNo is CNF/depot1/", msgs)
+                billNo = msgs.Substring(msgs.IndexOf("CNF/")).Split(" "c)(0)
+                Assert.Equal(code, CStr(Db.Scalar("Select CustomerCode from M_CustMaster where CustomerName='Walk In Customer'")))
+            End Sub)
+        Assert.Equal(stockBefore - 3, Stock("HC10003"))
+        Assert.Equal("WC 288 36 324", CStr(Db.Scalar("Select Ftype+' '+Cast(Cast(Amount as int) as varchar)+' '+Cast(Cast(TaxAmount as int) as varchar)+' '+Cast(Cast(NetPayable as int) as varchar) from TrnBillMain where BillNo=@p0", billNo)))
+        Assert.Equal("HC10003 B001 3", CStr(Db.Scalar("Select ProductId+' '+BatchNo+' '+Cast(Cast(Qty as int) as varchar) from TrnBillDetails where BillNo=@p0", billNo)))
+    End Sub
+
+    <Fact>
+    Public Sub GeneralBillRefusesEmptyCustomerAndQuantityOverStock()
+        Dim count = Bills()
+        Run(Sub()
+                Dim f = OpenGeneralBill("")
+                Key(CType(Member(f, "txtPartyName"), Control), Keys.Enter)
+                Assert.Equal("Please Enter Customer Name", TakeMessages())
+                CType(Member(f, "cmbSave"), Button).PerformClick()
+                Assert.Equal("Please Enter Party Name", TakeMessages())
+                f = OpenGeneralBill("Walk In Customer")
+                Enter(Lines(f), 1, 1, "B001/HC10003")
+                Enter(Lines(f), 1, 6, "999999")
+                Assert.Equal("Stock Not Available Plz Adjust Quantity", TakeMessages())
+            End Sub)
+        Assert.Equal(count, Bills())
+    End Sub
+End Class
