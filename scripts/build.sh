@@ -1,4 +1,4 @@
-#!/bin/sh
+#!/bin/bash
 # Builds both programs, the stand-ins and the tests (dotnet SDK, net48 reference assemblies from NuGet).
 set -e
 ROOT=$(cd "$(dirname "$0")/.." && pwd)

@@ -1,4 +1,4 @@
-#!/bin/sh
+#!/bin/bash
 # Starts a throw-away PostgreSQL cluster on 127.0.0.1:5432 (trust auth, user postgres) for the SqlServer stand-in.
 PGBIN=/usr/lib/postgresql/15/bin
 PGDATA=${PGDATA:-/tmp/telvaren-pg}

@@ -1,4 +1,4 @@
-#!/bin/sh
+#!/bin/bash
 # Starts what the programs talk to: PostgreSQL, the SQL Server stand-in (127.0.0.1:1433) and the
 # web service stand-in (127.0.0.1:8765). Each is left running; a second call starts only what is down.
 set -e

@@ -1,4 +1,4 @@
-#!/bin/sh
+#!/bin/bash
 # Starts the services, then the updater CalreNix under Mono.
 ROOT=$(cd "$(dirname "$0")/.." && pwd)
 "$ROOT/scripts/services.sh" || exit 1

@@ -1,4 +1,4 @@
-#!/bin/sh
+#!/bin/bash
 # Installs what is missing, builds, starts the services and runs the tests under Xvfb.
 set -e
 ROOT=$(cd "$(dirname "$0")/.." && pwd)
