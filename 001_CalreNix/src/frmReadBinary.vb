@@ -37,7 +37,7 @@ TryAgain:
             Next
             MsgBox("Process Completed.", MsgBoxStyle.Information, "Completed!!!")
             MsgBox("Software has been Updated Successfully.", MsgBoxStyle.Information, "Updated!!!")
-            Process.Start(Application.StartupPath & "\TelvaRen.exe")
+            Process.Start(IO.Path.Combine(Application.StartupPath, "TelvaRen.exe"))
             Application.Exit()
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -85,7 +85,7 @@ TryAgain:
                 stream.Close()
             Next
             MsgBox("Updated Successfully.")
-            Process.Start(Application.StartupPath & "\TelvaRen.exe")
+            Process.Start(IO.Path.Combine(Application.StartupPath, "TelvaRen.exe"))
             Application.Exit()
         Catch ex As Exception
             MsgBox(ex.Message)

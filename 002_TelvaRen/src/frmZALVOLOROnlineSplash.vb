@@ -345,7 +345,7 @@ L1:     MsgBox(Err.Description)
     End Sub
 
     Private Sub cmdUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpdate.Click
-        Process.Start(Application.StartupPath & "\CalreNix.exe")
+        Process.Start(IO.Path.Combine(Application.StartupPath, "CalreNix.exe"))
         CVersion = GetSetting("TelvaRen", "Parameters", "Version", "")
         Call SaveRegistry()
         Application.Exit()
