@@ -97,7 +97,14 @@ Public Class BillingTests
                 AddLine(f, 1, "HC10002", "999999")
                 Assert.Equal("Stock Not available plz adjust Qty", TakeMessages())
                 Assert.Equal("", Lines(f).Cell(1, 8).Text)
-                Enter(Lines(f), 1, 8, "2")
+                ' Typed keys: the quantity column's numeric mask refuses the letter and keeps the digit.
+                Dim g = Lines(f)
+                g.Cell(1, 8).SetFocus()
+                For Each ch In "x2"
+                    g.GetType().GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New KeyPressEventArgs(ch)})
+                Next
+                Key(g, Keys.Enter)
+                Assert.Equal("2", g.Cell(1, 8).Text)
                 TakeMessages()
                 Member(f, "txtPartyName").Text = ""
                 CType(Member(f, "cmbSave"), Button).PerformClick()
