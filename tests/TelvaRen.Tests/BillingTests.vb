@@ -6,12 +6,6 @@ Imports FlexCell
 Public Class BillingTests
     Private Shared ReadOnly SmsFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "stubs", "WebService", "sms", "messages.txt")
 
-    ' A key pressed in a control: its KeyDown handlers run, then what the control itself does with it.
-    Private Shared Sub Key(ByVal c As Control, ByVal k As Keys)
-        c.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-        Idle(50)
-    End Sub
-
     ' Types text into a grid cell and presses Enter there.
     Private Shared Sub Enter(ByVal g As Grid, ByVal r As Integer, ByVal c As Integer, ByVal text As String)
         g.Focus()

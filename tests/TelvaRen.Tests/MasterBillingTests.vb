@@ -3,12 +3,6 @@ Imports System.Reflection
 ' Transaction > Distributor Billing (FrmMasterBilling) and Transaction > Challan (frmChallan), as depot1
 ' (the role with stock) bills member mem1.
 Public Class MasterBillingTests
-    ' Presses a key on a control as the keyboard would (the grid commits its edit, raises KeyDown, moves on).
-    Private Shared Sub Key(ByVal c As Control, ByVal k As Keys)
-        c.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-        Idle(50)
-    End Sub
-
     Private Shared Sub Type(ByVal f As Form, ByVal name As String, ByVal text As String, Optional ByVal k As Keys = Keys.None)
         Dim c = CType(Member(f, name), Control)
         c.Text = text

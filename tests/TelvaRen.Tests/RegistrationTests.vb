@@ -5,12 +5,6 @@ Imports System.Reflection
 Public Class RegistrationTests
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
-    ' A key pressed in a control (a grid, a text box), as the keyboard delivers it.
-    Private Shared Sub Key(ByVal c As Control, ByVal k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Flags).Invoke(c, {New KeyEventArgs(k)})
-        Idle(50)
-    End Sub
-
     ' Types text into grid cell (r, c) and presses Enter, as a user does.
     Private Shared Sub Cell(ByVal g As FlexCell.Grid, ByVal r As Integer, ByVal c As Integer, ByVal text As String)
         g.Cell(r, c).SetFocus()

@@ -64,6 +64,13 @@ Public Module UI
         End While
     End Sub
 
+    ' A key pressed in a control, as the keyboard delivers it: its KeyDown handlers run, then what the
+    ' control itself does with it (a grid commits its edit and moves on).
+    Public Sub Key(ByVal c As Control, ByVal k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Flags).Invoke(c, {New KeyEventArgs(k)})
+        Idle(50)
+    End Sub
+
     Public Function TakeMessages() As String
         SyncLock Messages
             Dim s = String.Join(" | ", Messages)
