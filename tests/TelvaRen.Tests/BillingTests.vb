@@ -6,14 +6,6 @@ Imports FlexCell
 Public Class BillingTests
     Private Shared ReadOnly SmsFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "stubs", "WebService", "sms", "messages.txt")
 
-    ' Types text into a grid cell and presses Enter there.
-    Private Shared Sub Enter(ByVal g As Grid, ByVal r As Integer, ByVal c As Integer, ByVal text As String)
-        g.Focus()
-        g.Cell(r, c).SetFocus()
-        If text IsNot Nothing Then g.Cell(r, c).Text = text
-        Key(g, Keys.Enter)
-    End Sub
-
     Private Shared Function Lines(ByVal f As Form) As Grid
         Return CType(Member(f, "dtInward"), Grid)
     End Function
@@ -47,9 +39,10 @@ Public Class BillingTests
     ' Product code in column 1, the batch from the list in column 2, the quantity in column 8.
     Private Shared Sub AddLine(ByVal f As TelvaRen.frmBill, ByVal r As Integer, ByVal prod As String, ByVal qty As String)
         Dim g = Lines(f)
-        Enter(g, r, 1, prod)
-        Enter(g, r, 2, Nothing)
-        Enter(g, r, 8, qty)
+        g.Focus()
+        EnterCell(g, r, 1, prod)
+        EnterCell(g, r, 2, Nothing)
+        EnterCell(g, r, 8, qty)
     End Sub
 
     <Fact>
@@ -132,8 +125,9 @@ Public Class BillingTests
                 Assert.StartsWith("WC", code)
                 Dim g = Lines(f)
                 ' Batch/product in column 1, the quantity in column 6.
-                Enter(g, 1, 1, "B001/HC10003")
-                Enter(g, 1, 6, "3")
+                g.Focus()
+                EnterCell(g, 1, 1, "B001/HC10003")
+                EnterCell(g, 1, 6, "3")
                 ' DP 96 x 3 = 288 with 12.5% VAT: 36.
                 Assert.Equal({"Herbal Tea", "96", "288", "36", "324"}, {g.Cell(1, 4).Text, g.Cell(1, 5).Text, g.Cell(1, 8).Text, g.Cell(1, 9).Text, g.Cell(1, 10).Text})
                 Assert.Equal("", TakeMessages())
@@ -158,8 +152,9 @@ Public Class BillingTests
                 CType(Member(f, "cmbSave"), Button).PerformClick()
                 Assert.Equal("Please Enter Party Name", TakeMessages())
                 f = OpenGeneralBill("Walk In Customer")
-                Enter(Lines(f), 1, 1, "B001/HC10003")
-                Enter(Lines(f), 1, 6, "999999")
+                Lines(f).Focus()
+                EnterCell(Lines(f), 1, 1, "B001/HC10003")
+                EnterCell(Lines(f), 1, 6, "999999")
                 Assert.Equal("Stock Not Available Plz Adjust Quantity", TakeMessages())
             End Sub)
         Assert.Equal(count, Bills())

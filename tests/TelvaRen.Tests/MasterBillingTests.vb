@@ -18,13 +18,9 @@ Public Class MasterBillingTests
     Private Shared Sub Line(ByVal f As Form, ByVal prod As String, ByVal qtyCol As Integer, ByVal qty As String)
         Dim g = CType(Member(f, "dtInward"), FlexCell.Grid)
         g.Focus()
-        g.Cell(1, 1).SetFocus()
-        g.Cell(1, 1).Text = prod
+        EnterCell(g, 1, 1, prod)
         Key(g, Keys.Enter)
-        Key(g, Keys.Enter)
-        g.Cell(1, qtyCol).SetFocus()
-        g.Cell(1, qtyCol).Text = qty
-        Key(g, Keys.Enter)
+        EnterCell(g, 1, qtyCol, qty)
     End Sub
 
     Private Shared Sub Said(ByVal expected As String)

@@ -71,6 +71,13 @@ Public Module UI
         Idle(50)
     End Sub
 
+    ' Puts the text in grid cell (r, c), when given, and presses Enter there, as a user does.
+    Public Sub EnterCell(ByVal g As FlexCell.Grid, ByVal r As Integer, ByVal c As Integer, ByVal text As String)
+        g.Cell(r, c).SetFocus()
+        If text IsNot Nothing Then g.Cell(r, c).Text = text
+        Key(g, Keys.Enter)
+    End Sub
+
     Public Function TakeMessages() As String
         SyncLock Messages
             Dim s = String.Join(" | ", Messages)
