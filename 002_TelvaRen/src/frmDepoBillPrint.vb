@@ -190,6 +190,7 @@ Public Class frmDepoBillPrint
                 tDiscount = Ds.Tables(Reportname).Rows(0).Item("Discount")
                 tCardpercent = Ds.Tables(Reportname).Rows(0).Item("DiscountAmt")
                 tCardRupee = Ds.Tables(Reportname).Rows(0).Item("CardAmount")
+                CardAmount = Ds.Tables(Reportname).Rows(0).Item("NetPayable")
                 DisAmount = tDiscount + tCardpercent + CardAmount
                 AmtInWords = AmountInWords(DisAmount)
                 IdNo = Ds.Tables(Reportname).Rows(0).Item("FCode")

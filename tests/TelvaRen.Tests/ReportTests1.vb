@@ -174,6 +174,7 @@ Public Class ReportTests1
                 Assert.Equal(696D, CDec(Rows(r).Rows(0)("NetPayable")))
                 Assert.Equal("Jaipur PUC", Param(r, "DName"))
                 Assert.Equal("PUC1", Param(r, "IDNo"))
+                Assert.Contains("Six Hundred Ninety Six", CStr(Param(r, "AmtInWords")))
                 Period(d, EmptyDay, EmptyDay)
                 Click(d, "rbPuc")
                 Click(d, "cmdShow")
