@@ -67,36 +67,10 @@ Public Class ReportTests1
         Return Application.OpenForms.OfType(Of TelvaRen.frmViewer)().Count(Function(v) v.Visible)
     End Function
 
-    ' The report in the last viewer opened.
-    Private Shared Function Shown() As Object
-        Return Member(Member(Child(Of TelvaRen.frmViewer)(), "MyViwer"), "ReportSource")
-    End Function
-
-    Private Shared Function Rows(ByVal rpt As Object) As DataTable
-        Return CType(Member(rpt, "Tables"), List(Of DataTable))(0)
-    End Function
-
-    Private Shared Function Param(ByVal rpt As Object, ByVal name As String) As Object
-        For Each f In CType(Member(Member(Member(rpt, "DataDefinition"), "ParameterFields"), "Items"), IEnumerable)
-            If CStr(Member(f, "Name")) = name Then Return Member(f, "Value")
-        Next
-        Throw New MissingMemberException(name)
-    End Function
-
-    Private Shared Sub Period(ByVal f As Form, ByVal from As Date, ByVal upto As Date)
-        CType(Member(f, "dtpFrom"), DateTimePicker).Value = from
-        CType(Member(f, "dtpTo"), DateTimePicker).Value = upto
-    End Sub
-
     Private Shared Sub Pick(ByVal f As Form, ByVal combo As String, ByVal text As String)
         Dim c = CType(Member(f, combo), ComboBox)
         c.SelectedIndex = c.FindStringExact(text)
         Assert.True(c.SelectedIndex >= 0, text & " in " & combo)
-    End Sub
-
-    Private Shared Sub Click(ByVal f As Form, ByVal name As String)
-        Member(f, name).PerformClick()
-        Idle(100)
     End Sub
 
     <Fact>

@@ -55,12 +55,6 @@ Public Class ReportTests2
                 no, New Date(2021, 1, day), drTo, crTo, amount, narr, refNo, If(docType, CObj(DBNull.Value)), If(remark, CObj(DBNull.Value)))
     End Sub
 
-    ' Sets the form's From and To pickers (To last: some forms reload on its change).
-    Private Shared Sub Period(f As Form, a As Date, b As Date, Optional from As String = "dtpFrom", Optional [to] As String = "dtpTo")
-        CType(Member(f, from), DateTimePicker).Value = a
-        CType(Member(f, [to]), DateTimePicker).Value = b
-    End Sub
-
     ' Clicks the button and returns the report of the viewer it opened.
     Private Shared Function Show(f As Form, Optional button As String = "cmdShow") As ReportDocument
         Dim n = Application.OpenForms.OfType(Of TelvaRen.frmViewer)().Count()
@@ -72,20 +66,9 @@ Public Class ReportTests2
         Return CType(CType(Member(v, "MyViwer"), CrystalDecisions.Windows.Forms.CrystalReportViewer).ReportSource, ReportDocument)
     End Function
 
-    Private Shared Function Rows(r As ReportDocument) As DataRow()
-        Return CType(Member(r, "Tables"), List(Of DataTable))(0).Select()
-    End Function
-
-    ' A parameter by position, or by name.
-    Private Shared Function Param(r As ReportDocument, key As Object) As Object
-        If TypeOf key Is Integer Then Return Member(r.DataDefinition.ParameterFields(CInt(key)), "Value")
-        Dim items = CType(Member(r.DataDefinition.ParameterFields, "Items"), IEnumerable)
-        Return (From p In items.Cast(Of Object)() Where CStr(Member(p, "Name")) = CStr(key) Select Member(p, "Value")).Single()
-    End Function
-
     ' The rows' values of these columns, joined: "a,b;c,d".
     Private Shared Function Cols(r As ReportDocument, ParamArray names() As String) As String
-        Return String.Join(";", Rows(r).Select(Function(x) String.Join(",", names.Select(Function(c) Fmt(x(c))))))
+        Return String.Join(";", Rows(r).Rows.Cast(Of DataRow)().Select(Function(x) String.Join(",", names.Select(Function(c) Fmt(x(c))))))
     End Function
 
     Private Shared Function Fmt(v As Object) As String
@@ -117,7 +100,7 @@ Public Class ReportTests2
                 Assert.Equal("puc1-Jaipur PUC", Param(r, 2))
                 Assert.Equal("Account Statement From 01-Jan-2021 To 31-Jan-2021", Param(r, 5))
                 Period(f, E1, E2)
-                Assert.Empty(Rows(Show(f)))
+                Assert.Empty(Rows(Show(f)).Rows)
                 Assert.Equal("", TakeMessages())
             End Sub)
     End Sub
@@ -148,7 +131,7 @@ Public Class ReportTests2
                 Assert.Equal("puc1,Jaipur PUC,2,300", Cols(r, "PartyCode", "PartyName", "GroupId", "CardAmount"))
                 Assert.Equal("Party Wise Summary Card Sale Detail From 01-Jan-2021 To 31-Jan-2021", Param(r, 2))
                 Period(f, E1, E2)
-                Assert.Empty(Rows(Show(f)))
+                Assert.Empty(Rows(Show(f)).Rows)
                 Assert.Equal("", TakeMessages())
             End Sub)
     End Sub
@@ -172,7 +155,7 @@ Public Class ReportTests2
                 Assert.Equal("RT2/P/1,12-01-2021,200;RT2/P/2,15-01-2021,100", Cols(r, "BillNo", "BillDate", "CardAmount"))
                 Assert.Equal("Bill Wise Card Sale Detail From 01-Jan-2021 To 31-Jan-2021", Param(r, 2))
                 Period(f, E1, E2)
-                Assert.Empty(Rows(Show(f)))
+                Assert.Empty(Rows(Show(f)).Rows)
             End Sub)
     End Sub
 
@@ -189,7 +172,7 @@ Public Class ReportTests2
                              Cols(r, "BillNo", "BillDate", "PartyName", "TinNo", "4%NetAmount", "4%TaxAmount", "12.5%NetAmount", "12.5%TaxAmount", "0%NetAmount", "OtherNetAmount", "OtherTaxAmount"))
                 Assert.Equal("Jaipur C&F Depot-depot1", Param(r, 0))
                 Period(f, E1, E2)
-                Assert.Empty(Rows(Show(f)))
+                Assert.Empty(Rows(Show(f)).Rows)
                 Assert.Equal("", TakeMessages())
             End Sub)
     End Sub
@@ -210,7 +193,7 @@ Public Class ReportTests2
                 Assert.Equal("V.A.T.(12.5%)", Param(r, "Tax1"))
                 Assert.Equal("V.A.T.(5%)", Param(r, "Tax2"))
                 Period(f, E1, E2)
-                Assert.Empty(Rows(Show(f)))
+                Assert.Empty(Rows(Show(f)).Rows)
                 Assert.Equal("", TakeMessages())
             End Sub)
     End Sub

@@ -146,4 +146,34 @@ Public Module UI
     Public Function Child(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().Last()
     End Function
+
+    ' Clicks a button or radio button of the form.
+    Public Sub Click(ByVal f As Form, ByVal name As String)
+        Member(f, name).PerformClick()
+        Idle(100)
+    End Sub
+
+    ' Sets the form's From and To pickers (To last: some forms reload on its change).
+    Public Sub Period(ByVal f As Form, ByVal a As Date, ByVal b As Date, Optional ByVal from As String = "dtpFrom", Optional ByVal [to] As String = "dtpTo")
+        CType(Member(f, from), DateTimePicker).Value = a
+        CType(Member(f, [to]), DateTimePicker).Value = b
+    End Sub
+
+    ' The report the newest viewer shows, its first table, and a parameter's value by name or position.
+    Public Function Shown() As Object
+        Return Member(Member(Child(Of TelvaRen.frmViewer)(), "MyViwer"), "ReportSource")
+    End Function
+
+    Public Function Rows(ByVal rpt As Object) As DataTable
+        Return CType(Member(rpt, "Tables"), List(Of DataTable))(0)
+    End Function
+
+    Public Function Param(ByVal rpt As Object, ByVal key As Object) As Object
+        Dim fields = Member(Member(rpt, "DataDefinition"), "ParameterFields")
+        If TypeOf key Is Integer Then Return Member(fields(CInt(key)), "Value")
+        For Each f In CType(Member(fields, "Items"), IEnumerable)
+            If CStr(Member(f, "Name")) = CStr(key) Then Return Member(f, "Value")
+        Next
+        Throw New MissingMemberException(CStr(key))
+    End Function
 End Module

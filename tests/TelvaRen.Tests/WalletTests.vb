@@ -11,25 +11,6 @@ Public Class WalletTests
         f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(f, New Object() {f, If(e, EventArgs.Empty)})
     End Sub
 
-    Private Shared Sub Click(ByVal f As Form, ByVal button As String)
-        CType(Member(f, button), Button).PerformClick()
-        Idle(100)
-    End Sub
-
-    ' The report the newest frmViewer shows, its first table and a parameter's value.
-    Private Shared Function Report() As Object
-        Return Member(Member(Child(Of TelvaRen.frmViewer)(), "MyViwer"), "ReportSource")
-    End Function
-    Private Shared Function Rows(ByVal rpt As Object) As DataTable
-        Return CType(Member(rpt, "Tables"), List(Of DataTable))(0)
-    End Function
-    Private Shared Function Param(ByVal rpt As Object, ByVal name As String) As String
-        Dim fields = CType(Member(Member(Member(rpt, "DataDefinition"), "ParameterFields"), "Items"), IList)
-        For Each f In fields
-            If CStr(Member(f, "Name")) = name Then Return CStr(Member(f, "Value"))
-        Next
-        Return Nothing
-    End Function
 
     ' Cashes out amount of mem1's e-money through Veldato Money Encashment.
     Private Shared Function Encash(ByVal amount As Integer) As Form
@@ -117,10 +98,10 @@ Public Class WalletTests
                 For Each l In {({"LblPrintEM", "VeldatoMoney", "100"}), ({"LblPrintPV", "ProductVoucher", "50"}), ({"LblPrintCD", "CouponDiscount", "30"})}
                     Raise(f, l(0) & "_Click")
                     Idle(100)
-                    Dim t = Rows(Report())
+                    Dim t = Rows(Shown())
                     Assert.True(t.Rows.Cast(Of DataRow).All(Function(r) CDbl(r(l(1))) > 0 AndAlso CStr(r("PartyCode")) = "depot1"), l(0))
                     Assert.Equal(CDbl(l(2)), t.Select("BillNo='" & no & "'").Select(Function(r) CDbl(r(l(1)))).Single())
-                    Assert.Equal("Bill Wise Payment Summary Report.", Param(Report(), "RptHeading"))
+                    Assert.Equal("Bill Wise Payment Summary Report.", Param(Shown(), "RptHeading"))
                 Next
                 Assert.Equal("", TakeMessages())
             End Sub)
@@ -144,10 +125,10 @@ Public Class WalletTests
                 Assert.Equal("Total : ", CStr(g.Cell(n + 1, 2).Text))
                 Assert.Equal(CDbl(Db.Scalar("Select Sum(NetIncentive) From V#PayoutSummary Where PartyCode='depot1'")), CDbl(g.Cell(n + 1, 3).Text))
                 Click(f, "BtnPrint")
-                Dim t = Rows(Report())
+                Dim t = Rows(Shown())
                 Assert.Equal(n, t.Rows.Count)
                 Assert.True(t.Rows.Cast(Of DataRow).All(Function(r) CStr(r("PartyCode")) = "depot1"))
-                Assert.Equal("Party Payout Incentive Summary Report.", Param(Report(), "RptHeading"))
+                Assert.Equal("Party Payout Incentive Summary Report.", Param(Shown(), "RptHeading"))
                 Assert.Equal("", TakeMessages())
             End Sub)
     End Sub
@@ -189,10 +170,10 @@ Public Class WalletTests
                     Dim vch = CStr(Db.Scalar("Select Max(VoucherNo) From TrnVoucher Where AccDocType='EE' And CrTo=@p0", p))
                     Menu("MnuEncashmentRpt")
                     Click(Child(Of TelvaRen.FmRptEncashmentDetail)(), "BtnShow")
-                    Dim t = Rows(Report())
+                    Dim t = Rows(Shown())
                     Assert.Equal(20D, CDec(t.Select("RefNo='" & vch & "'").Single()("Amount")))
                     Assert.Equal(CInt(Db.Scalar("Select Count(*) From TrnEncashmentDetail Where FCode=@p0 And BillDate=@p1", p, Date.Today)), t.Rows.Count)
-                    Assert.Equal("Veldato Money Encashment Detail Report From " & Format(Date.Today, "dd-MMM-yyyy") & " to " & Format(Date.Today, "dd-MMM-yyyy") & ".", Param(Report(), "RptHeading"))
+                    Assert.Equal("Veldato Money Encashment Detail Report From " & Format(Date.Today, "dd-MMM-yyyy") & " to " & Format(Date.Today, "dd-MMM-yyyy") & ".", Param(Shown(), "RptHeading"))
                     Assert.Equal("", TakeMessages())
                 End Sub)
         Next
@@ -210,10 +191,10 @@ Public Class WalletTests
                     Dim f = Child(Of TelvaRen.FrmRptFranchiseeBizSummary)()
                     CType(Member(f, "CmbSessn"), ComboBox).SelectedValue = 0
                     Click(f, "BtnShow")
-                    Dim r = Rows(Report()).Rows.Cast(Of DataRow).Single()
+                    Dim r = Rows(Shown()).Rows.Cast(Of DataRow).Single()
                     Assert.Equal(p, CStr(r("PartyCode")))
                     Assert.Equal(CDbl(Db.Scalar("Select NetIncentive From V#PayoutSummary Where PartyCode=@p0 And SessId=0", p)), CDbl(r("NetIncentive")))
-                    Assert.Equal("Payout Summary Report of Closing - {0} >> 01-Jan-2024 >> 31-Mar-2024.", Param(Report(), "RptHeading"))
+                    Assert.Equal("Payout Summary Report of Closing - {0} >> 01-Jan-2024 >> 31-Mar-2024.", Param(Shown(), "RptHeading"))
                     Assert.Equal("", TakeMessages())
                 End Sub)
         Next
@@ -229,11 +210,11 @@ Public Class WalletTests
                     TakeMessages()
                     Menu("MnuPaySummary")
                     Click(Child(Of TelvaRen.FrmPaymentSummary)(), "BtnShow")
-                    Dim t = Rows(Report())
+                    Dim t = Rows(Shown())
                     Assert.True(t.Rows.Cast(Of DataRow).All(Function(x) CStr(x("PartyCode")) = p))
                     Dim r = t.Select("BillNo='" & no & "'").Single()
                     Assert.Equal("100|50|30|408|MEM1", String.Join("|", CDec(r("VeldatoMoney")), CDec(r("ProductVoucher")), CDec(r("CouponDiscount")), CDec(r("NetPayable")), r("IdNo")))
-                    Assert.Equal("Bill Wise Payment Summary Report From " & Format(Date.Today, "dd-MMM-yyyy") & " to " & Format(Date.Today, "dd-MMM-yyyy") & ".", Param(Report(), "RptHeading"))
+                    Assert.Equal("Bill Wise Payment Summary Report From " & Format(Date.Today, "dd-MMM-yyyy") & " to " & Format(Date.Today, "dd-MMM-yyyy") & ".", Param(Shown(), "RptHeading"))
                     Assert.Equal("", TakeMessages())
                 End Sub)
         Next
