@@ -83,8 +83,7 @@ Public Class MasterBillingTests
                 Dim msgs = TakeMessages()
                 Dim billNo = System.Text.RegularExpressions.Regex.Match(msgs, "BillNo is: (\S+)").Groups(1).Value
                 Assert.Equal("Are you sure you want to Save this Bill | RecordSaved and BillNo is: " & billNo & " | Are you sure, you want to print bill.", msgs)
-                Dim viewer = Application.OpenForms.OfType(Of TelvaRen.frmViewer)().Last()
-                Assert.IsType(Of TelvaRen.RptNewBillFormat)(CType(Member(viewer, "MyViwer"), CrystalDecisions.Windows.Forms.CrystalReportViewer).ReportSource)
+                Assert.IsType(Of TelvaRen.RptNewBillFormat)(Shown())
                 Dim main = Function(col As String) Db.Scalar("Select " & col & " from TrnBillMain where BillNo=@p0", billNo)
                 Assert.Equal("mem1", main("FCode").ToString().ToLower())
                 Assert.Equal("V,D,E", main("BillType"))

@@ -61,9 +61,8 @@ Public Class ReportTests2
         CType(Member(f, button), Button).PerformClick()
         Idle(100)
         Assert.Equal(n + 1, Application.OpenForms.OfType(Of TelvaRen.frmViewer)().Count())
-        Dim v = Application.OpenForms.OfType(Of TelvaRen.frmViewer)().Last()
-        Assert.True(v.Visible)
-        Return CType(CType(Member(v, "MyViwer"), CrystalDecisions.Windows.Forms.CrystalReportViewer).ReportSource, ReportDocument)
+        Assert.True(Child(Of TelvaRen.frmViewer)().Visible)
+        Return CType(Shown(), ReportDocument)
     End Function
 
     ' The rows' values of these columns, joined: "a,b;c,d".
@@ -227,8 +226,7 @@ Public Class ReportTests2
                 Dim n = Application.OpenForms.OfType(Of TelvaRen.frmViewer)().Count()
                 Menu("MnuCardDetailRpt")
                 Assert.Equal(n + 1, Application.OpenForms.OfType(Of TelvaRen.frmViewer)().Count())
-                Dim v = Application.OpenForms.OfType(Of TelvaRen.frmViewer)().Last()
-                Dim r = CType(CType(Member(v, "MyViwer"), CrystalDecisions.Windows.Forms.CrystalReportViewer).ReportSource, ReportDocument)
+                Dim r = CType(Shown(), ReportDocument)
                 Assert.Equal("91,RT2 Kit,91001,SC91001;91,RT2 Kit,91002,SC91002", String.Join(";", Cols(r, "KitId", "KitName", "CardNo", "ScratchNo").Split(";"c).Where(Function(x) x.StartsWith("91,"))))
                 Assert.Equal("Jaipur PUC", Param(r, 0))
                 Assert.Equal("Kit Wise E-Pin Detail - Report.", Param(r, 2))
