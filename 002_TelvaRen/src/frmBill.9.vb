@@ -78,9 +78,8 @@ Partial Public Class frmBill
                     End If
                 End If
             End If
-            ' CDbl throws when the balance text is empty or not numeric. A save needs a positive
-            ' balance and a group other than 6.
-            If CDbl(txtAvalBal.Text) > 0 And Not GroupId = 6 Then
+            ' A save needs a positive balance and a group other than 6.
+            If Val(txtAvalBal.Text) > 0 And Not GroupId = 6 Then
                 SaveRecord()
             Else
                 MsgBox("Please Check Party Available Balance.", MsgBoxStyle.Critical, "Please Check!!!")

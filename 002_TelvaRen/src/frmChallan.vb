@@ -424,6 +424,7 @@ Public Class frmChallan
                     FreeProduct = SearchProduct
                     PQty = dtInward.Cell(rw, 7).IntegerValue
                     If ChkOffer(SearchProduct) = True Then
+                        ObjOffer = New frmOffer
                         OfferFlagForm = 4
                         ObjOffer.IsMdiContainer = True
                         ObjOffer.StartPosition = FormStartPosition.CenterScreen
@@ -519,7 +520,7 @@ Public Class frmChallan
         Dim dtDiscount As New DataTable, commission As Double
         Dim Cash As String
         Dim ds, Dsw As DataSet, dtblTax As DataTable
-        If CheckStock(dtInward.Cell(rw, 2).Text) = True Then
+        If CheckStock(dtInward.Cell(rw, 2).Text) = True AndAlso LoadTax() = True Then
             dtblTax = New DataTable
             Dsw = New DataSet
             ds = New DataSet

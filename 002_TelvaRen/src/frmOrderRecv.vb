@@ -758,6 +758,8 @@ Public Class frmOrderRecv
             StrSql = "Select GroupId,PGroupId from M_GroupMaster where Prefix='P'"
         ElseIf modObj.SoldBy = "A" Then
             StrSql = "Select GroupId,PGroupId from M_GroupMaster where Prefix='A'"
+        ElseIf modObj.SoldBy = "MP" Then
+            StrSql = "Select GroupId,PGroupId from M_GroupMaster where Prefix='MP'"
         ElseIf modObj.SoldBy = "C" Then
             StrSql = "Select GroupId,PGroupId from M_GroupMaster where Prefix='C'"
         End If

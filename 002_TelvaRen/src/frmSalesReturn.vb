@@ -849,6 +849,9 @@ Public Class frmSalesReturn
         ElseIf SoldBy = "MP" Then
             sSql = "Select GroupId,PGroupId from M_GroupMaster where Prefix='G'"
 
+        ElseIf SoldBy = "SP" Then
+            sSql = "Select GroupId,PGroupId from M_GroupMaster where Prefix='SP'"
+
         ElseIf SoldBy = "C" Then
             sSql = "Select GroupId,PGroupId from M_GroupMaster where Prefix='C'"
 
@@ -877,6 +880,8 @@ Public Class frmSalesReturn
             FType = "M"
         ElseIf GroupId = 7 Then
             FType = "C"
+        ElseIf GroupId = 8 Then
+            FType = "SP"
         End If
 
     End Sub
