@@ -40,7 +40,7 @@ CREATE TABLE M_ProductMaster (
   ProdId citext, ProductCode numeric, ProductName citext, ProductDesc citext, CatId integer,
   Mrp numeric, DP numeric, Bv numeric, PV numeric DEFAULT 0, Cv numeric DEFAULT 0, Costing numeric, Weight numeric,
   IsCardIssue citext, IsDiscount citext, ActiveStatus citext, Company citext, ItemType citext,
-  OnWebsite citext, GenerateBy citext, ImagePath citext, IsImage citext, Purchasefrom citext,
+  OnWebsite citext, GenerateBy citext, ImagePath citext DEFAULT '', IsImage citext DEFAULT 'N', Purchasefrom citext,
   Prefix citext, TaxType citext);
 CREATE TABLE M_CatMaster (CatId integer, CatName citext, Prefix citext, ActiveStatus citext);
 CREATE TABLE M_TaxMaster (
@@ -60,7 +60,7 @@ CREATE TABLE ChildProductRegistration (
   OfferId integer, ProductOfferId integer, ParentProdQty integer, SubProdQty integer,
   FromDate timestamp, ToDate timestamp, IsCardIssue citext, IsDiscount citext, TaxApplied citext,
   BvApplied citext, Remarks citext, Scheme citext, Company citext, ActiveStatus citext,
-  RecTimeStamp timestamp, DP numeric);
+  RecTimeStamp timestamp, DP numeric DEFAULT 0);
 CREATE TABLE TempChildProductRegistration (LIKE ChildProductRegistration);
 CREATE TABLE M_OfferType (OfferId integer, OfferType citext);
 CREATE TABLE M_OfferProductType (OpId integer, OfferProductType citext);
@@ -95,8 +95,8 @@ CREATE TABLE TrnFormGeneration (
 CREATE TABLE TrnBillMain (
   BillNo citext, SBillNo integer, BillDate timestamp, Ctype citext, SoldBy citext, FCode citext,
   PartyName citext, FType citext, SupplierId integer, ChDDNo numeric, ChDate timestamp, ChAmt numeric,
-  BankName citext, FormNo integer, CardAmount numeric, TaxAmount numeric, Discount numeric,
-  DiscountAmt numeric, KitBvValue numeric, BvValue numeric, PvValue numeric, NetPayable numeric,
+  BankName citext, FormNo integer, CardAmount numeric DEFAULT 0, TaxAmount numeric, Discount numeric DEFAULT 0,
+  DiscountAmt numeric DEFAULT 0, KitBvValue numeric, BvValue numeric, PvValue numeric, NetPayable numeric,
   Amount numeric, BillType citext, PayMode citext, SessId integer, BvTransfer citext, ActiveStatus citext,
   RndOff numeric, BillTo citext, JType citext, Unit numeric, DcNo numeric, Remarks citext,
   RecTimeStamp timestamp, BillFor citext, IsReceive citext DEFAULT 'N', Series citext, Lr citext, LrDate citext,
@@ -165,8 +165,17 @@ CREATE TABLE FormGeneration (
 CREATE TABLE M_ActiveCardProduct (ProdId citext);
 
 -- Views.
+-- A bill paid by several wallet modes has one voucher coded 'V,E', 'D,E' or 'V,D,E': one row per mode,
+-- with that mode's amount from its bill (E: Discount, V: DiscountAmt, D: CardAmount).
 CREATE VIEW TrnPaymentDetail AS
-  SELECT AccDocType, Amount, CrTo, VoucherDate FROM TrnVoucher;
+  SELECT AccDocType, Amount, CrTo, VoucherDate FROM TrnVoucher WHERE AccDocType IS NULL OR AccDocType NOT LIKE '%,%'
+  UNION ALL
+  SELECT m.Mode::citext, CASE m.Mode WHEN 'E' THEN b.Discount WHEN 'V' THEN b.DiscountAmt ELSE b.CardAmount END,
+         v.CrTo, v.VoucherDate
+  FROM TrnVoucher v
+  JOIN TrnBillMain b ON b.BillNo = v.RefNo AND b.SoldBy = v.CrTo
+  CROSS JOIN LATERAL unnest(string_to_array(v.AccDocType::text, ',')) AS m(Mode)
+  WHERE v.AccDocType LIKE '%,%';
 
 CREATE VIEW "v#payoutsummary" AS
   SELECT s.SessId,

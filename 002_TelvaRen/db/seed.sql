@@ -1,7 +1,8 @@
 -- TelvaRen starting data. Logins (user / password, GroupId):
---   depot1 / pass1  (1, C&F depot)      puc1 / pass1  (2, PUC)    epc1 / pass1  (3, EPC)
---   av1    / pass1  (4, Aarogya Vatika)  cps1 / pass1  (7, CPS)    ss1  / pass1  (8, Super Stockist)
---   Member (group 6, web tables): IdNo mem1 / password pass1, FormNo 1001.
+--   depot1 / PASS1  (1, C&F depot)      puc1 / PASS1  (2, PUC)    epc1 / PASS1  (3, EPC)
+--   av1    / PASS1  (4, Aarogya Vatika)  cps1 / PASS1  (7, CPS)    ss1  / PASS1  (8, Super Stockist)
+--   (the program keeps its passwords in capitals: Login Account upper-cases what is typed)
+--   Member (group 6, web tables): IdNo 1001 / password pass1; a member's ID is its form number.
 
 INSERT INTO M_VersionInfo (VersionNo) VALUES ('4.6');
 INSERT INTO M_SessnMaster (SessId, StartDate, EndDate) VALUES (1, '2024-04-01', NULL);
@@ -19,12 +20,12 @@ INSERT INTO M_GroupMaster (GroupId, GroupName, PGroupId, Prefix) VALUES
   (7, 'CPS', 1, 'C'), (8, 'Super Stockist', 1, 'SP'), (9, 'Aarogya Vatika Branch', 4, 'G');
 
 INSERT INTO M_UserMaster (FCode, Passw, Status, LoginStatus, LastLogOutTime, BranchCode, GroupId) VALUES
-  ('depot1', 'pass1', 'Y', 'N', NULL, 'depot1', 1),
-  ('puc1', 'pass1', 'Y', 'N', NULL, 'puc1', 2),
-  ('epc1', 'pass1', 'Y', 'N', NULL, 'epc1', 3),
-  ('av1', 'pass1', 'Y', 'N', NULL, 'av1', 4),
-  ('cps1', 'pass1', 'Y', 'N', NULL, 'cps1', 7),
-  ('ss1', 'pass1', 'Y', 'N', NULL, 'ss1', 8);
+  ('depot1', 'PASS1', 'Y', 'N', NULL, 'depot1', 1),
+  ('puc1', 'PASS1', 'Y', 'N', NULL, 'puc1', 2),
+  ('epc1', 'PASS1', 'Y', 'N', NULL, 'epc1', 3),
+  ('av1', 'PASS1', 'Y', 'N', NULL, 'av1', 4),
+  ('cps1', 'PASS1', 'Y', 'N', NULL, 'cps1', 7),
+  ('ss1', 'PASS1', 'Y', 'N', NULL, 'ss1', 8);
 
 INSERT INTO M_LedgerMaster (PartyCode, PartyName, GroupId, PGroupId, ParentPartyCode, RequestTo, CityCode,
   StateCode, Address1, Address2, Tehsil, PinCode, PhoneNo, MobileNo, FaxNo, TinNo, CstNo, BankAcNo, BankName,
@@ -47,6 +48,9 @@ INSERT INTO M_LedgerMaster (PartyCode, PartyName, GroupId, PGroupId, ParentParty
    '2024-04-01', '', NULL, 'R', 0),
   ('ss1', 'Jaipur Super Stockist', 8, 1, 'depot1', 'depot1', 1, 1, '8 Market Road', 'Jaipur', 'Jaipur', 302008,
    '1412000008', '9000000008', '0', '8100000008', '0', '0', '', 'depot1', '', 'Stockist Manager', 'Y', '', 'Y',
+   '2024-04-01', '', NULL, 'R', 0),
+  ('avb1', 'Jaipur Aarogya Vatika Branch', 9, 4, 'av1', 'av1', 1, 1, '9 Market Road', 'Jaipur', 'Jaipur', 302009,
+   '1412000009', '9000000009', '0', '8100000009', '0', '0', '', 'av1', '', 'Branch Manager', 'Y', '', 'Y',
    '2024-04-01', '', NULL, 'R', 0),
   ('sup1', 'Jaipur Supplier', 5, 1, 'depot1', 'depot1', 1, 1, '5 Industrial Area', 'Jaipur', 'Jaipur', 302005,
    '1412000005', '9000000005', '0', '8100000005', '0', '0', '', 'depot1', '', 'Supplier', 'Y', '', 'Y',
@@ -73,22 +77,32 @@ INSERT INTO M_ProductMaster (ProdId, ProductCode, ProductName, ProductDesc, CatI
   ('HC10002', 10002, 'Amla Powder', 'Amla Powder 500 g', 1, 200, 160, 10, 10, 0, 110, 0.5, 'N', 'Y', 'Y', 'R',
    'S', 'Y', 'depot1', '', 'N', 'sup1', '2', 'V'),
   ('HC10003', 10003, 'Herbal Tea', 'Herbal Tea 100 g', 1, 120, 96, 5, 5, 0, 60, 0.1, 'N', 'Y', 'Y', 'R',
-   'S', 'Y', 'depot1', '', 'N', 'sup1', '3', 'V');
+   'S', 'Y', 'depot1', '', 'N', 'sup1', '3', 'V'),
+  ('HC20001', 20001, 'Neem Soap', 'Neem Soap 75 g', 1, 40, 32, 2, 2, 0, 20, 0.075, 'N', 'Y', 'Y', 'S',
+   'S', 'Y', 'depot1', '', 'N', 'sup1', '4', 'V'),
+  ('HC20002', 20002, 'Tulsi Drops', 'Tulsi Drops 30 ml', 1, 150, 120, 8, 8, 0, 70, 0.03, 'N', 'Y', 'Y', 'S',
+   'S', 'Y', 'depot1', '', 'N', 'sup1', '5', 'V');
 INSERT INTO M_TaxMaster (ProdCode, ProdName, StateCode, VatTax, CstTax, WithCForm, STax, AValue, ActiveStatus,
   Company, Remarks) VALUES
   ('HC10001', 'Aloe Vera Juice', 1, 5, 2, 2, 0, 0, 'Y', 'R', ''),
   ('HC10002', 'Amla Powder', 1, 5, 2, 2, 0, 0, 'Y', 'R', ''),
-  ('HC10003', 'Herbal Tea', 1, 12.5, 2, 2, 0, 0, 'Y', 'R', '');
+  ('HC10003', 'Herbal Tea', 1, 12.5, 2, 2, 0, 0, 'Y', 'R', ''),
+  ('HC20001', 'Neem Soap', 1, 12.5, 2, 2, 0, 0, 'Y', 'S', ''),
+  ('HC20002', 'Tulsi Drops', 1, 5, 2, 2, 0, 0, 'Y', 'S', '');
 INSERT INTO M_BatchMaster (ProdId, BatchNo, SupplierCode, BatchBy, MfgDate, ExpDate, IsExpired, Mrp, Costing, Tax,
   Dp, Bv, Remarks, Company, ActiveStatus) VALUES
   ('HC10001', 'B001', 'sup1', 'depot1', '2024-04-01', '2026-03-31', 'N', 350, 200, 5, 280, 20, '', 'R', 'Y'),
   ('HC10002', 'B001', 'sup1', 'depot1', '2024-04-01', '2026-03-31', 'N', 200, 110, 5, 160, 10, '', 'R', 'Y'),
-  ('HC10003', 'B001', 'sup1', 'depot1', '2024-04-01', '2026-03-31', 'N', 120, 60, 12.5, 96, 5, '', 'R', 'Y');
+  ('HC10003', 'B001', 'sup1', 'depot1', '2024-04-01', '2026-03-31', 'N', 120, 60, 12.5, 96, 5, '', 'R', 'Y'),
+  ('HC20001', 'B001', 'sup1', 'depot1', '2024-04-01', '2026-03-31', 'N', 40, 20, 12.5, 32, 2, '', 'S', 'Y'),
+  ('HC20002', 'B001', 'sup1', 'depot1', '2024-04-01', '2026-03-31', 'N', 150, 70, 5, 120, 8, '', 'S', 'Y');
 INSERT INTO Im_CurrentStock (SupplierCode, RefNo, StockDate, FCode, ProdId, BatchCode, Qty, SType, Remarks,
   ActiveStatus) VALUES
   ('sup1', 'OPENING', '2024-04-01', 'depot1', 'HC10001', 'B001', 1000, 'O', 'Opening Stock', 'Y'),
   ('sup1', 'OPENING', '2024-04-01', 'depot1', 'HC10002', 'B001', 1000, 'O', 'Opening Stock', 'Y'),
-  ('sup1', 'OPENING', '2024-04-01', 'depot1', 'HC10003', 'B001', 1000, 'O', 'Opening Stock', 'Y');
+  ('sup1', 'OPENING', '2024-04-01', 'depot1', 'HC10003', 'B001', 1000, 'O', 'Opening Stock', 'Y'),
+  ('sup1', 'OPENING', '2024-04-01', 'depot1', 'HC20001', 'B001', 1000, 'O', 'Opening Stock', 'Y'),
+  ('sup1', 'OPENING', '2024-04-01', 'depot1', 'HC20002', 'B001', 1000, 'O', 'Opening Stock', 'Y');
 
 INSERT INTO M_OfferType (OfferId, OfferType) VALUES (1, 'TimePeriod'), (2, 'TillStockEnd');
 INSERT INTO M_OfferProductType (OpId, OfferProductType) VALUES (1, 'With Batch Product'), (2, 'Without Batch Product');
@@ -101,7 +115,7 @@ INSERT INTO M_SmsInfo (ClientId, UserId, Passw, IsSend, URL, ActiveStatus) VALUE
   ('1', 'sms', 'sms', 'Y', 'http://127.0.0.1:8765/sms/send.aspx?mobile=<rqmbl>&msg=<rqsms>', 'Y');
 
 INSERT INTO MstDist (IdNo, FormNo, MemName, Passwd, KitId, MobileNo, StateId, Address1) VALUES
-  ('mem1', 1001, 'Test Member', 'pass1', 1, '9000000101', 1, '10 Park Street, Jaipur');
-INSERT INTO M_MemberMaster (FormNo, IdNo) VALUES (1001, 'mem1');
+  ('1001', 1001, 'Test Member', 'pass1', 1, '9000000101', 1, '10 Park Street, Jaipur');
+INSERT INTO M_MemberMaster (FormNo, IdNo) VALUES (1001, '1001');
 INSERT INTO M_CouponSalesDetail (SessId, FormNo, Amount, RefNo, BillDate, FCode, FType, Remarks, RecTimeStamp, AType)
   VALUES (1, 1001, 500, 'OPENING', '2024-04-01', 'depot1', 'M', 'Opening E-money', '2024-04-01', 'E');

@@ -19,9 +19,9 @@ Public Class BillingTests
     End Function
 
     ' Opens Billing as depot1, picks category PUC and the party found by typing "Jaipur".
-    Private Shared Function OpenBill() As TelvaRen.frmBill
+    Friend Shared Function OpenBill() As TelvaRen.frmBill
         Fresh()
-        Login("depot1", "pass1")
+        Login("depot1", "PASS1")
         Menu("mnuBilling")
         TakeMessages()
         Dim f = Child(Of TelvaRen.frmBill)()
@@ -65,6 +65,16 @@ Public Class BillingTests
                 Dim msgs = TakeMessages()
                 Assert.StartsWith("Are you sure you want to Save this Bill | Record Saved and BillNo is: CNF/depot1/", msgs)
                 billNo = msgs.Substring(msgs.IndexOf("CNF/")).Split(" "c)(0)
+                ' Reports > Bill Report prints the bill just made.
+                Menu("mnuBillPrint")
+                Dim d = Child(Of TelvaRen.frmDepoBillPrint)()
+                Period(d, Date.Today, Date.Today)
+                Click(d, "rbPuc")
+                Dim bills = CType(Member(d, "cmbBillNo"), Windows.Forms.ComboBox)
+                bills.SelectedIndex = bills.FindStringExact(billNo)
+                Click(d, "cmdShow")
+                Assert.Equal(1260D, CDec(Rows(Shown()).Rows(0)("NetPayable")))
+                Assert.Equal("", TakeMessages())
             End Sub)
         Assert.Equal(stockBefore - 5, Stock("HC10001"))
         Assert.Equal(5, CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where RefNo=@p0 and FCode='puc1'", billNo)))
@@ -96,6 +106,13 @@ Public Class BillingTests
                 Member(f, "txtPartyName").Text = ""
                 CType(Member(f, "cmbSave"), Button).PerformClick()
                 Assert.StartsWith("Are you sure you want to Save this Bill | Please Enter Party Name", TakeMessages())
+                ' No party chosen at all: the balance box is empty and the save is refused.
+                Fresh()
+                Login("depot1", "PASS1")
+                Menu("mnuBilling")
+                TakeMessages()
+                CType(Member(Child(Of TelvaRen.frmBill)(), "cmbSave"), Button).PerformClick()
+                Assert.Equal("Are you sure you want to Save this Bill | Please Check Party Available Balance.", TakeMessages())
             End Sub)
         Assert.Equal(count, Bills())
     End Sub
@@ -103,7 +120,7 @@ Public Class BillingTests
     ' General Bill: its menu item stays disabled, so the test runs the item's handler as its click would.
     Private Shared Function OpenGeneralBill(ByVal customer As String) As TelvaRen.frmGeneralBill
         Fresh()
-        Login("depot1", "pass1")
+        Login("depot1", "PASS1")
         TakeMessages()
         Dim item = CType(Member(Main(), "mnuGeneralBill"), MenuItem)
         Assert.False(item.Enabled)

@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ' Transaction > Distributor Billing (FrmMasterBilling) and Transaction > Challan (frmChallan), as depot1
-' (the role with stock) bills member mem1.
+' (the role with stock) bills member 1001.
 Public Class MasterBillingTests
     Private Shared Sub Type(ByVal f As Form, ByVal name As String, ByVal text As String, Optional ByVal k As Keys = Keys.None)
         Dim c = CType(Member(f, name), Control)
@@ -28,7 +28,7 @@ Public Class MasterBillingTests
         Assert.True(m = expected, "messages: " & m)
     End Sub
 
-    ' Gives member mem1 (FormNo 1001) at least that much voucher (V) or Veldato Money (E) balance.
+    ' Gives member 1001 (its ID is its form number) at least that much voucher (V) or Veldato Money (E) balance.
     Private Shared Sub TopUp(ByVal atype As String, ByVal amount As Double)
         Dim bal = CDbl(Db.Scalar("Select IsNull(Sum(Amount),0) from M_CouponSalesDetail where FormNo=1001 and AType=@p0", atype))
         If bal < amount Then Db.Exec("Insert into M_CouponSalesDetail(SessId,FormNo,Amount,RefNo,BillDate,FCode,FType,Remarks,RecTimeStamp,AType) values(1,1001,@p0,'TEST',GetDate(),'depot1','M','Test balance',GetDate(),@p1)", amount - bal, atype)
@@ -41,7 +41,7 @@ Public Class MasterBillingTests
     ' Opens Distributor Billing, ticks the payment modes, picks category Distributor and enters the member's Id (and password).
     Private Shared Function OpenBilling(ByVal id As String, ByVal pass As String, ByVal ParamArray modes() As String) As Form
         Fresh()
-        Login("depot1", "pass1")
+        Login("depot1", "PASS1")
         Menu("MnuDistributorBilling")
         Dim f = Child(Of TelvaRen.FrmMasterBilling)()
         For Each m In modes
@@ -64,8 +64,8 @@ Public Class MasterBillingTests
         Dim stockBefore = Stock("depot1", "HC10002")
         Dim emoney = CDbl(Db.Scalar("Select Sum(Amount) from M_CouponSalesDetail where FormNo=1001 and AType='E'"))
         Run(Sub()
-                Dim f = OpenBilling("mem1", "pass1", "ChkByPVoucher", "ChkByCDiscount", "ChkByEMoney")
-                Assert.Equal("mem1", Member(f, "txtPartyCode").Text)
+                Dim f = OpenBilling("1001", "pass1", "ChkByPVoucher", "ChkByCDiscount", "ChkByEMoney")
+                Assert.Equal("1001", Member(f, "txtPartyCode").Text)
                 Line(f, "HC10002", 8, "3")
                 Assert.Equal("480", Member(f, "txtPayable").Text)
                 Tick(f, "ChKBxProdVoucher")
@@ -85,12 +85,12 @@ Public Class MasterBillingTests
                 Assert.Equal("Are you sure you want to Save this Bill | RecordSaved and BillNo is: " & billNo & " | Are you sure, you want to print bill.", msgs)
                 Assert.IsType(Of TelvaRen.RptNewBillFormat)(Shown())
                 Dim main = Function(col As String) Db.Scalar("Select " & col & " from TrnBillMain where BillNo=@p0", billNo)
-                Assert.Equal("mem1", main("FCode").ToString().ToLower())
+                Assert.Equal("1001", main("FCode").ToString())
                 Assert.Equal("V,D,E", main("BillType"))
                 Assert.Equal({480.0, 160, 100, 20, 200}, {CDbl(main("Amount+TaxAmount")), CDbl(main("NetPayable")), CDbl(main("DiscountAmt")), CDbl(main("CardAmount")), CDbl(main("Discount"))})
                 Assert.Equal(3, CInt(Db.Scalar("Select Sum(Qty) from TrnBillDetails where BillNo=@p0 and ProductId='HC10002'", billNo)))
                 Assert.Equal(stockBefore - 3, Stock("depot1", "HC10002"))
-                Assert.Equal(3, CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where RefNo=@p0 and FCode='mem1'", billNo)))
+                Assert.Equal(3, CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where RefNo=@p0 and FCode='1001'", billNo)))
                 Assert.Equal(-300, CDbl(Db.Scalar("Select Sum(Amount) from M_CouponSalesDetail where RefNo=@p0", billNo)))
                 Assert.Equal(320, CDbl(Db.Scalar("Select Amount from TrnVoucher where RefNo=@p0 and DrTo='1001'", billNo)))
                 Assert.Contains(billNo, IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "../../stubs/WebService/sms/messages.txt")))
@@ -106,9 +106,9 @@ Public Class MasterBillingTests
                 Said("Id No. Not Exist!!!")
                 CType(Member(f, "cmbSave"), Button).PerformClick()
                 Said("Are you sure you want to Save this Bill | Please Enter Id No First.")
-                OpenBilling("mem1", "wrong", "ChkByEMoney")
+                OpenBilling("1001", "wrong", "ChkByEMoney")
                 Said("Invalid Password, Please Try Again!")
-                f = OpenBilling("mem1", "")
+                f = OpenBilling("1001", "")
                 Line(f, "HC10002", 8, "999999")
                 Said("Stock Not available plz adjust Qty")
             End Sub)
@@ -116,7 +116,7 @@ Public Class MasterBillingTests
         Db.Exec("Update M_BillCondition set MaxAmount=100000")
         Try
             Run(Sub()
-                    Dim f = OpenBilling("mem1", "")
+                    Dim f = OpenBilling("1001", "")
                     Line(f, "HC10002", 8, "1")
                     CType(Member(f, "cmbSave"), Button).PerformClick()
                     Said("Are you sure you want to Save this Bill | Please Billing At least 100000 Rs.")
@@ -132,36 +132,58 @@ Public Class MasterBillingTests
         Dim stockBefore = Stock("depot1", "HC10003")
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Menu("mnuChallan")
                 Dim f = Child(Of TelvaRen.frmChallan)()
                 Type(f, "txtRefNo", "REF-7")
-                Type(f, "txtSCode", "mem1", Keys.Enter)
+                Type(f, "txtSCode", "1001", Keys.Enter)
                 Assert.Equal("Test Member", Member(f, "txtName").Text)
+                ' The tax rate another form left behind does not change the price: DP 96 without its 12.5% VAT.
+                Program("modObj").GetField("ProdTax").SetValue(Nothing, 0.0)
                 ' Picking the batch lands on the quantity cell and its check runs at once on the empty cell.
                 Line(f, "HC10003", 7, "4")
                 Said("Return Quantity must be greater then 0")
+                Assert.Equal("85.33", CType(Member(f, "dtInward"), FlexCell.Grid).Cell(1, 6).Text)
                 CType(Member(f, "cmbSave"), Button).PerformClick()
                 Dim msgs = TakeMessages()
                 Dim no = System.Text.RegularExpressions.Regex.Match(msgs, "Challan/depot1/\d+").Value
                 Assert.Equal("Goods Return No. is" & no, msgs)
-                Assert.Equal("mem1|REF-7", Db.Scalar("Select ReturnTo+'|'+RefNo from TrnChallanMain where SReturnNo=@p0", no))
+                Assert.Equal("1001|REF-7", Db.Scalar("Select ReturnTo+'|'+RefNo from TrnChallanMain where SReturnNo=@p0", no))
                 Assert.Equal(4, CInt(Db.Scalar("Select Sum(ReturnQty) from TrnChallanDetail where ChallanNo=@p0 and ProdId='HC10003'", no)))
-                Assert.Equal(4, CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where RefNo=@p0 and FCode='mem1'", no)))
+                Assert.Equal(4, CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where RefNo=@p0 and FCode='1001'", no)))
             End Sub)
         Assert.Equal(stockBefore - 4, Stock("depot1", "HC10003"))
+        ' An offer product: its offer window opens on each challan, also after an earlier one was closed.
+        Db.Exec("Delete from ChildProductRegistration where SubProdId='HC10003'")
+        Db.Exec("Insert into ChildProductRegistration(ParentProdId,ParentBatchNo,SubProdId,SubBatchNo,OfferId,ProductOfferId,ParentProdQty,SubProdQty,IsCardIssue,IsDiscount,TaxApplied,BvApplied,Scheme,ActiveStatus) values('HC10001','B001','HC10003','B001',1,1,2,1,'N','N','N','N','Offer Scheme:Buy 2 Get 1','Y')")
+        Try
+            Run(Sub()
+                    For Each n In {1, 2}
+                        Menu("mnuChallan")
+                        Dim f = Child(Of TelvaRen.frmChallan)()
+                        Type(f, "txtSCode", "1001", Keys.Enter)
+                        Line(f, "HC10001", 7, "2")
+                        TakeMessages()
+                        Dim offer = CType(Member(Program("modObj"), "ObjOffer"), Form)
+                        Assert.True(offer.Visible, "offer window " & n)
+                        Click(offer, "cmdExit")
+                    Next
+                End Sub)
+        Finally
+            Db.Exec("Delete from ChildProductRegistration where SubProdId='HC10003'")
+        End Try
     End Sub
 
     <Fact>
     Public Sub ChallanRefusesUnknownIdAndOverStock()
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Menu("mnuChallan")
                 Dim f = Child(Of TelvaRen.frmChallan)()
                 Type(f, "txtSCode", "nobody", Keys.Enter)
                 Said("Id No. Not Exist!!!")
-                Type(f, "txtSCode", "mem1", Keys.Enter)
+                Type(f, "txtSCode", "1001", Keys.Enter)
                 Line(f, "HC10003", 7, "999999")
                 Said("Return Quantity must be greater then 0 | Stock Not Available Plz Adjust Quantity")
             End Sub)

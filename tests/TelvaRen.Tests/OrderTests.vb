@@ -19,7 +19,7 @@ Public Class OrderTests
 
     ' puc1 orders qty of HC10001 from its parent depot1; returns the messages shown.
     Private Shared Function MakeOrder(ByVal qty As String) As String
-        Login("puc1", "pass1")
+        Login("puc1", "PASS1")
         Menu("mnuOrder")
         Dim f = Child(Of TelvaRen.frmOrder)()
         Dim g = Member(f, "dtInward")
@@ -38,7 +38,7 @@ Public Class OrderTests
         Try
             Run(Sub()
                     Fresh()
-                    Login("puc1", "pass1")
+                    Login("puc1", "PASS1")
                     Menu("mnuOrder")
                     Dim f = Child(Of TelvaRen.frmOrder)()
                     Dim g = Member(f, "dtInward")
@@ -66,7 +66,7 @@ Public Class OrderTests
         MakeOrder(qty)
         Dim no = CInt(Db.Scalar("Select Max(OrderNo) from TrnOrderMain where OrderBy=@p0", "puc1"))
         Fresh()
-        Login("depot1", "pass1")
+        Login("depot1", "PASS1")
         Menu("mnuOrderRecv")
         Dim f = Child(Of TelvaRen.frmOrderRecv)()
         Dim gr = Member(f, "dtGR"), g = Member(f, "dtInward")
@@ -94,13 +94,31 @@ Public Class OrderTests
                 Assert.Equal(-4, CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where RefNo=@p0 and FCode=@p1", bill, "depot1")))
                 Assert.Equal(1008, CInt(Db.Scalar("Select Amount from TrnVoucher where RefNo=@p0 and DrTo=@p1", bill, "puc1")))
             End Sub)
+        ' An Aarogya Vatika (av1) opens the order of its branch avb1.
+        Db.Exec("Insert into TrnOrderDetail(OrderNo,OrderBy,ProductCode,ProductName,Qty,Rate,Tax,Amount,TaxAmount,CardStatus,TaxType) Values(10001,'avb1','HC10002','AMLA POWDER',2,160,5,320,16,'N','V')")
+        Db.Exec("Insert into TrnOrderMain(GroupId,PGroupId,OrderNo,SOrderNo,OrderBy,OrderTo,OrderDate,ChDate,RefNo,ChNo,ChAmt,BankName,TotalAmount,OType) Values(9,4,10001,'EZORD/avb1/10001','avb1','av1',GetDate(),GetDate(),'',0,0,'',336,'O')")
+        Run(Sub()
+                Fresh()
+                Login("av1", "PASS1")
+                Menu("mnuOrderRecv")
+                Dim f = Child(Of TelvaRen.frmOrderRecv)()
+                Dim gr = Member(f, "dtGR")
+                Tick(gr, RowOf(gr, 2, "EZORD/avb1/10001"), 1)
+                Assert.Equal("", TakeMessages())
+                Assert.Equal("HC10002", Member(f, "dtInward").Cell(1, 2).Text)
+            End Sub)
     End Sub
 
     ' puc1 returns 2 of HC10001 (batch B001) to depot1; returns the return number.
     Private Shared Function MakeReturn() As String
         ReceiveOrder("3")
         Fresh()
-        Login("puc1", "pass1")
+        Return EnterReturn("puc1")
+    End Function
+
+    ' The party returns 2 of HC10001 (batch B001) to its parent through Sales Return; returns the return number.
+    Private Shared Function EnterReturn(ByVal party As String) As String
+        Login(party, "PASS1")
         Menu("mnuSalesReturn")
         Dim f = Child(Of TelvaRen.frmSalesReturn)()
         Dim g = Member(f, "dtInward")
@@ -109,7 +127,7 @@ Public Class OrderTests
         EnterCell(g, 1, 7, "2")
         CType(Member(f, "cmbSave"), Button).PerformClick()
         Dim msg = TakeMessages()
-        Assert.Contains("Goods Return No. isRBCGR/puc1/", msg)
+        Assert.Contains("Goods Return No. isRBCGR/" & party & "/", msg)
         Return msg.Substring(msg.IndexOf("RBCGR/"))
     End Function
 
@@ -121,6 +139,11 @@ Public Class OrderTests
                 Assert.Equal("depot1", CStr(Db.Scalar("Select ReturnTo from TrnSalesReturnMain where SReturnNo=@p0 and Status='P'", no)))
                 Assert.Equal(2, CInt(Db.Scalar("Select ReturnQty from TrnSalesReturnDetail where SrNo=@p0 and ReturnBy=@p1", CInt(no.Substring(no.Length - 4)), "puc1")))
                 Assert.Equal(-2, CInt(Db.Scalar("Select Qty from Im_CurrentStock where RefNo=@p0 and FCode=@p1", no, "puc1")))
+                ' A Super Stockist (ss1) returns goods it holds, as party type SP.
+                Db.Exec("Insert into Im_CurrentStock(SupplierCode,RefNo,StockDate,FCode,ProdId,BatchCode,Qty,SType,ActiveStatus) values('depot1','SSTEST',GetDate(),'ss1','HC10001','B001',5,'O','Y')")
+                Fresh()
+                no = EnterReturn("ss1")
+                Assert.Equal("depot1 SP", CStr(Db.Scalar("Select ReturnTo+' '+FType from TrnSalesReturnMain where SReturnNo=@p0", no)))
             End Sub)
     End Sub
 
@@ -130,7 +153,7 @@ Public Class OrderTests
                 Fresh()
                 Dim no = MakeReturn()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Menu("mnuGrRecv")
                 Dim f = Child(Of TelvaRen.frmSalesReturnRecv)()
                 Dim gr = Member(f, "dtGR"), g = Member(f, "dtInward")
@@ -148,7 +171,7 @@ Public Class OrderTests
 
     ' depot1 opens Material Receipt (a hidden item: its handler runs) and picks supplier sup1.
     Private Shared Function OpenInward() As Form
-        Login("depot1", "pass1")
+        Login("depot1", "PASS1")
         Menu("mnuInward")
         Dim f = Child(Of TelvaRen.frmInward)()
         Dim sup = CType(Member(f, "cmbSupplier"), ComboBox)
@@ -184,7 +207,7 @@ Public Class OrderTests
         Try
             Run(Sub()
                     Fresh()
-                    Login("epc1", "pass1")
+                    Login("epc1", "PASS1")
                     Menu("mnuStockReceive")
                     Dim f = Child(Of TelvaRen.frmStockReceive)()
                     Dim gr = Member(f, "dtGR"), g = Member(f, "dtInward")
@@ -204,7 +227,7 @@ Public Class OrderTests
     Public Sub OrderChecks()
         Run(Sub()
                 Fresh()
-                Login("puc1", "pass1")
+                Login("puc1", "PASS1")
                 Menu("mnuOrder")
                 Dim g = Member(Child(Of TelvaRen.frmOrder)(), "dtInward")
                 EnterCell(g, 1, 1, "HC10001")
@@ -219,7 +242,7 @@ Public Class OrderTests
                 MakeOrder("5")
                 Dim no = CInt(Db.Scalar("Select Max(OrderNo) from TrnOrderMain where OrderBy=@p0", "puc1"))
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Menu("mnuOrderRecv")
                 Dim f = Child(Of TelvaRen.frmOrderRecv)()
                 Dim gr = Member(f, "dtGR")
@@ -240,7 +263,7 @@ Public Class OrderTests
                 Fresh()
                 Dim no = MakeReturn()
                 Fresh()
-                Login("puc1", "pass1")
+                Login("puc1", "PASS1")
                 Menu("mnuSalesReturn")
                 Dim g = Member(Child(Of TelvaRen.frmSalesReturn)(), "dtInward")
                 EnterCell(g, 1, 1, "HC10001")
@@ -250,7 +273,7 @@ Public Class OrderTests
                 EnterCell(g, 1, 7, "999999")
                 Assert.Equal("Stock Not Available Plz Adjust Quantity", TakeMessages())
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Menu("mnuGrRecv")
                 Dim f = Child(Of TelvaRen.frmSalesReturnRecv)()
                 Dim gr = Member(f, "dtGR")

@@ -61,7 +61,7 @@ Public Class RegistrationTests
     Public Sub ProductRegistrationSavesTheProduct()
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 TakeMessages()
                 Dim name = Unique("Neem Soap")
                 Dim code = RegisterProduct(name)
@@ -75,6 +75,18 @@ Public Class RegistrationTests
                               CStr(Db.Scalar("Select CatId from M_ProductMaster where ProdId=@p0", code)),
                               CStr(Db.Scalar("Select ItemType from M_ProductMaster where ProdId=@p0", code)),
                               CStr(Db.Scalar("Select Company from M_ProductMaster where ProdId=@p0", code))})
+                ' The form's search by name lists the new product, without a picture.
+                Dim f = Child(Of TelvaRen.frmProductMaster)()
+                ' Ctrl+F's own step, which loads the search items (a held Ctrl can't be sent from here).
+                f.GetType().GetMethod("LoadItems", Flags).Invoke(f, Nothing)
+                Dim item = CType(Ctl(f, "cmbSearchItem"), ComboBox)
+                item.SelectedIndex = item.FindStringExact("ProductName")
+                Ctl(f, "txtSearch").Text = name
+                Key(Ctl(f, "txtSearch"), Keys.Enter)
+                Dim found = CType(Member(f, "lvwBispl"), ListView).Items
+                Assert.Equal("", TakeMessages())
+                Assert.Equal(1, found.Count)
+                Assert.Equal({code, "Not Available"}, {found(0).Text, found(0).SubItems(5).Text})
             End Sub)
     End Sub
 
@@ -83,7 +95,7 @@ Public Class RegistrationTests
         Dim code As String = Nothing
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Dim name = Unique("Tulsi Drops")
                 code = RegisterProduct(name)
                 TakeMessages()
@@ -101,7 +113,7 @@ Public Class RegistrationTests
         ' A new login loads the product and its tax for billing.
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Dim ds = CType(Member(Program("modCon"), "GroupDs"), DataSet)
                 Assert.Equal(1, ds.Tables("M_ProductMaster").Select("ProdId='" & code & "'").Length)
                 Dim tax = ds.Tables("M_TaxMaster").Select("ProdCode='" & code & "' and StateCode='1'")
@@ -113,7 +125,7 @@ Public Class RegistrationTests
     Public Sub SupplierRegistrationSavesTheSupplier()
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Menu("mnuSupplier")
                 TakeMessages()
                 Dim f = Child(Of TelvaRen.frmMaster)()
@@ -134,7 +146,7 @@ Public Class RegistrationTests
     Public Sub BatchRegistrationSavesTheBatch()
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Dim name = Unique("Giloy Juice")
                 Dim code = RegisterProduct(name)
                 Menu("mnuBatchRegistration")
@@ -160,7 +172,7 @@ Public Class RegistrationTests
     Public Sub BarCodeGenerationSavesTheBarCode()
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Dim name = Unique("Aloe Gel")
                 Dim code = RegisterProduct(name)
                 AddBatch(code, "A01")
@@ -184,9 +196,10 @@ Public Class RegistrationTests
     Public Sub OfferProductRegistrationSavesTheOffer()
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
-                Dim parent = RegisterProduct(Unique("Ashwagandha"))
-                Dim free = RegisterProduct(Unique("Mint Balm"))
+                Login("depot1", "PASS1")
+                Dim name = {Unique("Ashwagandha"), Unique("Mint Balm")}
+                Dim parent = RegisterProduct(name(0))
+                Dim free = RegisterProduct(name(1))
                 AddBatch(parent, "P01")
                 AddBatch(free, "F01")
                 Menu("mnuOffer")
@@ -215,13 +228,31 @@ Public Class RegistrationTests
                 CType(Ctl(f, "cmdSave"), Button).PerformClick()
                 Assert.EndsWith("Record Saved", TakeMessages())
                 Assert.Equal("Your Offer is 2 Pe 1 Free", CStr(Db.Scalar("Select Scheme from ChildProductRegistration where SubProdId=@p0 and ParentProdId=@p1 and SubBatchNo='F01' and ParentBatchNo='P01' and OfferId=2 and ProductOfferId=1", free, parent)))
+                ' Billing the product offers the free item, which is priced once its batch is chosen.
+                For Each p In {({parent, "P01"}), ({free, "F01"})}
+                    Db.Exec("Insert into M_TaxMaster(ProdCode,ProdName,StateCode,VatTax,CstTax,WithCForm,STax,AValue,ActiveStatus,Company,Remarks) Values(@p0,@p0,1,5,2,2,0,0,'Y','R','')", p(0))
+                    Db.Exec("Insert into Im_CurrentStock(SupplierCode,RefNo,StockDate,FCode,ProdId,BatchCode,Qty,SType,ActiveStatus) Values('sup1','OFFERTEST',GetDate(),'depot1',@p0,@p1,10,'O','Y')", p(0), p(1))
+                Next
+                Dim b = BillingTests.OpenBill()
+                Dim g = Grid(b)
+                g.Focus()
+                EnterCell(g, 1, 1, parent)
+                EnterCell(g, 1, 2, Nothing)
+                EnterCell(g, 1, 8, "2")
+                Dim og = Grid(CType(Member(Program("modObj"), "ObjOffer"), Form))
+                Assert.Equal(free, og.Cell(1, 2).Text)
+                og.Cell(1, 1).SetFocus()
+                GetType(Control).GetMethod("OnClick", Flags).Invoke(og, {EventArgs.Empty})
+                EnterCell(og, 1, 3, "F01")
+                Assert.Equal("", TakeMessages())
+                Assert.Equal({"1", name(1)}, {og.Cell(1, 5).Text, og.Cell(1, 4).Text})
             End Sub)
     End Sub
     <Fact>
     Public Sub SupplierRegistrationRefusesDuplicateAndEmptyInput()
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Menu("mnuSupplier")
                 TakeMessages()
                 Dim f = Child(Of TelvaRen.frmMaster)()
@@ -242,7 +273,7 @@ Public Class RegistrationTests
     Public Sub GridFormsRefuseDuplicateProductEmptyBatchAndUnknownProduct()
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Menu("mnuTaxRegistration")
                 TakeMessages()
                 Dim g = Grid(Child(Of TelvaRen.frmTaxRegistration)())

@@ -14,7 +14,7 @@ Public Class ReportTests1
         SyncLock GetType(ReportTests1)
             If Ready Then Return
             Bill(Mark & "B1", "CNF", "depot1", "PUC1", "Jaipur PUC", "P", 0, {({"HC10001", "ALOE VERA JUICE", 2, 280, 5, 28}), ({"HC10003", "HERBAL TEA", 1, 96, 12.5, 12})})
-            Bill(Mark & "B2", "PUC", "puc1", "MEM1", "Test Member", "M", 1001, {({"HC10002", "AMLA POWDER", 3, 160, 5, 24})})
+            Bill(Mark & "B2", "PUC", "puc1", "1001", "Test Member", "M", 1001, {({"HC10002", "AMLA POWDER", 3, 160, 5, 24})})
             Bill(Mark & "B3", "WC", "WR", "DEPOT1", "Jaipur C&F Depot", "D", 0, {({"HC10001", "ALOE VERA JUICE", 10, 250, 5, 125})})
             If Db.Scalar("Select Count(*) from TrnOrderMain where RefNo=@p0", Mark) = 0 Then
                 Dim no = CInt(Db.Scalar("Select Case When Max(OrderNo) Is Null then 10001 else Max(OrderNo)+1 end from TrnOrderMain where OrderBy='puc1'"))
@@ -73,29 +73,24 @@ Public Class ReportTests1
         Assert.True(c.SelectedIndex >= 0, text & " in " & combo)
     End Sub
 
+    ' The company's own products (Company 'S') of the starting data, with their category.
     <Fact>
     Public Sub ProductDetail()
-        Db.Exec("Insert into M_ProductMaster(ProdId,ProductCode,ProductName,CatId,Mrp,DP,Bv,ActiveStatus,Company,ItemType) Values('HC19001',19001,'Neem Soap',1,40,32,2,'Y','S','S')")
-        Try
-            Run(Sub()
-                    Fresh()
-                    Login("depot1", "pass1")
-                    Menu("mnuProductDetail")
-                    Dim f = Child(Of TelvaRen.frmProductDetail)()
-                    Pick(f, "cmbCategory", "Health Care")
-                    ' Leaving the category box loads its products.
-                    GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Member(f, "cmbCategory"), {EventArgs.Empty})
-                    Pick(f, "cmbProduct", "Show All")
-                    Click(f, "cmdShow")
-                    Dim t = Rows(Shown())
-                    Assert.Equal(1, t.Rows.Count)
-                    Assert.Equal("Neem Soap", CStr(t.Rows(0)("ProductName")))
-                    Assert.Equal("Health Care", CStr(t.Rows(0)("CatName")))
-                    Assert.Equal(32D, CDec(t.Rows(0)("DP")))
-                End Sub)
-        Finally
-            Db.Exec("Delete from M_ProductMaster where ProdId='HC19001'")
-        End Try
+        Run(Sub()
+                Fresh()
+                Login("depot1", "PASS1")
+                Menu("mnuProductDetail")
+                Dim f = Child(Of TelvaRen.frmProductDetail)()
+                Pick(f, "cmbCategory", "Health Care")
+                ' Leaving the category box loads its products.
+                GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Member(f, "cmbCategory"), {EventArgs.Empty})
+                Pick(f, "cmbProduct", "Show All")
+                Click(f, "cmdShow")
+                Dim t = Rows(Shown())
+                Assert.Equal("Neem Soap,Tulsi Drops", String.Join(",", t.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ProductName"))).OrderBy(Function(n) n)))
+                Assert.Equal("Health Care", CStr(t.Rows(0)("CatName")))
+                Assert.Equal(32D, CDec(t.Select("ProductName='Neem Soap'")(0)("DP")))
+            End Sub)
     End Sub
 
     ' puc1's own bills (frmBillPrint), with and without tax; depot1's bills by party type (frmDepoBillPrint).
@@ -103,7 +98,7 @@ Public Class ReportTests1
     Public Sub BillReport()
         Run(Sub()
                 Fresh()
-                Login("puc1", "pass1")
+                Login("puc1", "PASS1")
                 Menu("mnuBillPrint")
                 Dim f = Child(Of TelvaRen.frmBillPrint)()
                 Period(f, Day, Day)
@@ -125,7 +120,7 @@ Public Class ReportTests1
                 Assert.Equal(BillNo("B2"), CStr(Rows(Shown()).Rows(0)("BillNo")))
                 ' A period without bills lists none, and Show opens an empty bill.
                 Fresh()
-                Login("puc1", "pass1")
+                Login("puc1", "PASS1")
                 Menu("mnuBillPrint")
                 f = Child(Of TelvaRen.frmBillPrint)()
                 Period(f, EmptyDay, EmptyDay)
@@ -136,7 +131,7 @@ Public Class ReportTests1
                 Assert.Equal("", TakeMessages())
 
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Menu("mnuBillPrint")
                 Dim d = Child(Of TelvaRen.frmDepoBillPrint)()
                 Period(d, Day, Day)
@@ -160,7 +155,7 @@ Public Class ReportTests1
     Public Sub GenericBillReport()
         Run(Sub()
                 Fresh()
-                Login("puc1", "pass1")
+                Login("puc1", "PASS1")
                 Menu("mnuSmallBill")
                 Dim f = Child(Of TelvaRen.frmSmallBillPrint)()
                 Period(f, Day, Day)
@@ -183,7 +178,7 @@ Public Class ReportTests1
     Public Sub StockReport()
         Run(Sub()
                 Fresh()
-                Login("puc1", "pass1")
+                Login("puc1", "PASS1")
                 Menu("mnuStockReport")
                 Dim f = Child(Of TelvaRen.frmStockDetail)()
                 Pick(f, "cmbCategory", "Show All")
@@ -205,7 +200,7 @@ Public Class ReportTests1
         Run(Sub()
                 For Each u In {({"depot1", "B3", "2625", "Jaipur C&F Depot"}), ({"puc1", "B1", "696", "Jaipur PUC"})}
                     Fresh()
-                    Login(u(0), "pass1")
+                    Login(u(0), "PASS1")
                     Menu("mnuBillRecvReport")
                     Dim f = Child(Of TelvaRen.frmBillRecv)()
                     Period(f, Day, Day)
@@ -225,7 +220,7 @@ Public Class ReportTests1
     Public Sub TaxDetail()
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Menu("mnuTaxDetail")
                 Dim f = Child(Of TelvaRen.frmTaxReport)()
                 Pick(f, "cmbCategory", "Health Care")
@@ -243,7 +238,7 @@ Public Class ReportTests1
     Public Sub OrderRequestReport()
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Menu("mnuOrderRequest")
                 Dim f = Child(Of TelvaRen.frmOrderRequestReport)()
                 Period(f, Day, Day)
@@ -270,7 +265,7 @@ Public Class ReportTests1
     Public Sub PartySalesReturn()
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Menu("mnuReturnRequest")
                 Dim f = Child(Of TelvaRen.frmSaleReturnRequest)()
                 For Each m In {({"rbRequest", "P", "HC10003"}), ({"rbReceive", "C", "HC10001"})}
@@ -301,7 +296,7 @@ Public Class ReportTests1
     Public Sub SaleReturn()
         Run(Sub()
                 Fresh()
-                Login("puc1", "pass1")
+                Login("puc1", "PASS1")
                 Menu("mnuReturn")
                 Dim f = Child(Of TelvaRen.frmReturnRequest)()
                 Period(f, Day, Day)
@@ -322,7 +317,7 @@ Public Class ReportTests1
     Public Sub PartyWiseAccountStatement()
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 Menu("mnuAccountDisplay")
                 Dim f = Child(Of TelvaRen.frmAccountDisplay)()
                 Pick(f, "cmbPName", "puc1-Jaipur PUC")

@@ -7,7 +7,7 @@ Public Class StartTests
                        ({4, "av1", True, True}), ({7, "cps1", False, False}), ({8, "ss1", True, False})}
             Run(Sub()
                     Fresh()
-                    Dim splash = Login(CStr(r(1)), "pass1")
+                    Dim splash = Login(CStr(r(1)), "PASS1")
                     Assert.Equal("", TakeMessages())
                     Assert.True(Main().Visible, "main window for " & CStr(r(1)))
                     Assert.False(splash.Visible)
@@ -26,9 +26,9 @@ Public Class StartTests
                 Fresh()
                 Login("depot1", "wrong")
                 Assert.Equal("Invalid Password.", TakeMessages())
-                Login("nobody", "pass1")
+                Login("nobody", "PASS1")
                 Assert.Equal("Invalid User Name.", TakeMessages())
-                Login("", "pass1")
+                Login("", "PASS1")
                 Assert.Equal("Please Enter User Name.", TakeMessages())
                 Login("depot1", "")
                 Assert.Equal("Please Enter Password.", TakeMessages())
@@ -36,42 +36,66 @@ Public Class StartTests
             End Sub)
     End Sub
 
+    ' The old and new password are typed as keys: the boxes upper-case them, as the stored passwords are.
     <Fact>
     Public Sub LoginAccountChangesThePassword()
         Try
             Run(Sub()
                     Fresh()
-                    Login("cps1", "pass1")
+                    Login("cps1", "PASS1")
                     Menu("MnuLoginAcc")
                     Dim f = Child(Of TelvaRen.frmnNewUser)()
-                    Member(f, "txtUserName").Text = "wrong"
+                    Typed(Member(f, "txtUserName"), "wrong")
                     CType(Member(f, "cmdSave"), Button).PerformClick()
                     Assert.Equal("Invalid Password.", TakeMessages())
-                    Member(f, "txtUserName").Text = "pass1"
-                    Member(f, "txtPwd").Text = "new1"
+                    Typed(Member(f, "txtUserName"), "pass1")
+                    Typed(Member(f, "txtPwd"), "new1")
+                    Assert.Equal("NEW1", Member(f, "txtPwd").Text)
                     CType(Member(f, "cmdSave"), Button).PerformClick()
                     Assert.Equal("Password Changed Successfully.", TakeMessages())
                     Fresh()
-                    Login("cps1", "pass1")
+                    Login("cps1", "PASS1")
                     Assert.Equal("Invalid Password.", TakeMessages())
-                    Login("cps1", "new1")
+                    Login("cps1", "NEW1")
                     Assert.True(Main().Visible)
                 End Sub)
         Finally
-            Db.Exec("Update M_UserMaster Set Passw='pass1' Where FCode='cps1'")
+            Db.Exec("Update M_UserMaster Set Passw='PASS1' Where FCode='cps1'")
         End Try
+    End Sub
+
+    ' Empties a text box and types the text into it key by key (a WM_CHAR message a key).
+    Private Shared Sub Typed(ByVal box As Control, ByVal text As String)
+        box.Text = ""
+        Dim wndProc = GetType(TextBox).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each ch In text
+            wndProc.Invoke(box, {Message.Create(box.Handle, &H102, New IntPtr(AscW(ch)), IntPtr.Zero)})
+        Next
     End Sub
 
     <Fact>
     Public Sub ExitWritesTheLogoutAndEnds()
         Run(Sub()
                 Fresh()
-                Login("epc1", "pass1")
+                Login("epc1", "PASS1")
                 Db.Exec("Update M_UserMaster Set LoginStatus='Y' Where FCode='epc1'")
                 Menu("mnuExit")
                 Assert.Equal("N", CStr(Db.Scalar("Select LoginStatus from M_UserMaster Where FCode='epc1'")))
                 Assert.Empty(Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible))
             End Sub)
+    End Sub
+
+    ' Utility > Calc starts the calculator found as calc.exe on the PATH.
+    <Fact>
+    Public Sub UtilityCalcStartsTheCalculator()
+        Run(Sub()
+                Fresh()
+                Login("depot1", "PASS1")
+                Menu("mnuCalc")
+                Assert.True(Main().Visible)
+            End Sub)
+        Threading.Thread.Sleep(2000)
+        Assert.True(KillStarted("xcalc"), "calculator started")
     End Sub
 
     <Fact>

@@ -12,12 +12,12 @@ Public Class WalletTests
     End Sub
 
 
-    ' Cashes out amount of mem1's e-money through Veldato Money Encashment.
+    ' Cashes out amount of 1001's e-money through Veldato Money Encashment.
     Private Shared Function Encash(ByVal amount As Integer) As Form
         TopUp(amount)
         Menu("MenuEncashment")
         Dim f = Child(Of TelvaRen.FrmAdjustWallet)()
-        Member(f, "TxtIdNo").Text = "mem1"
+        Member(f, "TxtIdNo").Text = "1001"
         Member(f, "TxtPassword").Text = "pass1"
         Raise(f, "TxtPassword_KeyDown", New KeyEventArgs(Keys.Enter))
         Member(f, "TxtAmount").Text = CStr(amount)
@@ -25,7 +25,7 @@ Public Class WalletTests
         Return f
     End Function
 
-    ' Tops mem1's e-money up by 500 when it is below amount; answers the balance.
+    ' Tops 1001's e-money up by 500 when it is below amount; answers the balance.
     Private Shared Function TopUp(ByVal amount As Integer) As Double
         If CDbl(Db.Scalar(SumOf & "M_CouponSalesDetail Where AType='E' And FormNo=1001")) < amount Then
             Db.Exec("Insert Into M_CouponSalesDetail(SessId,FormNo,Amount,RefNo,BillDate,FCode,FType,Remarks,RecTimeStamp,AType) Values(1,1001,500,'TOPUP',@p0,'depot1','M','Opening E-money',@p0,'E')", Date.Today)
@@ -33,13 +33,14 @@ Public Class WalletTests
         Return CDbl(Db.Scalar(SumOf & "M_CouponSalesDetail Where AType='E' And FormNo=1001"))
     End Function
 
-    ' A bill of party to mem1 paid partly by Veldato Money (100), product voucher (50) and coupon
+    ' A bill of party to 1001 paid partly by Veldato Money (100), product voucher (50) and coupon
     ' discount (30), in the TrnBillMain columns Distributor Billing writes; dated today.
     Private Shared Function Bill(ByVal party As String) As String
         Dim no = "WT/" & party & "/90001"
         Db.Exec("Delete From TrnBillMain Where BillNo=@p0", no)
+        Db.Exec("Delete From TrnVoucher Where RefNo=@p0", no)
         Db.Exec("Insert Into TrnBillMain(BillNo,SBillNo,BillDate,Ctype,SoldBy,FCode,PartyName,FType,SupplierId,ChDDNo,ChDate,ChAmt,BankName,FormNo,CardAmount,TaxAmount,Discount,DiscountAmt,KitBvValue,BvValue,PvValue,NetPayable,Amount,BillType,PayMode,SessId,BvTransfer,ActiveStatus,RndOff,BillTo) " &
-                "Values(@p0,90001,@p1,'S',@p2,'MEM1','Test Member','M',0,0,@p1,0,'',1001,30,28,100,50,0,20,20,408,560,'V,D,E','Voucher,Coupon Discount,Veldato Money',1,'N','Y',0,'M')", no, Date.Today, party)
+                "Values(@p0,90001,@p1,'S',@p2,'1001','Test Member','M',0,0,@p1,0,'',1001,30,28,100,50,0,20,20,408,560,'V,D,E','Voucher,Coupon Discount,Veldato Money',1,'N','Y',0,'M')", no, Date.Today, party)
         Return no
     End Function
 
@@ -60,13 +61,13 @@ Public Class WalletTests
     Public Sub EncashmentCashesOutEMoney()
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 TakeMessages()
                 Dim before = TopUp(100)
                 Encash(100)
                 Assert.Equal("Record Saved Successfully!.", TakeMessages())
                 Dim vch = CInt(Db.Scalar("Select Max(VoucherNo) From TrnVoucher Where AccDocType='EE' And CrTo='depot1'"))
-                Assert.Equal(-100D, CDec(Db.Scalar("Select Amount From TrnEncashmentDetail Where RefNo=@p0 And IdNo='mem1' And FCode='depot1'", CStr(vch))))
+                Assert.Equal(-100D, CDec(Db.Scalar("Select Amount From TrnEncashmentDetail Where RefNo=@p0 And IdNo='1001' And FCode='depot1'", CStr(vch))))
                 Assert.Equal(before, CDbl(Db.Scalar("Select AvailBal From TrnEncashmentDetail Where RefNo=@p0", CStr(vch))))
                 Assert.Equal(-100D, CDec(Db.Scalar("Select Amount From M_CouponSalesDetail Where RefNo=@p0 And AType='E' And FormNo=1001", CStr(vch))))
                 Assert.Equal(100D, CDec(Db.Scalar("Select Amount From TrnVoucher Where VoucherNo=@p0 And DrTo='1001'", vch)))
@@ -80,7 +81,7 @@ Public Class WalletTests
         Payout()
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 TakeMessages()
                 Menu("MnuWalletSummary")
                 Dim f = Child(Of TelvaRen.FrmWalletSummary)()
@@ -94,7 +95,6 @@ Public Class WalletTests
                 Assert.Equal(10000000 + credit - sale, CDbl(Member(f, "txtAvalBal").Text), 2)
                 Assert.Equal(CDbl(Db.Scalar(SumOf & "TrnVoucher Where CrTo='depot1' And AccDocType='P'")), CDbl(Member(f, "TxtPayoutIncentive").Text))
                 Assert.True(CDbl(Member(f, "TxtPayoutIncentive").Text) >= 750)
-                Assert.Equal(CDbl(Db.Scalar(SumOf & "TrnVoucher Where CrTo='depot1' And AccDocType In ('E','EE')")), CDbl(Member(f, "TxtBalEMoney").Text))
                 For Each l In {({"LblPrintEM", "VeldatoMoney", "100"}), ({"LblPrintPV", "ProductVoucher", "50"}), ({"LblPrintCD", "CouponDiscount", "30"})}
                     Raise(f, l(0) & "_Click")
                     Idle(100)
@@ -104,6 +104,14 @@ Public Class WalletTests
                     Assert.Equal("Bill Wise Payment Summary Report.", Param(Shown(), "RptHeading"))
                 Next
                 Assert.Equal("", TakeMessages())
+                ' The bill's one voucher for three wallet modes counts each mode's own amount.
+                Dim bal = Function(w As Form) {"TxtBalEMoney", "TxtBalPVoucher", "TxtBalCDisc"}.Select(Function(b) CDbl(Member(w, b).Text)).ToArray()
+                Dim before = bal(f)
+                Db.Exec("Insert Into TrnVoucher(VoucherNo,VoucherDate,DepoCode,DrTo,CrTo,Amount,Narration,RefNo,AccDocType,AccRemark) " &
+                        "Select Max(VoucherNo)+1,@p0,'depot1','1001','depot1',180,'Billing Through Voucher,Coupon Discount And Veldato Money',@p1,'V,D,E','1001' From TrnVoucher", Date.Today, no)
+                Menu("MnuWalletSummary")
+                Dim after = bal(Child(Of TelvaRen.FrmWalletSummary)())
+                Assert.Equal({before(0) + 100, before(1) + 50, before(2) + 30}, after)
             End Sub)
     End Sub
 
@@ -112,7 +120,7 @@ Public Class WalletTests
         Payout()
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 TakeMessages()
                 Menu("MnuPayInctiveSmmry")
                 Dim f = Child(Of TelvaRen.FrmPayoutIncentiveSummary)()
@@ -137,7 +145,7 @@ Public Class WalletTests
     Public Sub PaymentRequestSaved()
         Run(Sub()
                 Fresh()
-                Login("depot1", "pass1")
+                Login("depot1", "PASS1")
                 TakeMessages()
                 Menu("MnuPayRequest")
                 Dim f = Child(Of TelvaRen.FrmPaymentRequest)()
@@ -163,7 +171,7 @@ Public Class WalletTests
         For Each p In {"depot1", "puc1"}
             Run(Sub()
                     Fresh()
-                    Login(p, "pass1")
+                    Login(p, "PASS1")
                     TakeMessages()
                     Encash(20)
                     Assert.Equal("Record Saved Successfully!.", TakeMessages())
@@ -185,7 +193,7 @@ Public Class WalletTests
         For Each p In {"depot1", "puc1"}
             Run(Sub()
                     Fresh()
-                    Login(p, "pass1")
+                    Login(p, "PASS1")
                     TakeMessages()
                     Menu("MnuPayoutSummary")
                     Dim f = Child(Of TelvaRen.FrmRptFranchiseeBizSummary)()
@@ -206,14 +214,14 @@ Public Class WalletTests
             Dim no = Bill(p)
             Run(Sub()
                     Fresh()
-                    Login(p, "pass1")
+                    Login(p, "PASS1")
                     TakeMessages()
                     Menu("MnuPaySummary")
                     Click(Child(Of TelvaRen.FrmPaymentSummary)(), "BtnShow")
                     Dim t = Rows(Shown())
                     Assert.True(t.Rows.Cast(Of DataRow).All(Function(x) CStr(x("PartyCode")) = p))
                     Dim r = t.Select("BillNo='" & no & "'").Single()
-                    Assert.Equal("100|50|30|408|MEM1", String.Join("|", CDec(r("VeldatoMoney")), CDec(r("ProductVoucher")), CDec(r("CouponDiscount")), CDec(r("NetPayable")), r("IdNo")))
+                    Assert.Equal("100|50|30|408|1001", String.Join("|", CDec(r("VeldatoMoney")), CDec(r("ProductVoucher")), CDec(r("CouponDiscount")), CDec(r("NetPayable")), r("IdNo")))
                     Assert.Equal("Bill Wise Payment Summary Report From " & Format(Date.Today, "dd-MMM-yyyy") & " to " & Format(Date.Today, "dd-MMM-yyyy") & ".", Param(Shown(), "RptHeading"))
                     Assert.Equal("", TakeMessages())
                 End Sub)
@@ -225,7 +233,7 @@ Public Class WalletTests
         Payout()
         Run(Sub()
                 Fresh()
-                Login("epc1", "pass1")
+                Login("epc1", "PASS1")
                 TakeMessages()
                 ' A zero encashment.
                 Encash(0)
