@@ -79,8 +79,7 @@ Public Class RegistrationTests
                 Dim f = Child(Of TelvaRen.frmProductMaster)()
                 ' Ctrl+F's own step, which loads the search items (a held Ctrl can't be sent from here).
                 f.GetType().GetMethod("LoadItems", Flags).Invoke(f, Nothing)
-                Dim item = CType(Ctl(f, "cmbSearchItem"), ComboBox)
-                item.SelectedIndex = item.FindStringExact("ProductName")
+                Pick(f, "cmbSearchItem", "ProductName")
                 Ctl(f, "txtSearch").Text = name
                 Key(Ctl(f, "txtSearch"), Keys.Enter)
                 Dim found = CType(Member(f, "lvwBispl"), ListView).Items

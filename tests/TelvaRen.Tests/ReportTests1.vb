@@ -67,12 +67,6 @@ Public Class ReportTests1
         Return Application.OpenForms.OfType(Of TelvaRen.frmViewer)().Count(Function(v) v.Visible)
     End Function
 
-    Private Shared Sub Pick(ByVal f As Form, ByVal combo As String, ByVal text As String)
-        Dim c = CType(Member(f, combo), ComboBox)
-        c.SelectedIndex = c.FindStringExact(text)
-        Assert.True(c.SelectedIndex >= 0, text & " in " & combo)
-    End Sub
-
     ' The company's own products (Company 'S') of the starting data, with their category.
     <Fact>
     Public Sub ProductDetail()

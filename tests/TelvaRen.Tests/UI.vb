@@ -153,6 +153,13 @@ Public Module UI
         Idle(100)
     End Sub
 
+    ' Chooses the item with this text in the form's combo box.
+    Public Sub Pick(ByVal f As Form, ByVal combo As String, ByVal text As String)
+        Dim c = CType(Member(f, combo), ComboBox)
+        c.SelectedIndex = c.FindStringExact(text)
+        Assert.True(c.SelectedIndex >= 0, text & " in " & combo)
+    End Sub
+
     ' Sets the form's From and To pickers (To last: some forms reload on its change).
     Public Sub Period(ByVal f As Form, ByVal a As Date, ByVal b As Date, Optional ByVal from As String = "dtpFrom", Optional ByVal [to] As String = "dtpTo")
         CType(Member(f, from), DateTimePicker).Value = a
