@@ -1,6 +1,7 @@
 -- TelvaRen starting data. Logins (user / password, GroupId):
 --   depot1 / PASS1  (1, C&F depot)      puc1 / PASS1  (2, PUC)    epc1 / PASS1  (3, EPC)
 --   av1    / PASS1  (4, Aarogya Vatika)  cps1 / PASS1  (7, CPS)    ss1  / PASS1  (8, Super Stockist)
+--   avb1   / PASS1  (9, Aarogya Vatika Branch, under av1)
 --   (the program keeps its passwords in capitals: Login Account upper-cases what is typed)
 --   Member (group 6, web tables): IdNo 1001 / password pass1; a member's ID is its form number.
 
@@ -25,7 +26,8 @@ INSERT INTO M_UserMaster (FCode, Passw, Status, LoginStatus, LastLogOutTime, Bra
   ('epc1', 'PASS1', 'Y', 'N', NULL, 'epc1', 3),
   ('av1', 'PASS1', 'Y', 'N', NULL, 'av1', 4),
   ('cps1', 'PASS1', 'Y', 'N', NULL, 'cps1', 7),
-  ('ss1', 'PASS1', 'Y', 'N', NULL, 'ss1', 8);
+  ('ss1', 'PASS1', 'Y', 'N', NULL, 'ss1', 8),
+  ('avb1', 'PASS1', 'Y', 'N', NULL, 'avb1', 9);
 
 INSERT INTO M_LedgerMaster (PartyCode, PartyName, GroupId, PGroupId, ParentPartyCode, RequestTo, CityCode,
   StateCode, Address1, Address2, Tehsil, PinCode, PhoneNo, MobileNo, FaxNo, TinNo, CstNo, BankAcNo, BankName,
@@ -57,11 +59,12 @@ INSERT INTO M_LedgerMaster (PartyCode, PartyName, GroupId, PGroupId, ParentParty
    '2024-04-01', '', NULL, 'R', 0);
 
 INSERT INTO M_PartyWiseBillCondition (PartyCode, MaxAmount) VALUES
-  ('depot1', 10000000), ('puc1', 1000000), ('epc1', 1000000), ('av1', 1000000), ('cps1', 1000000), ('ss1', 1000000);
+  ('depot1', 10000000), ('puc1', 1000000), ('epc1', 1000000), ('av1', 1000000), ('cps1', 1000000), ('ss1', 1000000),
+  ('avb1', 1000000);
 INSERT INTO M_BillCondition (GroupId, MaxAmount) VALUES (1, 0), (2, 0), (3, 0), (4, 0), (7, 0), (8, 0);
 INSERT INTO M_RepurchaseFlag (Flag) VALUES (0);
 INSERT INTO M_PartyDiscount (GroupId, Commission) VALUES
-  (1, 0), (2, 10), (3, 12), (4, 10), (5, 0), (6, 0), (7, 8), (8, 15);
+  (1, 0), (2, 10), (3, 12), (4, 10), (5, 0), (6, 0), (7, 8), (8, 15), (9, 10);
 
 INSERT INTO M_Initials (CompId, RefType, Prefix, LastValue) VALUES
   (0, 'WC', 'WC', '1'), (1, 'ZALVOLOR', 'CNF', '1'), (1, 'SOBM', 'SOBM', '10000'), (2, 'PUC', 'PUC', '1'),

@@ -87,8 +87,9 @@ Partial Public Class frmBill
 
             CardAmt = 0
 ' This line is reached both by falling through and through GoTo. Either way, the payment mode
-' returns to cash and the cursor is restored.
+' returns to cash, Save is enabled again and the cursor is restored.
 TestExit:   rbByCash.Checked = True
+            cmbSave.Enabled = True
             Me.Cursor = Cursors.Default
         End If
     End Sub

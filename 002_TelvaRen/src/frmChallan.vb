@@ -520,6 +520,7 @@ Public Class frmChallan
         Dim dtDiscount As New DataTable, commission As Double
         Dim Cash As String
         Dim ds, Dsw As DataSet, dtblTax As DataTable
+        GroupId = 6
         If CheckStock(dtInward.Cell(rw, 2).Text) = True AndAlso LoadTax() = True Then
             dtblTax = New DataTable
             Dsw = New DataSet
@@ -560,7 +561,6 @@ Public Class frmChallan
                     commission = ItemRow("Commission")
                     rows = rows + 1
                 End While
-                GroupId = 6
                 If GroupId = 1 Then
                     BalAdd = DisCount / 2
                     DisCount = DisCount - BalAdd

@@ -784,6 +784,8 @@ Public Class frmOrderRecv
             FType = "SP"
         ElseIf GroupId = 7 Then
             FType = "C"
+        ElseIf GroupId = 9 Then
+            FType = "R"
         End If
     End Sub
 

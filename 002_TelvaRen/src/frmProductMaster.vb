@@ -248,8 +248,8 @@ Partial Public Class frmProductMaster
         End If
     End Sub
     ''' <summary>
-    ''' Mode False adds the eight headers for the first fill. Mode True is for refills from search,
-    ''' where the headers already exist.
+    ''' Mode False, or a list with no headers yet, adds the eight headers. Mode True is for refills
+    ''' from search, where the headers already exist.
     ''' </summary>
     Public Function FillList(ByRef Lvw As ListView, ByVal query As String, ByVal cnn As SqlClient.SqlConnection,
    ByRef Displayfld As String(), ByVal Mode As Boolean)
@@ -274,7 +274,7 @@ Partial Public Class frmProductMaster
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-        If Mode = False Then
+        If Mode = False Or Lvw.Columns.Count = 0 Then
             Lvw.Columns.Add(Displayfld(0).ToString(), 110, HorizontalAlignment.Left)
             Lvw.Columns.Add(Displayfld(1).ToString(), 120, HorizontalAlignment.Left)
             Lvw.Columns.Add(Displayfld(2).ToString(), 90, HorizontalAlignment.Left)

@@ -24,7 +24,10 @@ Public Class BillingTests
         Login("depot1", "PASS1")
         Menu("mnuBilling")
         TakeMessages()
-        Dim f = Child(Of TelvaRen.frmBill)()
+        Return PickParty(Child(Of TelvaRen.frmBill)())
+    End Function
+
+    Private Shared Function PickParty(ByVal f As TelvaRen.frmBill) As TelvaRen.frmBill
         Dim cat = CType(Member(f, "cmbCategory"), Windows.Forms.ComboBox)
         cat.SelectedValue = 2
         Key(cat, Keys.Enter)
@@ -110,10 +113,15 @@ Public Class BillingTests
                 Login("depot1", "PASS1")
                 Menu("mnuBilling")
                 TakeMessages()
-                CType(Member(Child(Of TelvaRen.frmBill)(), "cmbSave"), Button).PerformClick()
+                Dim b = Child(Of TelvaRen.frmBill)()
+                CType(Member(b, "cmbSave"), Button).PerformClick()
                 Assert.Equal("Are you sure you want to Save this Bill | Please Check Party Available Balance.", TakeMessages())
+                ' After the refusal the same form takes the party and the line, and saves.
+                AddLine(PickParty(b), 1, "HC10002", "1")
+                CType(Member(b, "cmbSave"), Button).PerformClick()
+                Assert.StartsWith("Are you sure you want to Save this Bill | Record Saved and BillNo is: CNF/depot1/", TakeMessages())
             End Sub)
-        Assert.Equal(count, Bills())
+        Assert.Equal(count + 1, Bills())
     End Sub
 
     ' General Bill: its menu item stays disabled, so the test runs the item's handler as its click would.

@@ -151,6 +151,13 @@ Public Class MasterBillingTests
                 Assert.Equal("1001|REF-7", Db.Scalar("Select ReturnTo+'|'+RefNo from TrnChallanMain where SReturnNo=@p0", no))
                 Assert.Equal(4, CInt(Db.Scalar("Select Sum(ReturnQty) from TrnChallanDetail where ChallanNo=@p0 and ProdId='HC10003'", no)))
                 Assert.Equal(4, CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where RefNo=@p0 and FCode='1001'", no)))
+                ' The next challan in the same form prices its first line at its own tax: DP 280 without 5% VAT.
+                Type(f, "txtSCode", "1001", Keys.Enter)
+                Line(f, "HC10001", 7, "1")
+                Said("Return Quantity must be greater then 0")
+                Assert.Equal("266.67", CType(Member(f, "dtInward"), FlexCell.Grid).Cell(1, 6).Text)
+                CType(Member(f, "cmbSave"), Button).PerformClick()
+                Assert.StartsWith("Goods Return No. isChallan/depot1/", TakeMessages())
             End Sub)
         Assert.Equal(stockBefore - 4, Stock("depot1", "HC10003"))
         ' An offer product: its offer window opens on each challan, also after an earlier one was closed.

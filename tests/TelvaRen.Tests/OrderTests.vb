@@ -17,13 +17,13 @@ Public Class OrderTests
         Return -1
     End Function
 
-    ' puc1 orders qty of HC10001 from its parent depot1; returns the messages shown.
-    Private Shared Function MakeOrder(ByVal qty As String) As String
-        Login("puc1", "PASS1")
+    ' The party (puc1 unless given) orders qty of the product from its parent; returns the messages shown.
+    Private Shared Function MakeOrder(ByVal qty As String, Optional ByVal party As String = "puc1", Optional ByVal prod As String = "HC10001") As String
+        Login(party, "PASS1")
         Menu("mnuOrder")
         Dim f = Child(Of TelvaRen.frmOrder)()
         Dim g = Member(f, "dtInward")
-        EnterCell(g, 1, 1, "HC10001")
+        EnterCell(g, 1, 1, prod)
         EnterCell(g, 1, 3, qty)
         CType(Member(f, "cmbSave"), Button).PerformClick()
         Return TakeMessages()
@@ -61,26 +61,26 @@ Public Class OrderTests
         Assert.Equal(1, CInt(Db.Scalar("Select Qty from TrnOrderDetail where OrderBy=@p0 and OrderNo=@p1 and ProductCode=@p2", "puc1", no, "HC10003")))
     End Sub
 
-    ' depot1 dispatches puc1's latest order in full; returns the bill number.
-    Private Shared Function ReceiveOrder(ByVal qty As String) As String
-        MakeOrder(qty)
-        Dim no = CInt(Db.Scalar("Select Max(OrderNo) from TrnOrderMain where OrderBy=@p0", "puc1"))
+    ' The parent (depot1 unless given) dispatches the party's new order in full; returns the bill number.
+    Private Shared Function ReceiveOrder(ByVal qty As String, Optional ByVal party As String = "puc1", Optional ByVal parent As String = "depot1", Optional ByVal prod As String = "HC10001") As String
+        Assert.Contains("Order Generated:-Order No.EZORD/" & party & "/", MakeOrder(qty, party, prod))
+        Dim no = CInt(Db.Scalar("Select Max(OrderNo) from TrnOrderMain where OrderBy=@p0", party))
         Fresh()
-        Login("depot1", "PASS1")
+        Login(parent, "PASS1")
         Menu("mnuOrderRecv")
         Dim f = Child(Of TelvaRen.frmOrderRecv)()
         Dim gr = Member(f, "dtGR"), g = Member(f, "dtInward")
-        Dim r = RowOf(gr, 2, "EZORD/puc1/" & no)
+        Dim r = RowOf(gr, 2, "EZORD/" & party & "/" & no)
         Assert.True(r > 0, "order listed")
         Tick(gr, r, 1)
-        Assert.Equal("HC10001", g.Cell(1, 2).Text)
+        Assert.Equal(prod, g.Cell(1, 2).Text)
         Tick(g, 1, 1)
         EnterCell(g, 1, 5, "B001")
         EnterCell(g, 1, 8, qty)
         CType(Member(f, "cmbSave"), Button).PerformClick()
-        Assert.Contains("RecordSaved and BillNo is:CNF/depot1/", TakeMessages())
-        Assert.Equal("D", CStr(Db.Scalar("Select OType from TrnOrderMain where OrderBy=@p0 and OrderNo=@p1", "puc1", no)))
-        Return CStr(Db.Scalar("Select BillNo from TrnOrderMain where OrderBy=@p0 and OrderNo=@p1", "puc1", no))
+        Assert.Contains("RecordSaved and BillNo is:", TakeMessages())
+        Assert.Equal("D", CStr(Db.Scalar("Select OType from TrnOrderMain where OrderBy=@p0 and OrderNo=@p1", party, no)))
+        Return CStr(Db.Scalar("Select BillNo from TrnOrderMain where OrderBy=@p0 and OrderNo=@p1", party, no))
     End Function
 
     <Fact>
@@ -93,19 +93,18 @@ Public Class OrderTests
                 Assert.Equal(4, CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where RefNo=@p0 and FCode=@p1", bill, "puc1")))
                 Assert.Equal(-4, CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where RefNo=@p0 and FCode=@p1", bill, "depot1")))
                 Assert.Equal(1008, CInt(Db.Scalar("Select Amount from TrnVoucher where RefNo=@p0 and DrTo=@p1", bill, "puc1")))
+                Assert.StartsWith("CNF/depot1/", bill)
             End Sub)
-        ' An Aarogya Vatika (av1) opens the order of its branch avb1.
-        Db.Exec("Insert into TrnOrderDetail(OrderNo,OrderBy,ProductCode,ProductName,Qty,Rate,Tax,Amount,TaxAmount,CardStatus,TaxType) Values(10001,'avb1','HC10002','AMLA POWDER',2,160,5,320,16,'N','V')")
-        Db.Exec("Insert into TrnOrderMain(GroupId,PGroupId,OrderNo,SOrderNo,OrderBy,OrderTo,OrderDate,ChDate,RefNo,ChNo,ChAmt,BankName,TotalAmount,OType) Values(9,4,10001,'EZORD/avb1/10001','avb1','av1',GetDate(),GetDate(),'',0,0,'',336,'O')")
+        ' An Aarogya Vatika (av1) receives the order of its branch avb1 and bills it as party type R.
+        Db.Exec("Insert into Im_CurrentStock(SupplierCode,RefNo,StockDate,FCode,ProdId,BatchCode,Qty,SType,ActiveStatus) values('depot1','AVTEST',GetDate(),'av1','HC10002','B001',10,'O','Y')")
         Run(Sub()
                 Fresh()
-                Login("av1", "PASS1")
-                Menu("mnuOrderRecv")
-                Dim f = Child(Of TelvaRen.frmOrderRecv)()
-                Dim gr = Member(f, "dtGR")
-                Tick(gr, RowOf(gr, 2, "EZORD/avb1/10001"), 1)
-                Assert.Equal("", TakeMessages())
-                Assert.Equal("HC10002", Member(f, "dtInward").Cell(1, 2).Text)
+                Dim bill = ReceiveOrder("2", "avb1", "av1", "HC10002")
+                Assert.Equal("avb1 R", CStr(Db.Scalar("Select FCode+' '+FType from TrnBillMain where BillNo=@p0 and SoldBy=@p1", bill, "av1")))
+                Assert.Equal(2, CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where RefNo=@p0 and FCode=@p1", bill, "avb1")))
+                Assert.Equal(-2, CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where RefNo=@p0 and FCode=@p1", bill, "av1")))
+                ' 2 at DP 160 less the branch's 10% commission, tax included.
+                Assert.Equal(288, CInt(Db.Scalar("Select Amount from TrnVoucher where RefNo=@p0 and DrTo=@p1 and CrTo=@p2", bill, "avb1", "av1")))
             End Sub)
     End Sub
 

@@ -86,6 +86,12 @@ Public Class RegistrationTests
                 Assert.Equal("", TakeMessages())
                 Assert.Equal(1, found.Count)
                 Assert.Equal({code, "Not Available"}, {found(0).Text, found(0).SubItems(5).Text})
+                ' The list shows its eight headers, and Enter on the row loads the product into the form.
+                Assert.Equal(8, CType(Member(f, "lvwBispl"), ListView).Columns.Count)
+                Ctl(f, "txtProdName").Text = ""
+                found(0).Selected = True
+                GetType(Control).GetMethod("OnKeyPress", Flags).Invoke(Member(f, "lvwBispl"), {New KeyPressEventArgs(ChrW(Keys.Enter))})
+                Assert.Equal({code, name}, {Ctl(f, "txtProdCode").Text, Ctl(f, "txtProdName").Text})
             End Sub)
     End Sub
 
