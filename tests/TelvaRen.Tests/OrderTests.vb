@@ -61,8 +61,8 @@ Public Class OrderTests
         Assert.Equal(1, CInt(Db.Scalar("Select Qty from TrnOrderDetail where OrderBy=@p0 and OrderNo=@p1 and ProductCode=@p2", "puc1", no, "HC10003")))
     End Sub
 
-    ' The parent (depot1 unless given) dispatches the party's new order in full; returns the bill number.
-    Private Shared Function ReceiveOrder(ByVal qty As String, Optional ByVal party As String = "puc1", Optional ByVal parent As String = "depot1", Optional ByVal prod As String = "HC10001") As String
+    ' The parent (depot1 unless given) dispatches the party's new order in full under its bill prefix; returns the bill number.
+    Private Shared Function ReceiveOrder(ByVal qty As String, Optional ByVal party As String = "puc1", Optional ByVal parent As String = "depot1", Optional ByVal prod As String = "HC10001", Optional ByVal prefix As String = "CNF") As String
         Assert.Contains("Order Generated:-Order No.EZORD/" & party & "/", MakeOrder(qty, party, prod))
         Dim no = CInt(Db.Scalar("Select Max(OrderNo) from TrnOrderMain where OrderBy=@p0", party))
         Fresh()
@@ -78,7 +78,7 @@ Public Class OrderTests
         EnterCell(g, 1, 5, "B001")
         EnterCell(g, 1, 8, qty)
         CType(Member(f, "cmbSave"), Button).PerformClick()
-        Assert.Contains("RecordSaved and BillNo is:", TakeMessages())
+        Assert.Contains("RecordSaved and BillNo is:" & prefix & "/" & parent & "/", TakeMessages())
         Assert.Equal("D", CStr(Db.Scalar("Select OType from TrnOrderMain where OrderBy=@p0 and OrderNo=@p1", party, no)))
         Return CStr(Db.Scalar("Select BillNo from TrnOrderMain where OrderBy=@p0 and OrderNo=@p1", party, no))
     End Function
@@ -93,13 +93,12 @@ Public Class OrderTests
                 Assert.Equal(4, CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where RefNo=@p0 and FCode=@p1", bill, "puc1")))
                 Assert.Equal(-4, CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where RefNo=@p0 and FCode=@p1", bill, "depot1")))
                 Assert.Equal(1008, CInt(Db.Scalar("Select Amount from TrnVoucher where RefNo=@p0 and DrTo=@p1", bill, "puc1")))
-                Assert.StartsWith("CNF/depot1/", bill)
             End Sub)
         ' An Aarogya Vatika (av1) receives the order of its branch avb1 and bills it as party type R.
         Db.Exec("Insert into Im_CurrentStock(SupplierCode,RefNo,StockDate,FCode,ProdId,BatchCode,Qty,SType,ActiveStatus) values('depot1','AVTEST',GetDate(),'av1','HC10002','B001',10,'O','Y')")
         Run(Sub()
                 Fresh()
-                Dim bill = ReceiveOrder("2", "avb1", "av1", "HC10002")
+                Dim bill = ReceiveOrder("2", "avb1", "av1", "HC10002", "MPUC")
                 Assert.Equal("avb1 R", CStr(Db.Scalar("Select FCode+' '+FType from TrnBillMain where BillNo=@p0 and SoldBy=@p1", bill, "av1")))
                 Assert.Equal(2, CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where RefNo=@p0 and FCode=@p1", bill, "avb1")))
                 Assert.Equal(-2, CInt(Db.Scalar("Select Sum(Qty) from Im_CurrentStock where RefNo=@p0 and FCode=@p1", bill, "av1")))
