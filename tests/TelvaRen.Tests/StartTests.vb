@@ -134,16 +134,20 @@ Public Class StartTests
         IO.File.Delete(IO.Path.Combine(bin, "update-note.txt"))
     End Sub
 
-    ' Ends the programs started with this file name (under Mono their process name is mono's).
+    ' Ends the programs this test process started with this file name (under Mono their process name is mono's),
+    ' found by their parent id, the fourth field of /proc/<id>/stat; others on the machine are left running.
     Private Shared Function KillStarted(ByVal exe As String) As Boolean
         Dim found = False
+        Dim self = Process.GetCurrentProcess().Id
         For Each p In Process.GetProcesses()
-            Dim cmd = ""
+            Dim cmd = "", parent = ""
             Try
                 cmd = IO.File.ReadAllText("/proc/" & p.Id & "/cmdline")
+                Dim stat = IO.File.ReadAllText("/proc/" & p.Id & "/stat")
+                parent = stat.Substring(stat.LastIndexOf(")"c) + 2).Split(" "c)(1)
             Catch
             End Try
-            If cmd.Contains(exe) AndAlso p.Id <> Process.GetCurrentProcess().Id Then
+            If cmd.Contains(exe) AndAlso parent = self.ToString() Then
                 p.Kill()
                 found = True
             End If
