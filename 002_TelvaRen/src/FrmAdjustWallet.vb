@@ -12,12 +12,19 @@ Public Class FrmAdjustWallet
         Clear()
         BtnSave.Enabled = False
     End Sub
+    Private Sub FrmAdjustWallet_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        Dim img As Image = PnlBorder.BackgroundImage
+        PnlBorder.BackgroundImage = Nothing
+        If img IsNot Nothing Then img.Dispose()
+    End Sub
     Private Sub CtrImg()
         ctr(2) = PnlBorder
         ctr(3) = Me
     End Sub
     Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object)
-        ctr(2).BackgroundImage = Image.FromFile(imgpath)
+        Using img As Image = Image.FromFile(imgpath)
+            ctr(2).BackgroundImage = New Bitmap(img)
+        End Using
     End Function
 
     Private Sub FrmAdjustWallet_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
@@ -41,7 +48,7 @@ Public Class FrmAdjustWallet
         BtnSave.Enabled = False
         Cursor = Cursors.WaitCursor
 
-        If TxtAmount.Text = "" Or TxtAmount.Text = 0 Or TxtAvailBal.Text = "" Or TxtAvailBal.Text = 0 Then
+        If TxtAmount.Text = "" OrElse Not IsNumeric(TxtAmount.Text) OrElse TxtAmount.Text = 0 OrElse TxtAvailBal.Text = "" OrElse Not IsNumeric(TxtAvailBal.Text) OrElse TxtAvailBal.Text = 0 Then
             MsgBox("Zero Amount OR Balance Encashment Can't be Saved.", MsgBoxStyle.Critical, "Please Check!!!")
             TxtIdNo.SelectAll()
             TxtIdNo.Focus()
@@ -72,12 +79,16 @@ Public Class FrmAdjustWallet
         Call Save_Record()
 L1:
         Cursor = Cursors.Arrow
-        BtnSave.Enabled = True
+        BtnSave.Enabled = (TxtIBCName.Text <> "")
         LblWait.Visible = False
     End Sub
     Private Sub TxtIdNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtIdNo.KeyDown
         If e.KeyCode = Keys.Enter Then
         End If
+    End Sub
+
+    Private Sub TxtIdNo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtIdNo.TextChanged
+        BtnSave.Enabled = False
     End Sub
 
     Private Sub TxtPassword_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtPassword.KeyDown
@@ -122,8 +133,7 @@ L1:
                     TxtAvailBal.Text = 0
                     TxtAmount.Text = 0
                     TxtIBCName.Text = ds.Tables("M_MemberMaster").Rows(0)("MemName")
-                    Call Get_MemberBalance(MemFormNo, "E")
-                    Return True
+                    Return Get_MemberBalance(MemFormNo, "E")
 
                 ElseIf TxtIdNo.Text = "" Then
                     MsgBox("Please Enter Id No First.", MsgBoxStyle.Critical, "Please Enter!!!")
@@ -230,7 +240,7 @@ L1:
                 TxtRemainBal.Text = RemainBal
             End If
 
-            If TotAmount > Bal Then
+            If TotAmount > Bal Or TotAmount < 0 Then
                 MsgBox("Cash Amount Can't be greater than Available Balance.", MsgBoxStyle.Exclamation, "Please Check!!!")
                 TxtAmount.Text = 0
                 TxtRemainBal.Text = TxtAvailBal.Text

@@ -72,6 +72,10 @@ Public Class WalletTests
                 Assert.Equal(-100D, CDec(Db.Scalar("Select Amount From M_CouponSalesDetail Where RefNo=@p0 And AType='E' And FormNo=1001", CStr(vch))))
                 Assert.Equal(100D, CDec(Db.Scalar("Select Amount From TrnVoucher Where VoucherNo=@p0 And DrTo='1001'", vch)))
                 Assert.Equal(before - 100, CDbl(Db.Scalar(SumOf & "M_CouponSalesDetail Where AType='E' And FormNo=1001")))
+                ' A negative amount is refused, so it cannot credit the wallet.
+                Encash(-50)
+                Assert.Equal("Cash Amount Can't be greater than Available Balance. | Zero Amount OR Balance Encashment Can't be Saved.", TakeMessages())
+                Assert.Equal(before - 100, CDbl(Db.Scalar(SumOf & "M_CouponSalesDetail Where AType='E' And FormNo=1001")))
             End Sub)
     End Sub
 
