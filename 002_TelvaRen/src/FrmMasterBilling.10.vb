@@ -105,7 +105,7 @@ Partial Public Class FrmMasterBilling
     End Sub
 
     Private Sub dtInward_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtInward.Validated
-        If dtInward.Cell(rw, 8) Is "" Then
+        If dtInward.Cell(rw, 1).Text <> "" And dtInward.Cell(rw, 8).Text = "" Then
             MsgBox("Please Fill Qty")
         End If
     End Sub
@@ -125,6 +125,8 @@ Partial Public Class FrmMasterBilling
             Qry = "Select a.ProdId,b.BatchNo,a.ProductName from M_ProductMaster as a,M_BatchMaster as b where a.ProdId=b.ProdId and a.ProductName like '" & txtSearch.Text.Replace("'", "''") & "%'"
         ElseIf cmbCondition.Text = "Show All" Then
             Qry = "Select a.ProdId,b.BatchNo,a.ProductName from M_ProductMaster as a,M_BatchMaster as b where a.ProdId=b.ProdId "
+        Else
+            Exit Sub
         End If
 
         Str = MyWs.GetRow(Qry, DsnName, UserName, Passw)
@@ -154,8 +156,9 @@ Partial Public Class FrmMasterBilling
             Next
 A1:
         Else
+            dtSearch.Rows = 1
+            dtSearch.Rows = 2
             dtSearch.Cell(1, 3).Text = "No Product Found,please try again!!"
-            txtSearch.Text = dtSearch.Row(dtSearch.DisplayRowNumber).Position
         End If
     End Sub
 
