@@ -39,7 +39,7 @@ Partial Public Class FrmMasterBilling
 
         ' A voucher of 0 unticks the checkbox.
         If IsProdVoucher = True Then
-            If CDbl(txtCrLimit.Text) = 0 Then 'If PVoucher disbalepfor 0 amount
+            If txtCrLimit.Text = "" OrElse CDbl(txtCrLimit.Text) = 0 Then 'If PVoucher disbalepfor 0 amount
                 txtCrLimit.Text = 0
                 ChKBxProdVoucher.Checked = False
             End If
@@ -122,12 +122,13 @@ Partial Public Class FrmMasterBilling
             End If
         End If
         If IsProdVoucher = True Then
-            If CDbl(TxtEnterEMoney.Text) = 0 Then 'If PVoucher disbalepfor 0 amount
+            If TxtEnterEMoney.Text = "" OrElse CDbl(TxtEnterEMoney.Text) = 0 Then 'If PVoucher disbalepfor 0 amount
                 TxtEnterEMoney.Text = 0
                 ChkBxEMoney.Checked = False
             End If
         End If
 
+        txtCashAmt.Text = 0
         If txtPayable.Text = "" Then txtPayable.Text = 0
         If CDbl(txtPayable.Text) <= CDbl(TxtAvailEMoney.Text) Then
             txtCardAmt.Text = CDbl(txtNetPayable.Text)
