@@ -194,7 +194,12 @@ Partial Public Class FrmMasterBilling
         MyWs.RetrData(ds, "M_CouponSalesDetail", strSql, DsnName, UserName, Passw)
         If ds.Tables("M_CouponSalesDetail").Rows.Count > 0 Then
             If IsDBNull(ds.Tables("M_CouponSalesDetail").Rows(0).Item("Amount")) Then
-                txtBal.Text = 0
+                If AType = "V" Then
+                    txtBal.Text = 0
+                Else
+                    VeldatoMoney = 0
+                    TxtAvailEMoney.Text = 0
+                End If
             Else
                 ' A "V" row fills the voucher balance box. Any other type goes to the e-money
                 ' balance and its box.
