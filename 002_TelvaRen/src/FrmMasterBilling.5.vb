@@ -71,7 +71,7 @@ Partial Public Class FrmMasterBilling
                         dtInward.Cell(rw, 11).Text = ProdTax
                     Next
                     If ch = 0 Then
-                        TaxType = "CST"
+                        If rbWithCForm.Checked = False Then TaxType = "CST"
                         Return True
                     Else
                         TaxType = "CST"
@@ -102,7 +102,7 @@ Partial Public Class FrmMasterBilling
                             dtInward.Cell(rw, 11).Text = ProdTax
                         Next
                         If ch = 0 Then
-                            TaxType = "VAT"
+                            If rbWithCForm.Checked = False Then TaxType = "VAT"
                             Return True
                         Else
                             TaxType = "VAT"
@@ -273,7 +273,7 @@ Partial Public Class FrmMasterBilling
             If Card <= Bal Then
                 Me.txtCardAmt.Text = Me.txtNetPayable.Text
                 Me.txtCashAmt.Text = 0
-                Me.txtAvalBal.Text = CDbl(Me.txtCrLimit.Text) - Card
+                Me.txtAvalBal.Text = Bal - Card
             Else
                 Me.txtCashAmt.Text = Card - Bal
                 Me.txtCardAmt.Text = Me.txtBal.Text
@@ -290,7 +290,7 @@ Partial Public Class FrmMasterBilling
     Function ChkOffer(ByVal ProductCode As String) As Boolean
         Dim DsOffer As New DataTable
         Dim ds As New DataSet
-        Dim ParentProductCode, SubProductCode As String
+        Dim ParentProductCode As String
         Dim da As SqlDataAdapter
         Dim StrQry As String
         ' The extra grid row is the one GetOfferQty fills as rw + 1. It is added before the
@@ -330,14 +330,14 @@ Partial Public Class FrmMasterBilling
         MyWs.RetrData(ds2, "ChildProductRegistration", StrQry, DsnName, UserName, Passw)
         ParentProdQty = ds2.Tables("ChildProductRegistration").Rows(0)("ParentProdQty")
         SubProdQty = ds2.Tables("ChildProductRegistration").Rows(0)("SubProdQty")
-        ' The free quantity is scaled from the billed quantity and rounded by CInt. For example,
-        ' PQty 5 with ParentProdQty 2 and SubProdQty 1 gives 2.5, which becomes 2.
-        OfferQty = CInt((PQty / (ParentProdQty)) * SubProdQty)
+        ' The free quantity counts whole offer units. For example, PQty 5 with ParentProdQty 2 and
+        ' SubProdQty 1 gives 2.
+        OfferQty = (PQty \ ParentProdQty) * SubProdQty
         dtInward.Cell(rw + 1, 8).Text = OfferQty
         dtInward.Cell(rw + 1, 12).Text = dtInward.Cell(rw + 1, 6).DoubleValue * dtInward.Cell(rw + 1, 8).DoubleValue
-        ' Column 7 of the offer row is overwritten with quantity times its own value, so it holds
-        ' a per-unit figure only until this runs.
-        dtInward.Cell(rw + 1, 7).Text = dtInward.Cell(rw + 1, 8).IntegerValue * dtInward.Cell(rw + 1, 7).DoubleValue
+        ' Column 9 receives the line BV. Column 7 stays a per-unit value, so CalculateAmount can
+        ' reuse it.
+        dtInward.Cell(rw + 1, 9).Text = dtInward.Cell(rw + 1, 8).IntegerValue * dtInward.Cell(rw + 1, 7).DoubleValue
         ' Unlike CalculateAmount, this tax is not rounded to two decimals.
         dtInward.Cell(rw + 1, 13).Text = dtInward.Cell(rw + 1, 12).DoubleValue * dtInward.Cell(rw + 1, 11).DoubleValue / 100
         dtInward.Cell(rw + 1, 14).Text = dtInward.Cell(rw + 1, 12).DoubleValue + dtInward.Cell(rw + 1, 13).DoubleValue
