@@ -59,6 +59,7 @@ Partial Public Class FrmMasterBilling
                 MyQry = "DECLARE @TranName VARCHAR(20);SELECT @TranName = 'MyTransaction';BEGIN TRANSACTION @TranName;" & _
                      "Update M_FormGeneration Set ChallanNo='" & InvoiceNo & "',LastModified='Y',Fcode='" & PartyCode & "',SoldBy='" & SellerCode & "',ActiveStatus='Y',Remarks='Bill Issued To" & PartyCode & _
                      "'where FormNo in(Select Top " & Qty & " FormNo from M_FormGeneration where GeneratedBy='Y' and Fcode='" & SellerCode & "' and ActiveStatus='N' and ProdId='" & ProdCode & "' Order By FormNo);" & _
+                     "Delete from TrnFormGeneration where InvoiceNo in('" & InvoiceNo & "');" & _
                      "Insert Into TrnFormGeneration(FormNo,InvoiceNo,FCode,SoldBy,Remarks,RecTimeStamp) (Select FormNo,ChallanNo,FCode,SoldBy,'' as Remarks,GetDate() as RecTimeStamp from M_Formgeneration where ChallanNo='" & InvoiceNo & "')COMMIT TRANSACTION MyTransaction"
             ElseIf LId = 8 And GroupId = 6 Then
                 MyQry = "DECLARE @TranName VARCHAR(20);SELECT @TranName = 'MyTransaction';BEGIN TRANSACTION @TranName;" & _
@@ -86,7 +87,7 @@ Partial Public Class FrmMasterBilling
             If MyTb.Rows.Count > 0 Then
                 Dim j, i As Integer
                 Dim tmp As Integer
-                For i = 0 To dtInward.Cell(rw, 8).IntegerValue - 1
+                For i = 0 To Min(dtInward.Cell(rw, 8).IntegerValue, MyTb.Rows.Count) - 1
                     If j = 0 Then
                         j = MyTb.Rows(i)("FormNo")
                         CntSeries = MyTb.Rows(i)("FormNo")
@@ -209,6 +210,7 @@ Partial Public Class FrmMasterBilling
         SCard.SecCode = "<SCARD_SEC_CODE>"
         SCard.PinNo = "<SCARD_PIN>"
         SCard.Connect()
+        Try
         If SCard.PinVerify = False Then
             MsgBox("This is not a Valid Card", MsgBoxStyle.Information, "Illegal Operation")
             SCard.Disconnect()
@@ -227,6 +229,10 @@ Partial Public Class FrmMasterBilling
         CCode = txtScard.Text
         txtScard.Text = SCard.DecryptData(Trim(CCode))
         CCode = txtScard.Text
+        Catch ex As Exception
+            SCard.Disconnect()
+            Throw
+        End Try
         SCard.Disconnect()
         tmp = MyWs.Login(CNo, DsnName, UserName, Passw, CVersion)
         If tmp <> "OK" Then
