@@ -41,7 +41,7 @@ Partial Public Class FrmMasterBilling
             Exit Sub
         End If
         'Autogenerate BillNo
-        GenerateBillNo()
+        If GenerateBillNo() = "" Then Exit Sub
         'Get FType
         GetFtype()
         'End

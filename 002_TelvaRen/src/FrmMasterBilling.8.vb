@@ -60,7 +60,7 @@ Partial Public Class FrmMasterBilling
             RefStr = "Select * from M_Initials where CompId=1 and RefType='ZALVOLOR'"
         ElseIf LId = 8 Then
             RefStr = "Select * from M_Initials where CompId=8 and RefType='Shoppy'"
-        ElseIf LId = 2 Or LId = 3 Or LId = 4 Or LId >= 7 Then
+        ElseIf LId = 2 Then
             RefStr = "Select * from M_Initials where CompId=2 and RefType='PUC'"
         ElseIf LId = 3 Then
             RefStr = "Select * from M_Initials where CompId=3 and RefType='ADC'"
@@ -73,6 +73,7 @@ Partial Public Class FrmMasterBilling
             MyWs.RetrData(ds, "M_Initials", RefStr, DsnName, UserName, Passw)
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Function
         End Try
         ' The serial is per seller: one more than the highest SBillNo saved for SoldCode, or 1
         ' when the seller has no bills yet. For example, a highest of 41 gives 42.
@@ -267,7 +268,7 @@ ResetSave:
             dtable.Columns.Add(Displayfld(3))
             dtable.Columns.Add(Displayfld(4))
             dtable.Columns.Add(Displayfld(5))
-            SqlDataAdap.Fill(ListDs)
+            SqlDataAdap.Fill(dtable)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
