@@ -67,7 +67,7 @@ Partial Public Class FrmMasterBilling
 
     Private Sub dtInward_LeaveRow(ByVal Sender As Object, ByVal e As FlexCell.Grid.LeaveRowEventArgs) Handles dtInward.LeaveRow
         If dtInward.Cell(rw, 1).Text = "" Then
-            dtInward.Rows = dtInward.Rows - 1
+            dtInward.Row(rw).Delete()
         End If
     End Sub
     Private Sub lvwBispl_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lvwBispl.KeyDown
@@ -113,7 +113,7 @@ Partial Public Class FrmMasterBilling
                 Else
                     n = dtInward.Rows
                     For i = 1 To n - 1
-                        If UCase(dtInward.Cell(i - 1, 1).Text) = LeaseStrt And UCase(dtInward.Cell(i - 1, 2).Text) = LeaseEnd Then
+                        If i - 1 <> rw And UCase(dtInward.Cell(i - 1, 1).Text) = LeaseStrt And UCase(dtInward.Cell(i - 1, 2).Text) = LeaseEnd Then
                             MsgBox("Product '" & dtInward.Cell(rw, 1).Text & "' With Batch No. '" & dtInward.Cell(rw, 2).Text & "' exists already.", MsgBoxStyle.Critical)
                             CheckDuplicate = True
                             dtInward.Cell(rw, 1).Text = ""
