@@ -70,6 +70,7 @@ Public Class FrmPaymentRequest
     Private Sub Save_Record()
         Dim Narration As String
         Dim ReqNo As Integer
+        Dim Inserted As Boolean = False
         Dim sql_string As String = ""
         FType = "M"
         Narration = "TorbeRo Encashment."
@@ -87,15 +88,17 @@ Public Class FrmPaymentRequest
             ' the SQL never gets a comma decimal.
             sql_string = sql_string & 0 & ",'" & Replace(Trim(TxtBankName.Text), "'", "''") & "','" & Replace(Trim(TxtAcNo.Text), "'", "''") & "'," & Amount.ToString(Globalization.CultureInfo.InvariantCulture) & ",'" & Replace(Trim(TxtNarration.Text), "'", "''") & "')"
             MyWs.FireQuery(sql_string, DsnName, UserName, Passw)
+            Inserted = True
             MsgBox("Record Saved Successfully!.", MsgBoxStyle.Information, "Saved!!!")
             Call Clear()
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            ' Removes any row already written under this ReqNo. If MaxCode failed first, ReqNo is
-            ' still 0.
-            sql_string = "Delete From TrnPartyPaymentRequest Where ReqNo='" & ReqNo & "'"
-            MyWs.FireQuery(sql_string, DsnName, UserName, Passw)
+            ' Removes the row this save wrote under this ReqNo, only if its insert went through.
+            If Inserted Then
+                sql_string = "Delete From TrnPartyPaymentRequest Where ReqNo='" & ReqNo & "'"
+                MyWs.FireQuery(sql_string, DsnName, UserName, Passw)
+            End If
         End Try
 
     End Sub
