@@ -119,16 +119,17 @@ Public Class FrmRptIdWisePaySummary
                 For lCtr As Integer = 0 To MyDs.Tables("PaymentSummary").Rows.Count - 1
                     RwNo = RwNo + 1
                     GrdData.Rows += 1
-                    GrdData.Cell(RwNo, 1).Text = MyDs.Tables("PaymentSummary").Rows(lCtr)("PartyCode")
-                    GrdData.Cell(RwNo, 2).Text = MyDs.Tables("PaymentSummary").Rows(lCtr)("PartyName")
-                    GrdData.Cell(RwNo, 3).Text = MyDs.Tables("PaymentSummary").Rows(lCtr)("RefNo")
+                    GrdData.Cell(RwNo, 1).Text = MyDs.Tables("PaymentSummary").Rows(lCtr)("PartyCode").ToString()
+                    GrdData.Cell(RwNo, 2).Text = MyDs.Tables("PaymentSummary").Rows(lCtr)("PartyName").ToString()
+                    GrdData.Cell(RwNo, 3).Text = MyDs.Tables("PaymentSummary").Rows(lCtr)("RefNo").ToString()
                     GrdData.Cell(RwNo, 4).Text = Format(MyDs.Tables("PaymentSummary").Rows(lCtr)("Date"), "dd-MMM-yyyy")
-                    GrdData.Cell(RwNo, 5).Text = MyDs.Tables("PaymentSummary").Rows(lCtr)("Amount")
-                    GrdData.Cell(RwNo, 6).Text = MyDs.Tables("PaymentSummary").Rows(lCtr)("Narration")
-                    GrdData.Cell(RwNo, 7).Text = MyDs.Tables("PaymentSummary").Rows(lCtr)("PayType")
+                    GrdData.Cell(RwNo, 5).Text = MyDs.Tables("PaymentSummary").Rows(lCtr)("Amount").ToString()
+                    GrdData.Cell(RwNo, 6).Text = MyDs.Tables("PaymentSummary").Rows(lCtr)("Narration").ToString()
+                    GrdData.Cell(RwNo, 7).Text = MyDs.Tables("PaymentSummary").Rows(lCtr)("PayType").ToString()
                 Next
                 LblTotalRecords.Text = RwNo
             Else
+                LblTotalRecords.Text = RwNo
                 MsgBox("No Record Found!!!", MsgBoxStyle.Exclamation, "Sorry!")
                 TxtIDNo.Focus()
             End If
