@@ -65,7 +65,6 @@ Public Class frmStockReceive
             .Cell(0, 9).Text = "Amount"
             .Column(1).CellType = Grid.CellTypeEnum.CheckBox
             .Column(5).Mask = CType(6, Grid.MaskEnum)
-            .Column(17).Width = 0
         End With
     End Sub
     Private Sub LoadBill()
@@ -96,9 +95,7 @@ Public Class frmStockReceive
         Dim Sql As String = "Select ProductId as 'Product Code',ProductName as 'Product Name',BatchNo as 'Batch No',Qty,Rate,Tax as 'VAT/CST',TaxAmount as 'Tax Amount',NetAmount as 'Amount' from TrnBillDetails where BillNo='" + Replace(dtGR.Cell(GrRw, 2).Text, "'", "''") + "'"
         Try
             MyWs.RetrData(Dst, "TrnBillDetails", Sql, DsnName, UserName, Passw)
-            If Dst.Tables("TrnBillDetails").Rows.Count > 0 Then
-                dtInward.DataSource = Dst.Tables("TrnBillDetails")
-            End If
+            dtInward.DataSource = Dst.Tables("TrnBillDetails")
         Catch exp As Exception
             MsgBox(exp.Message)
         End Try
