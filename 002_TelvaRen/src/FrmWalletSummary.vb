@@ -19,10 +19,22 @@ Public Class FrmWalletSummary
         ctr(3) = Me
     End Sub
     Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object) As Object
-        ctr(1).BackgroundImage = Image.FromFile(imgpath)
-        ctr(2).BackgroundImage = Image.FromFile(imgpath)
-        ctr(3).BackgroundImage = Image.FromFile(imgpath)
+        Dim img As Image
+        Using src As Image = Image.FromFile(imgpath)
+            img = New Bitmap(src)
+        End Using
+        ctr(1).BackgroundImage = img
+        ctr(2).BackgroundImage = img
+        ctr(3).BackgroundImage = img
     End Function
+
+    Private Sub FrmWalletSummary_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Dim img As Image = Me.BackgroundImage
+        pnlControls.BackgroundImage = Nothing
+        pnlBorder.BackgroundImage = Nothing
+        Me.BackgroundImage = Nothing
+        If img IsNot Nothing Then img.Dispose()
+    End Sub
 
     Private Sub FrmWalletSummary_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If (e.KeyCode = Keys.Escape) Then
