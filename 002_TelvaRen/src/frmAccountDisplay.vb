@@ -44,6 +44,11 @@ Public Class frmAccountDisplay
         ctr(2).BackgroundImage = Image.FromFile(imgpath)
         ctr(3).BackgroundImage = Image.FromFile(imgpath)
     End Function
+    Private Sub frmAccountDisplay_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        For Each c As Control In New Control() {pnlControls, pnlBorder, Me}
+            If c.BackgroundImage IsNot Nothing Then c.BackgroundImage.Dispose()
+        Next
+    End Sub
     Private Sub cmbPType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
@@ -97,9 +102,12 @@ Public Class frmAccountDisplay
             ' Disabled while the report builds so a second click cannot start another.
             cmdShow.Enabled = False
             Cursor = Cursors.WaitCursor
-            Call PrintReport()
-            cmdShow.Enabled = True
-            Cursor = Cursors.Default
+            Try
+                Call PrintReport()
+            Finally
+                cmdShow.Enabled = True
+                Cursor = Cursors.Default
+            End Try
         End If
     End Sub
 
