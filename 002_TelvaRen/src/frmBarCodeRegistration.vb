@@ -39,7 +39,6 @@ Public Class frmBarCodeRegistration
             .Column(7).Width = 150
             .Column(8).Width = 150
 
-            .Column(13).CellType = FlexCell.Grid.CellTypeEnum.cellDropDownList
             .ComboBox(6).AutoComplete = True
             .ComboBox(6).Items.Add("Own")
             .ComboBox(6).Items.Add("Other Company")
@@ -92,12 +91,14 @@ Public Class frmBarCodeRegistration
         MyStrQry = "Select * from M_BatchMaster where ProdId='" & Replace(ProductCode, "'", "''") & "' and SupplierCode='" & Replace(dtInward.Cell(rw, 2).Text, "'", "''") & "' and Company='R'"
 
         MyWs.RetrData(MySet, "M_BatchMaster", MyStrQry, DsnName, UserName, Passw)
-        ' When no batch matches, the column 5 list keeps whatever it was last bound to.
+        ' When no batch matches, the column 5 list is bound to the empty result.
         If MySet.Tables("M_BatchMaster").Rows.Count > 0 Then
             dtInward.ComboBox(5).AutoComplete = True
             dtInward.ComboBox(5).DataSource = MySet.Tables("M_BatchMaster")
             dtInward.ComboBox(5).DisplayMember = "BatchNo"
             dtInward.ComboBox(5).ValueMember = "BatchNo"
+        Else
+            dtInward.ComboBox(5).DataSource = MySet.Tables("M_BatchMaster")
         End If
 
     End Function
@@ -115,8 +116,8 @@ Public Class frmBarCodeRegistration
     End Sub
 
     Private Sub dtInward_LeaveRow(ByVal Sender As System.Object, ByVal e As FlexCell.Grid.LeaveRowEventArgs) Handles dtInward.LeaveRow
-        ' The grid is shrunk by one whenever the row being left has no supplier.
-        If dtInward.Cell(rw, 1).Text = "" Then
+        ' The grid is shrunk by one whenever the row being left is the last row and has no supplier.
+        If rw = dtInward.Rows - 1 AndAlso dtInward.Cell(rw, 1).Text = "" Then
             dtInward.Rows = dtInward.Rows - 1
         End If
     End Sub
