@@ -268,7 +268,7 @@ Public Class frmBatchMaster
                 If dtInward.Cell(rw, 5).Text = "" Then
                     MsgBox("Please Enter Batch No.")
                     Me.dtInward.Focus()
-                    dtInward.Cell(rw, 4).SetFocus()
+                    dtInward.Cell(rw, 5).SetFocus()
                     Exit Sub
                 End If
             End If
@@ -426,7 +426,11 @@ Public Class frmBatchMaster
                 .Item("SupplierCode") = Trim(dtInward.Cell(rw, 2).Text)
                 .Item("BatchNo") = Trim(dtInward.Cell(rw, 5).Text)
                 .Item("ProdId") = Trim(dtInward.Cell(rw, 4).Text)
-                .Item("MfgDate") = CDate(dtInward.Cell(rw, 7).Text)
+                If dtInward.Cell(rw, 7).Text = "" Then
+                    .Item("MfgDate") = DBNull.Value
+                Else
+                    .Item("MfgDate") = CDate(dtInward.Cell(rw, 7).Text)
+                End If
                 .Item("ExpDate") = dtInward.Cell(rw, 8).Text
                 .Item("IsExpired") = Trim(dtInward.Cell(rw, 6).Text)
                 .Item("Mrp") = dtInward.Cell(rw, 9).DoubleValue
@@ -435,6 +439,7 @@ Public Class frmBatchMaster
                 .Item("Dp") = Trim(dtInward.Cell(rw, 12).DoubleValue)
                 .Item("Bv") = Trim(dtInward.Cell(rw, 13).DoubleValue)
                 .Item("Remarks") = Trim(dtInward.Cell(rw, 14).Text)
+                If dtInward.Cell(rw, 15).Text <> "" Then .Item("ActiveStatus") = Trim(dtInward.Cell(rw, 15).Text)
                 .Item("Company") = "R"
 
             End With
@@ -444,8 +449,8 @@ Public Class frmBatchMaster
             Else
                 DsD.Tables("M_BatchMaster").Rows.Add(DrBatch)
             End If
-            ' An exception on one row is swallowed and the loop carries on. The completion message
-            ' below is shown either way.
+            ' An exception on a row is shown and saving stops there, before the completion message
+            ' below.
             Try
                 MyWs.SaveData(DsD, "M_BatchMaster", "Select * from M_BatchMaster where ActiveStatus='Y' and ProdId='" & Replace(dtInward.Cell(rw, 4).Text, "'", "''") & "' and SupplierCode='" & Replace(dtInward.Cell(rw, 1).Text, "'", "''") & "'", DsnName, UserName, Passw, sql)
                 ' A non-empty sql returned by SaveData is shown to the user.
@@ -453,7 +458,8 @@ Public Class frmBatchMaster
                     MsgBox(sql, MsgBoxStyle.Information, "Northwind..Batch Registration")
                 End If
             Catch ex As Exception
-
+                MsgBox(ex.Message)
+                Exit Sub
             End Try
         Next
         MsgBox("Batch Generated", MsgBoxStyle.Information, "SOBMOnline...Batch Registration")
@@ -493,11 +499,17 @@ Public Class frmBatchMaster
         dtInward.Cell(rw, 5).Text = lvwBispl.SelectedItems(0).SubItems(3).Text
         dtInward.Cell(rw, 7).Text = lvwBispl.SelectedItems(0).SubItems(4).Text
         dtInward.Cell(rw, 8).Text = lvwBispl.SelectedItems(0).SubItems(5).Text
+        dtInward.Cell(rw, 9).Text = Convert.ToString(DtBatchUpdate.Rows(0).Item("Mrp"))
+        dtInward.Cell(rw, 10).Text = Convert.ToString(DtBatchUpdate.Rows(0).Item("Costing"))
+        dtInward.Cell(rw, 11).Text = Convert.ToString(DtBatchUpdate.Rows(0).Item("Tax"))
+        dtInward.Cell(rw, 12).Text = Convert.ToString(DtBatchUpdate.Rows(0).Item("Dp"))
+        dtInward.Cell(rw, 13).Text = Convert.ToString(DtBatchUpdate.Rows(0).Item("Bv"))
+        dtInward.Cell(rw, 14).Text = Convert.ToString(DtBatchUpdate.Rows(0).Item("Remarks"))
 
         If DtBatchUpdate.Rows(0).Item("ActiveStatus") = "Y" Then
-            dtInward.Cell(rw, 10).Text = "Y"
+            dtInward.Cell(rw, 15).Text = "Y"
         Else
-            dtInward.Cell(rw, 10).Text = "N"
+            dtInward.Cell(rw, 15).Text = "N"
         End If
         lvwBispl.Enabled = False
         Me.PnlControls.Visible = True
@@ -554,9 +566,9 @@ Public Class frmBatchMaster
         ' column is locked. Example: MRP 100, cost 60 gives 7 + 60 = 67 deducted and BV 33.
         If UCase(value) = SoldStateName Then
             dtInward.Column(11).Locked = True
-            ' CDbl throws on a blank or non-numeric MRP. The caller only checks that the cost cell
+            ' A blank MRP reads as 0. The caller only checks that the cost cell
             ' is filled.
-            Price = CDbl(dtInward.Cell(rw, 9).Text)
+            Price = dtInward.Cell(rw, 9).DoubleValue
             tax = Price * 7 / 100
             If dtInward.Cell(rw, 10).Text = "" Then
                 bas = 0
@@ -595,7 +607,7 @@ Public Class frmBatchMaster
 
         ElseIf UCase(value) <> SoldStateName Then
             dtInward.Column(11).Locked = False
-            Price = CDbl(dtInward.Cell(rw, 9).Text)
+            Price = dtInward.Cell(rw, 9).DoubleValue
             tax = Price * 7 / 100
             If dtInward.Cell(rw, 10).Text = "" Then
                 bas = 0
