@@ -42,7 +42,7 @@ Partial Public Class frmBill
                 Else
                     j = dtInward.Rows
                     For i = 1 To j - 1
-                        If UCase(dtInward.Cell(i - 1, 1).Text) = ProdId And UCase(dtInward.Cell(i - 1, 2).Text) = BatchNo Then
+                        If i - 1 <> rw And UCase(dtInward.Cell(i - 1, 1).Text) = ProdId And UCase(dtInward.Cell(i - 1, 2).Text) = BatchNo Then
                             msg = "Product '" & dtInward.Cell(rw, 1).Text & "' With Batch No. '" & dtInward.Cell(rw, 2).Text & "' exists already."
                             MsgBox(msg, ButtonStyle)
                             CheckDuplicate = True
@@ -392,9 +392,9 @@ Partial Public Class frmBill
 
     Private Sub dtSearch_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtSearch.GotFocus
 
-        SRw = dtInward.ActiveCell.Row
-        SCl = dtInward.ActiveCell.Col
-        If SRw = 0 And SCl = 0 Then dtInward.Cell(1, 1).SetFocus() Else dtInward.Cell(SRw, SCl).SetFocus()
+        SRw = dtSearch.ActiveCell.Row
+        SCl = dtSearch.ActiveCell.Col
+        If SRw = 0 And SCl = 0 Then dtSearch.Cell(1, 1).SetFocus() Else dtSearch.Cell(SRw, SCl).SetFocus()
 
     End Sub
     Private Sub cmdGo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGo.Click
