@@ -151,7 +151,7 @@ Partial Public Class frmBill : Inherits System.Windows.Forms.Form
     End Sub
 
     Private Sub rbByCard_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbByCard.CheckedChanged
-        pnlBalance.Visible = True
+        If rbByCard.Checked = True Then pnlBalance.Visible = True
     End Sub
 
     Private Sub TxtPassword_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtPassword.KeyDown
@@ -195,7 +195,7 @@ Partial Public Class frmBill : Inherits System.Windows.Forms.Form
             ' The name comes from SoldPartyName, not from the query's PartyName column. Only the
             ' first matching row is read.
             SMSPartyName = SoldPartyName
-            SMSMobileNo = DataSet_Renamed.Tables("GetPartyDtl").Rows(0)("MobileNo")
+            If Not IsDBNull(DataSet_Renamed.Tables("GetPartyDtl").Rows(0)("MobileNo")) Then SMSMobileNo = DataSet_Renamed.Tables("GetPartyDtl").Rows(0)("MobileNo")
             SMSGroupName = DataSet_Renamed.Tables("GetPartyDtl").Rows(0)("GroupName")
         End If
     End Sub
