@@ -12,7 +12,7 @@ Partial Public Class frmBill
             If cl = 1 Then
                 ' Keep rw within the grid before any cell is addressed, since a delete leaves rw
                 ' at the row count.
-                If rw > dtInward.Rows Then rw = dtInward.Rows
+                If rw >= dtInward.Rows Then rw = dtInward.Rows - 1
                 dtInward.Cell(rw, 2).Locked = False
                 ' Enter on an empty product cell ends line entry and moves focus to Save.
                 If dtInward.Cell(rw, 1).Text = "" Then
@@ -163,7 +163,7 @@ Partial Public Class frmBill
                     dtInward.Row(rw).Delete()
                     dtInward.Rows = dtInward.Rows + 1
                     dtInward.Focus()
-                    dtInward.Cell(dtInward.Rows + 1, 1).SetFocus()
+                    dtInward.Cell(dtInward.Rows - 1, 1).SetFocus()
                     CalculateAmount()
                     Display()
                     dtInward.Focus()
@@ -173,7 +173,7 @@ Partial Public Class frmBill
                     dtInward.Row(rw).Delete()
                     dtInward.Rows = dtInward.Rows + 1
                     dtInward.Focus()
-                    dtInward.Cell(dtInward.Rows + 1, 1).SetFocus()
+                    dtInward.Cell(dtInward.Rows - 1, 1).SetFocus()
                     rw = dtInward.Rows
                     CalculateAmount()
                     Display()
@@ -212,8 +212,8 @@ Partial Public Class frmBill
         dtInward.ComboBox(2).DataSource = MyDs.Tables("M_BatchMaster")
         dtInward.ComboBox(2).DisplayMember = "BatchCode"
         dtInward.ComboBox(2).ValueMember = "BatchCode"
-        ' Index 1 is the second entry of the list.
-        dtInward.ComboBox(2).SelectedIndex = 1
+        ' Index 0 is the first entry of the list.
+        dtInward.ComboBox(2).SelectedIndex = 0
     End Function
     Private Function Split(ByVal Value As String)
         Dim SplitValue() As String
