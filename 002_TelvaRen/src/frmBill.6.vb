@@ -224,7 +224,7 @@ Partial Public Class frmBill
             If Pb <= Bl Then
                 txtCardAmt.Text = txtNetPayable.Text
                 txtCashAmt.Text = 0
-                txtAvalBal.Text = txtCrLimit.Text - Pb
+                txtAvalBal.Text = Bl - Pb
             Else
                 txtCashAmt.Text = Pb - Bl
                 txtCardAmt.Text = txtBal.Text
@@ -283,12 +283,12 @@ Partial Public Class frmBill
 
         ' Buying 6 at ParentProdQty 3 with SubProdQty 1 gives 2 free. Row rw+1 must already be the
         ' offer row.
-        OfferQty = (PQty / ParentProdQty) * SubProdQty
+        OfferQty = (PQty \ ParentProdQty) * SubProdQty
         dtInward.Cell(rw + 1, 8).Text = OfferQty
         dtInward.Cell(rw + 1, 12).Text = dtInward.Cell(rw + 1, 6).DoubleValue * dtInward.Cell(rw + 1, 8).DoubleValue
-        ' Column 7 turns from a per-unit value into a line total, so this step must run only once
-        ' per offer row.
-        dtInward.Cell(rw + 1, 7).Text = dtInward.Cell(rw + 1, 8).IntegerValue * dtInward.Cell(rw + 1, 7).DoubleValue
+        ' Column 9 receives the line BV. Column 7 stays a per-unit value, so CalculateAmount can
+        ' reuse it.
+        dtInward.Cell(rw + 1, 9).Text = dtInward.Cell(rw + 1, 8).IntegerValue * dtInward.Cell(rw + 1, 7).DoubleValue
         dtInward.Cell(rw + 1, 13).Text = (dtInward.Cell(rw + 1, 12).DoubleValue * dtInward.Cell(rw + 1, 11).DoubleValue) / 100
         dtInward.Cell(rw + 1, 14).Text = dtInward.Cell(rw + 1, 12).DoubleValue + dtInward.Cell(rw + 1, 13).DoubleValue
     End Sub
