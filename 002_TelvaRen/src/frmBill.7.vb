@@ -141,8 +141,8 @@ Partial Public Class frmBill
                                   " from M_Formgeneration where ChallanNo='" & BillNoVal & "')" & _
                                   "COMMIT TRANSACTION MyTransaction"
             ElseIf LId = 4 And GroupId = 6 Then
-                ' Unlike the other branches, this one inserts into TrnFormGeneration without first
-                ' deleting the existing rows for the bill.
+                ' Like the other branches, this one deletes the existing rows for the bill from
+                ' TrnFormGeneration before inserting.
                 sqlUpdate = "DECLARE @TranName VARCHAR(20);" & _
                                 "SELECT @TranName = 'MyTransaction';" & _
                                 "BEGIN TRANSACTION @TranName;" & _
@@ -154,6 +154,7 @@ Partial Public Class frmBill
                                 " from M_FormGeneration where GeneratedBy='Y'" & _
                                 " and Fcode='" & SoldCodeVal & "' and" & _
                                 " ActiveStatus='N' and ProdId='" & ProdCode & "' Order By FormNo);" & _
+                                "Delete from TrnFormGeneration where InvoiceNo in('" & BillNoVal & "');" & _
                                 "Insert Into TrnFormGeneration(FormNo,InvoiceNo,FCode,SoldBy,Remarks,RecTimeStamp)" & _
                                 " (Select FormNo,ChallanNo,FCode,SoldBy,'' as Remarks,GetDate() as RecTimeStamp" & _
                                 " from M_Formgeneration where ChallanNo='" & BillNoVal & "')" & _
@@ -210,9 +211,9 @@ Partial Public Class frmBill
             Try : da.Fill(dt) : Catch ex As Exception : MsgBox(ex.Message) : End Try
             If dt.Rows.Count > 0 Then
                 IssueSeries = True
-                ' dt.Rows(i) is indexed directly, so the quantity in column 8 must not exceed the
-                ' number of rows returned.
-                For i = 0 To dtInward.Cell(rw, 8).IntegerValue - 1
+                ' The loop stops at the number of rows returned, so dt.Rows(i) stays in range even
+                ' when the quantity in column 8 is larger.
+                For i = 0 To Math.Min(dtInward.Cell(rw, 8).IntegerValue, dt.Rows.Count) - 1
 
                     ' The first row starts the series. Later rows move SSTmp forward only while
                     ' the numbers are consecutive, so SSTmp ends at the close of the first
@@ -317,6 +318,7 @@ Partial Public Class frmBill
                 rbByCard.Visible = False
                 pnlDInfo.Visible = False
             ElseIf LId = 4 And GroupId = 2 Then
+                txtPartyName.DataStyle = 1
                 FType = "P"
                 Me.Label4.Text = "Party Name"
                 Label5.Text = "Party Code"
@@ -377,6 +379,7 @@ Partial Public Class frmBill
         Else
             ' Chr(255) characters are stripped from each read before the value is passed to Val or
             ' DecryptData.
+            Try
             txtScard.Text = Replace(SCard.ReadData(16, 3), Chr(255), "")
             CardStr = Me.txtScard.Text
             ' Derives the key from the numeric text. For example, "80" gives 80 - 15 = 65, so Key
@@ -394,7 +397,11 @@ Partial Public Class frmBill
             CCode = Me.txtScard.Text
             txtScard.Text = SCard.DecryptData(Trim(CCode))
             CCode = Me.txtScard.Text
-            ' The card is released only after all three reads, and on the failure path above.
+            Catch
+                SCard.Disconnect()
+                Throw
+            End Try
+            ' The card is released after all three reads, when a read fails, and on the failure path above.
             SCard.Disconnect()
 
             Dim tmpStatus As String
