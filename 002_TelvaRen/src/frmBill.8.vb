@@ -227,6 +227,7 @@ Partial Public Class frmBill
 
             MyWs.SaveData(DTD, "TrnBillMain", SqlD, DsnName, UserName, Passw, ErrMsg)
             If ErrMsg <> "" Then
+                Throw New Exception(ErrMsg)
             End If
             If (LId = 4 And (GroupId = 2 Or GroupId = 3 Or GroupId = 8 Or GroupId = 7)) Then
 
@@ -265,6 +266,8 @@ Partial Public Class frmBill
             MsgBox(ex.Message)
             Rollback_Bill()
             Me.Cursor = Cursors.Default
+            cmbSave.Enabled = True
+            Exit Sub
         End Try
 
 
