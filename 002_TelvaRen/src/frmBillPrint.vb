@@ -18,9 +18,12 @@ Public Class frmBillPrint
     Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object)
 
 
-        ctr(1).BackgroundImage = Image.FromFile(imgpath)
-        ctr(2).BackgroundImage = Image.FromFile(imgpath)
-        ctr(3).BackgroundImage = Image.FromFile(imgpath)
+        Using tmp As Image = Image.FromFile(imgpath)
+            Dim img As Image = New Bitmap(tmp)
+            ctr(1).BackgroundImage = img
+            ctr(2).BackgroundImage = img
+            ctr(3).BackgroundImage = img
+        End Using
         
     End Function
 
@@ -56,7 +59,7 @@ Public Class frmBillPrint
         ' pickers is dropped.
         cmd = "Select BillNo From TrnBillMain Where SoldBy = '" & Replace(SoldCode & "", "'", "''") & "' and BillDate >='" & Format(Me.dtpFrom.Value, "dd-MMM-yyyy") & "' and BillDate<='" & Format(Me.dtpTo.Value, "dd-MMM-yyyy") & "' Order By SBillNo"
         r = MyWs.GetRow(cmd, DsnName, UserName, Passw)
-        ' On an empty reply the combo is not cleared, so bills from an earlier range stay listed.
+        ' On an empty reply the combo is cleared, so no bills from an earlier range stay listed.
         If r <> "" Then
             dt = New DataTable("TrnBillMain")
             CreateTable(r, dt)
@@ -65,6 +68,9 @@ Public Class frmBillPrint
             Cmb.DataSource = dt
             Cmb.DisplayMember = "BillNo"
             Cmb.ValueMember = "BillNo"
+        Else
+            Cmb.DataSource = Nothing
+            Cmb.Items.Clear()
         End If
     End Sub
 
@@ -113,8 +119,8 @@ Public Class frmBillPrint
                 Rs = "Select Cast('' as Image) as FirmLogo,Cast('' as Image) as Firm1Logo,B.FCode,B.PartyName,B.Discount,B.DiscountAmt,B.CardAmount,A.BillNo, Convert(Varchar,A.BillDate ,6) as BillDate, A.SoldBy, A.FormNo, A.ProductId, A.ProductName, A.BatchNo, A.Qty, A.Rate, A.BVValue, A.NetAmount,b.Series as Series,B.TaxAmount As TotalTax, B.DisCount As TotalDiscount, B.NetPayable As NetPayable, B.Amount As Amount,b.RndOff as RndOff, A.BV, B.BVValue As NetBV,C.Mrp As Mrp,C.DP As DP,b.BillFor  From TrnBillDetails As A, TrnBillMain As B,M_ProductMaster as c Where A.BillNo = B.BillNo  And A.ProductId = C.ProdId and A.BillNo = '" & Replace(cmbBillNo.SelectedValue & "", "'", "''") & "' Order By b.SBillNo"
             End If
             MyWs.RetrData(ReportDs, Cmd, Rs, DsnName, UserName, Passw)
-            ' With no rows, the amounts, AmtInWords and the member fields are not set here, but
-            ' the report below still opens on the empty table.
+            ' With no rows, the amounts, AmtInWords and the member fields are not set here, so
+            ' no report opens.
             If ReportDs.Tables.Item(Cmd).Rows.Count > 0 Then
                 Fill_Logo_in_DataRow(ReportDs, Cmd, False)
                 Fill_Second_Logo_in_DataRow(ReportDs, Cmd, False)
@@ -130,6 +136,7 @@ Public Class frmBillPrint
                 AmtInWords = AmountInWords(TNetAmt)
 
                 IdNo = CStr(ReportDs.Tables(Cmd).Rows(0).Item("FCode"))
+                DName = ""
                 ' An FCode of "0" skips the member lookup, so MemAdd and MobileNo go to the report
                 ' as the empty strings set above.
                 If IdNo <> "0" Then
@@ -143,6 +150,8 @@ Public Class frmBillPrint
                     MobileNo = CStr(RelDs.Tables("GetMemberDetail").Rows(0).Item("MobileNo"))
 
                 End If
+            Else
+                Exit Sub
             End If
 
             ' A report opens only for LId 2, 3 or 8. For any other value this method shows
@@ -205,6 +214,16 @@ Public Class frmBillPrint
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         Me.Close()
+    End Sub
+
+    Private Sub frmBillPrint_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        Dim img As Image = Me.BackgroundImage
+        If img IsNot Nothing Then
+            pnlControls.BackgroundImage = Nothing
+            pnlBorder.BackgroundImage = Nothing
+            Me.BackgroundImage = Nothing
+            img.Dispose()
+        End If
     End Sub
 
     ''' <summary>

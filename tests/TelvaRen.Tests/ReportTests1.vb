@@ -112,7 +112,7 @@ Public Class ReportTests1
                 Click(f, "cmdShow")
                 Assert.IsType(Of TelvaRen.BillReportWithoutTax)(Shown())
                 Assert.Equal(BillNo("B2"), CStr(Rows(Shown()).Rows(0)("BillNo")))
-                ' A period without bills lists none, and Show opens an empty bill.
+                ' A period without bills lists none, and Show opens no bill.
                 Fresh()
                 Login("puc1", "PASS1")
                 Menu("mnuBillPrint")
@@ -121,7 +121,7 @@ Public Class ReportTests1
                 Click(f, "rbWithTax")
                 Assert.Equal(0, CType(Member(f, "cmbBillNo"), ComboBox).Items.Count)
                 Click(f, "cmdShow")
-                Assert.Equal(0, Rows(Shown()).Rows.Count)
+                Assert.Equal(0, ViewerCount())
                 Assert.Equal("", TakeMessages())
 
                 Fresh()
