@@ -45,6 +45,7 @@ Partial Public Class frmBillRecv
         ' FCode and SoldBy are read from the first detail row only, so the bill must return at
         ' least one row.
         MyWs.RetrData(Dset, "WrBill", SQL, DsnName, UserName, Passw)
+        If Dset.Tables("WrBill").Rows.Count = 0 Then Exit Sub
         FCode = Dset.Tables("WrBill").Rows(0).Item("FCode")
         SoldBy = Dset.Tables("WrBill").Rows(0).Item("SoldBy")
         SQL = "Select * from M_LedgerMaster where PartyCode='" & Replace(FCode, "'", "''") & "'"
@@ -159,9 +160,12 @@ Partial Public Class frmBillRecv
         ' Stays disabled while the report is built, so a second click cannot start another build.
         cmdShow.Enabled = False
         Me.Cursor = Cursors.WaitCursor
-        Call PrintReport()
-        cmdShow.Enabled = True
-        Me.Cursor = Cursors.Default
+        Try
+            Call PrintReport()
+        Finally
+            cmdShow.Enabled = True
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 #End Region
 #Region "Events"
