@@ -116,7 +116,7 @@ Public Class frmChallan
 
     Private Function CheckDuplicate() As Boolean
         Dim i As Integer, ProdCode As String, BatchNo As String
-        If cl = 1 Then
+        If cl = 1 Or cl = 3 Then
             ProdCode = UCase(Trim(dtInward.Cell(rw, 2).Text))
             BatchNo = UCase(Trim(dtInward.Cell(rw, 3).Text))
             If ProdCode <> "" And BatchNo <> "" Then
@@ -141,7 +141,7 @@ Public Class frmChallan
                         Exit Function
                     End If
                 Next
-                For i = dtInward.Rows + 1 To dtInward.Rows - 1
+                For i = rw + 1 To dtInward.Rows - 1
                     If UCase(dtInward.Cell(i, 2).Text) = ProdCode Then
                         MsgBox("Product '" & dtInward.Cell(rw, 2).Text & "' exists already.", MsgBoxStyle.Critical)
                         CheckDuplicate = True
@@ -248,9 +248,9 @@ Public Class frmChallan
         MyWs.RetrData(ds, "M_BatchMaster", Qry, DsnName, UserName, Passw)
         If ds.Tables("M_BatchMaster").Rows.Count > 0 Then
             GetBarCode = True
-            dtInward.Cell(rw, 1).Text = ds.Tables("M_BatchMaster").Rows(0)("ProdId")
-            dtInward.Cell(rw, 2).Text = ds.Tables("M_BatchMaster").Rows(0)("BatchNo")
-            dtInward.Cell(rw, 3).Text = ds.Tables("M_BatchMaster").Rows(0)("BarCode")
+            dtInward.Cell(rw, 2).Text = ds.Tables("M_BatchMaster").Rows(0)("ProdId")
+            dtInward.Cell(rw, 3).Text = ds.Tables("M_BatchMaster").Rows(0)("BatchNo")
+            dtInward.Cell(rw, 1).Text = ds.Tables("M_BatchMaster").Rows(0)("BarCode")
         Else
             GetBarCode = False
         End If
@@ -266,7 +266,7 @@ Public Class frmChallan
         dtInward.ComboBox(3).DataSource = ds.Tables("M_BatchMaster")
         dtInward.ComboBox(3).DisplayMember = "BatchNo"
         dtInward.ComboBox(3).ValueMember = "BatchNo"
-        dtInward.ComboBox(3).SelectedIndex = 1
+        dtInward.ComboBox(3).SelectedIndex = 0
     End Function
 
     Private Function CheckStock(ByVal ProductCode As String) As Boolean
@@ -374,7 +374,7 @@ Public Class frmChallan
             If cl = 1 Then
                 If GetBarCode() = True Then
                     If CheckDuplicate() = False Then
-                        SearchProduct = dtInward.Cell(rw, 1).Text
+                        SearchProduct = dtInward.Cell(rw, 2).Text
                         SearchBatch = dtInward.Cell(rw, 3).Text
                         GetProductName()
                     End If
@@ -465,6 +465,7 @@ Public Class frmChallan
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Function
@@ -641,7 +642,7 @@ Public Class frmChallan
             MyWs.RetrData(dsrType, "TrnSalesReturnMain", Qry, DsnName, UserName, Passw)
         Catch ex As Exception
             MsgBox(ex.Message)
-
+            Return ""
         End Try
         GenerateReturnNo = dsrType.Tables("TrnSalesReturnMain").Rows(0)("SrNo")
         SrNo = dsrType.Tables("TrnSalesReturnMain").Rows(0)("SrNo")
@@ -650,7 +651,7 @@ Public Class frmChallan
 
     Private Sub SaveRecord()
         Call GetFtype()
-        GenerateReturnNo()
+        If GenerateReturnNo() = "" Then Exit Sub
         Dim Command As SqlCommand
         Dim ins As String = ""
         For rw = 1 To dtInward.Rows - 2
