@@ -129,7 +129,7 @@ Public Class frmDepoBillPrint
         cmdShow.Enabled = False
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
-        If cmbBillNo.Items.Count = 0 Or cmbBillNo.Text = "" Then
+        If cmbBillNo.Items.Count = 0 Or Trim(cmbBillNo.Text) = "" Then
             MsgBox("Please Select Any BillNo. First.", MsgBoxStyle.Critical, "Please Check!!!")
             cmbBillNo.Focus()
         Else
