@@ -1,5 +1,6 @@
 Public Class frmDepoCardTransactionDetail
     Private PartyId As Integer
+    Private bgImage As Image
     Private Sub CtrImg()
         lblHeader.Text = "Party Wise Card Sale Detail"
         ' Slot order must match BackImage, which reads ctr(0) to ctr(4).
@@ -13,12 +14,19 @@ Public Class frmDepoCardTransactionDetail
 
     Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object)
         ' Image.FromFile throws if the file is missing, and the form load stops here.
-        ctr(0).BackgroundImage = Image.FromFile(imgpath)
-        ctr(1).BackgroundImage = Image.FromFile(imgpath)
-        ctr(2).BackgroundImage = Image.FromFile(imgpath)
-        ctr(3).BackgroundImage = Image.FromFile(imgpath)
-        ctr(4).BackgroundImage = Image.FromFile(imgpath)
+        Using src As Image = Image.FromFile(imgpath)
+            bgImage = New Bitmap(src)
+        End Using
+        ctr(0).BackgroundImage = bgImage
+        ctr(1).BackgroundImage = bgImage
+        ctr(2).BackgroundImage = bgImage
+        ctr(3).BackgroundImage = bgImage
+        ctr(4).BackgroundImage = bgImage
     End Function
+
+    Private Sub frmDepoCardTransactionDetail_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        If bgImage IsNot Nothing Then bgImage.Dispose()
+    End Sub
 
     Private Sub frmDepoCardTransactionDetail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Format yields a string that is converted back to a Date, leaving today at midnight in
@@ -131,6 +139,10 @@ Public Class frmDepoCardTransactionDetail
             SqlStr = "Select * from M_LedgerMaster where PartyCode='" & SqlText(cmbPName.SelectedValue) & "'"
             ' Kept in ds1 because ds already holds the SoldCode row in its M_LedgerMaster table.
             MyWs.RetrData(ds1, "M_LedgerMaster", SqlStr, DsnName, UserName, Passw)
+            If ds1.Tables("M_LedgerMaster").Rows.Count = 0 Then
+                MsgBox("Plz Select Party Name", MsgBoxStyle.Information)
+                Exit Sub
+            End If
             PName = ds1.Tables("M_LedgerMaster").Rows(0).Item("PartyName")
             Add = ds1.Tables("M_LedgerMaster").Rows(0).Item("Address1")
 
