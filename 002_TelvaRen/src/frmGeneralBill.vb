@@ -560,7 +560,7 @@ Public Class frmGeneralBill
         If Ds.Tables("M_Initials").Rows.Count > 0 Then
             ' The customer code is the RefType followed by the counter, e.g. LastValue 57 gives
             ' "WC57".
-            PartyCode = Ds.Tables("M_Initials").Rows(0).Item("RefType") + Ds.Tables("M_Initials").Rows(0).Item("LastValue")
+            PartyCode = Ds.Tables("M_Initials").Rows(0).Item("RefType") & Ds.Tables("M_Initials").Rows(0).Item("LastValue")
         End If
         Ds.Reset()
         Ds = New DataSet
@@ -659,7 +659,7 @@ Public Class frmGeneralBill
                         .Item("Tax") = dtInward.Cell(rw, 7).DoubleValue
                         .Item("Rate") = dtInward.Cell(rw, 5).DoubleValue
                         .Item("Remarks") = "Billing To General Customer"
-                        If dtInward.Cell(rw, 15).Text = "Y" Then
+                        If dtInward.Cols > 15 AndAlso dtInward.Cell(rw, 15).Text = "Y" Then
 
                             .Item("BvValue") = 0
                             .Item("IsKitBv") = "Y"
@@ -693,7 +693,7 @@ Public Class frmGeneralBill
                                 ' Takes one unissued form per unit of Qty, in FormNo order, and
                                 ' folds consecutive numbers into a run: forms 101, 102, 103 for
                                 ' Qty 3 leave Initial 101, CntFormNo 103 and CntSeries "101".
-                                For FormIdx = 0 To dtInward.Cell(rw, 6).IntegerValue - 1
+                                For FormIdx = 0 To Math.Min(dtInward.Cell(rw, 6).IntegerValue, DsFormNo.Tables("M_FormGeneration").Rows.Count) - 1
                                     If CntFormNo = 0 Then
                                         CntFormNo = DsFormNo.Tables("M_FormGeneration").Rows(FormIdx).Item("FormNo")
                                         CntSeries = DsFormNo.Tables("M_FormGeneration").Rows(FormIdx).Item("FormNo")
@@ -702,8 +702,9 @@ Public Class frmGeneralBill
                                         If (CntFormNo + 1) = DsFormNo.Tables("M_FormGeneration").Rows(FormIdx).Item("FormNo") Then
                                             CntFormNo = DsFormNo.Tables("M_FormGeneration").Rows(FormIdx).Item("FormNo")
                                         Else
-                                            CntSeries = Initial & "-" & CntFormNo & "," & DsFormNo.Tables("M_FormGeneration").Rows(FormIdx).Item("FormNo")
+                                            CntSeries = CntSeries & "-" & CntFormNo & "," & DsFormNo.Tables("M_FormGeneration").Rows(FormIdx).Item("FormNo")
                                             CntFormNo = DsFormNo.Tables("M_FormGeneration").Rows(FormIdx).Item("FormNo")
+                                            Initial = CntFormNo
                                         End If
                                     End If
                                     PrimaryValue = "Update M_FormGeneration Set ChallanNo='" & Me.BillNo & "',LastModified='Y',FCode='" & SqlText(Me.txtPartyCode.Text) & "',SoldBy='" & SoldCode & "',ActiveStatus='" & "Y" & "',Remarks='" & "Bill Issued To" & SqlText(Me.txtPartyCode.Text) & "' where FormNo= '" & DsFormNo.Tables("M_FormGeneration").Rows(FormIdx).Item("FormNo") & "'"
@@ -834,13 +835,13 @@ Public Class frmGeneralBill
                 MyWs.RetrData(InitDs, "M_Initials", Str, DsnName, UserName, Passw)
                 If InitDs.Tables("M_Initials").Rows.Count = 0 Then
                     If LId = 1 Then
-                        Str = "Insert Into M_Initials(CompId,RefType,Prefix,LastValue)Values(1,'SOBM','SOBM,10000))"
+                        Str = "Insert Into M_Initials(CompId,RefType,Prefix,LastValue)Values(1,'SOBM','SOBM',10000)"
                     ElseIf LId = 2 Then
-                        Str = "Insert Into M_Initials(CompId,RefType,Prefix,LastValue)Values(2,'PUC','CON ,100))"
+                        Str = "Insert Into M_Initials(CompId,RefType,Prefix,LastValue)Values(2,'PUC','CON ',100)"
                     ElseIf LId = 3 Then
-                        Str = "Insert Into M_Initials(CompId,RefType,Prefix,LastValue)Values(3,'ADC','CON,100))"
+                        Str = "Insert Into M_Initials(CompId,RefType,Prefix,LastValue)Values(3,'ADC','CON',100)"
                     ElseIf LId = 4 Then
-                        Str = "Insert Into M_Initials(CompId,RefType,Prefix,LastValue)Values(4,'MPUC','CON,100))"
+                        Str = "Insert Into M_Initials(CompId,RefType,Prefix,LastValue)Values(4,'MPUC','CON',100)"
                     End If
                     MyWs.FireQuery(Str, DsnName, UserName, Passw)
                 Else
@@ -886,14 +887,15 @@ Public Class frmGeneralBill
 
             Return (False)
         End If
-        ' With no customer code the save is refused and rows with an empty barcode are removed.
+        ' With no customer code the save is refused and rows with an empty barcode, other than the
+        ' blank entry row, are removed.
         If txtPartyCode.Text = "" Then
             MsgBox("Please Enter Party Name", MsgBoxStyle.Information, "SOBM..Billing")
             txtPartyName.Focus()
             ValidateData = False
-            For i = 1 To dtInward.Rows - 1
+            For i = dtInward.Rows - 2 To 1 Step -1
                 If dtInward.Cell(i, 1).Text = "" Then
-                    dtInward.Rows = dtInward.Rows - 1
+                    dtInward.Row(i).Delete()
                     ValidateData = False
                 End If
             Next
@@ -950,11 +952,12 @@ Public Class frmGeneralBill
     End Sub
 
     ''' <summary>
-    ''' Drops a row whose barcode is empty when it is left, so blank lines do not stay in the grid.
+    ''' Drops a row whose barcode is empty when it is left, so blank lines do not stay in the grid;
+    ''' the blank entry row at the end is kept.
     ''' </summary>
     Private Sub dtInward_LeaveRow(ByVal Sender As Object, ByVal e As FlexCell.Grid.LeaveRowEventArgs) Handles dtInward.LeaveRow
-        If dtInward.Cell(rw, 1).Text = "" Then
-            dtInward.Rows = (dtInward.Rows - 1)
+        If dtInward.Cell(rw, 1).Text = "" And rw < dtInward.Rows - 1 Then
+            dtInward.Row(rw).Delete()
         End If
     End Sub
 
