@@ -170,7 +170,7 @@ Public Class frmInward
                 + "cast(b.OrderDate as Varchar) as 'OrderDate',cast(b.DeliveryDate as Varchar) as " _
                 + "'DeliveryDate',cast(b.RecvDate as Varchar) as 'RecvDate',b.RefNo,b.TotalAmt,b.TotalTaxAmt " _
                 + ",b.TotalDiscount,b.NetPayable,b.Remarks,b.ActiveStatus,c.ProdCode,c.ProdName,c.BatchNo" _
-                + ",c.Qty,c.Rate,c.TaxAmt,C.DiscountAmt from M_LedgerMaster as a,M_InwardMain as b" _
+                + ",c.Qty,c.Rate,c.Tax,c.TaxAmt,C.DiscountAmt from M_LedgerMaster as a,M_InwardMain as b" _
                 + ",M_InwardDetail as c where a.PartyCode=b.SupplierCode " _
                 + "and a.GroupId=5 and b.InwardNo=c.InwardNo and b.InwardNo=@InwardNo and b.ActiveStatus='Y'"
         Dim Da As New SqlClient.SqlDataAdapter(Pquery, Cnn)
@@ -202,8 +202,10 @@ Public Class frmInward
                 dtInward.Cell(rw, 3).Text = ds.Rows(rw - 1)("BatchNo")
                 dtInward.Cell(rw, 4).Text = ds.Rows(rw - 1)("Qty")
                 dtInward.Cell(rw, 5).Text = ds.Rows(rw - 1)("Rate")
-                dtInward.Cell(rw, 6).Text = dtInward.Cell(rw, 4).Text * dtInward.Cell(rw, 5).Text
-                dtInward.Cell(rw, 7).Text = dtInward.Cell(rw, 6).Text
+                dtInward.Cell(rw, 6).Text = ds.Rows(rw - 1)("Tax")
+                dtInward.Cell(rw, 7).Text = dtInward.Cell(rw, 4).Text * dtInward.Cell(rw, 5).Text
+                dtInward.Cell(rw, 8).Text = ds.Rows(rw - 1)("TaxAmt")
+                dtInward.Cell(rw, 9).Text = dtInward.Cell(rw, 7).DoubleValue + dtInward.Cell(rw, 8).DoubleValue
                 If rw = ds.Rows.Count Then Exit For
             Next
             ' Header totals come from the first result row; every joined row repeats them.
@@ -249,7 +251,7 @@ Public Class frmInward
             dtInward.ComboBox(3).DataSource = ds.Tables("M_BatchMaster")
             dtInward.ComboBox(3).DisplayMember = "BatchNo"
             dtInward.ComboBox(3).ValueMember = "BatchNo"
-            dtInward.ComboBox(3).SelectedIndex = 1
+            dtInward.ComboBox(3).SelectedIndex = 0
         Else
             rtn = False
             MsgBox("Product Not Available")
@@ -697,7 +699,7 @@ Public Class frmInward
                 q = q + SqlNumber(dtInward.Cell(rw, 4).Text) + ","
                 q = q + SqlNumber(dtInward.Cell(rw, 5).Text) + ","
                 q = q + SqlNumber(dtInward.Cell(rw, 6).Text) + ","
-                q = q + CStr(dtInward.Cell(rw, 8).DoubleValue) + ","
+                q = q + dtInward.Cell(rw, 8).DoubleValue.ToString(System.Globalization.CultureInfo.InvariantCulture) + ","
                 q = q + SqlNumber(dtInward.Cell(rw, 7).Text) + ","
                 q = q + " '" + Format(Now(), "dd-MMM-yy") + "' )"
 
@@ -733,7 +735,7 @@ Public Class frmInward
 
             Next
 
-            strf = "Insert Into M_InwardMain(InwardNo,GrNo,InwardBy,SupplierCode,SupplierName,OrderDate,DeliveryDate,RecvDate,RefNo,TotalTaxAmt,TotalAmt,RndOff,NetPayable) Values("
+            strf = "Insert Into M_InwardMain(InwardNo,GrNo,InwardBy,SupplierCode,SupplierName,OrderDate,DeliveryDate,RecvDate,RefNo,TotalTaxAmt,TotalAmt,RndOff,NetPayable,Remarks) Values("
             strf = strf + "'" + SqlText(Me.InwNo) + "', "
             strf = strf + "'" + CStr(SBillNo) + "', "
             strf = strf + "'" + SqlText(modObj.SoldCode) + "',"
@@ -746,7 +748,8 @@ Public Class frmInward
             strf = strf + "'" + SqlText(txtTax.Text) + "',"
             strf = strf + "'" + SqlText(txtTotalAmt.Text) + "',"
             strf = strf + SqlNumber(txtDiscount.Text) + ","
-            strf = strf + "'" + SqlText(txtPayable.Text) + "')"
+            strf = strf + "'" + SqlText(txtPayable.Text) + "',"
+            strf = strf + "'" + SqlText(txtRemarks.Text) + "')"
             MyWs.FireQuery(strf, DsnName, UserName, Passw)
             MsgBox("Record Saved And Material Receipt No. is: " & InwNo & "")
         Catch ex As Exception
@@ -948,6 +951,12 @@ Public Class frmInward
             dtInward.Cell(i, 6).Text = ""
             dtInward.Cell(i, 7).Text = ""
             dtInward.Cell(i, 8).Text = ""
+            dtInward.Cell(i, 9).Text = ""
+            dtInward.Cell(i, 2).Locked = False
+            dtInward.Cell(i, 3).Locked = False
+            dtInward.Cell(i, 5).Locked = False
+            dtInward.Cell(i, 6).Locked = False
+            dtInward.Cell(i, 7).Locked = False
 
         Next
         txtTotalAmt.Text = 0
@@ -959,7 +968,7 @@ Public Class frmInward
         cmdSave.Enabled = True
     End Sub
     ''' <summary>
-    ''' Compares product code and batch without regard to case. It only checks when cl is 1 or 2. On
+    ''' Compares product code and batch without regard to case. It only checks when cl is 1, 2 or 3. On
     ''' a match it clears the first four cells of row rw and returns True.
     ''' </summary>
     Private Function CheckDuplicate() As Boolean
@@ -968,7 +977,7 @@ Public Class frmInward
         Dim rwToCheck As String ' Product Code
         Dim pdtToCheck As String ' Batch No.
         Dim str() As String
-        If cl = 1 Or cl = 2 Then
+        If cl = 1 Or cl = 2 Or cl = 3 Then
             rwToCheck = UCase(dtInward.Cell(rw, 1).Text)
             pdtToCheck = UCase(Trim(dtInward.Cell(rw, 3).Text))
             If Not (rwToCheck = "") And Not (pdtToCheck = "") Then
@@ -992,7 +1001,7 @@ Public Class frmInward
                 Else
                     itmCnt = dtInward.Rows
                     For i = 1 To itmCnt - 1
-                        If (UCase(dtInward.Cell(i - 1, 1).Text) = rwToCheck And UCase(dtInward.Cell(i - 1, 3).Text) = pdtToCheck) Then
+                        If i - 1 <> rw And (UCase(dtInward.Cell(i - 1, 1).Text) = rwToCheck And UCase(dtInward.Cell(i - 1, 3).Text) = pdtToCheck) Then
                             str = {"Product '", dtInward.Cell(rw, 1).Text, "' With Batch No. '", dtInward.Cell(rw, 3).Text, "' exists already."}
                             MsgBox(String.Concat(str), MsgBoxStyle.Critical)
                             CheckDuplicate = True

@@ -186,11 +186,13 @@ Public Class OrderTests
                 EnterCell(g, 1, 1, "HC10001")
                 EnterCell(g, 1, 3, "B001")
                 EnterCell(g, 1, 4, "10")
+                Member(f, "txtRemarks").Text = "first lot"
                 CType(Member(f, "cmdSave"), Button).PerformClick()
                 Dim msg = TakeMessages()
                 Assert.Contains("Record Saved And Material Receipt No. is: Retail/MRN/depot1/", msg)
                 Dim no = msg.Substring(msg.IndexOf("Retail/MRN/"))
                 Assert.Equal("sup1", CStr(Db.Scalar("Select SupplierCode from M_InwardMain where InwardNo=@p0", no)))
+                Assert.Equal("first lot", CStr(Db.Scalar("Select Remarks from M_InwardMain where InwardNo=@p0", no)))
                 Assert.Equal(10, CInt(Db.Scalar("Select Qty from M_InwardDetail where InwardNo=@p0 and ProdCode=@p1", no, "HC10001")))
                 Assert.Equal(10, CInt(Db.Scalar("Select Qty from Im_CurrentStock where RefNo=@p0 and FCode=@p1", no, "depot1")))
             End Sub)
