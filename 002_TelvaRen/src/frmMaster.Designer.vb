@@ -368,7 +368,7 @@ Partial Class frmMaster
         Me.RbActiveN.BackColor = System.Drawing.Color.Transparent
         Me.RbActiveN.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.RbActiveN.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.RbActiveN.Location = New System.Drawing.Point(144, 448)
+        Me.RbActiveN.Location = New System.Drawing.Point(480, 288)
         Me.RbActiveN.Name = "RbActiveN"
         Me.RbActiveN.Size = New System.Drawing.Size(32, 16)
         Me.RbActiveN.TabIndex = 26
@@ -380,7 +380,7 @@ Partial Class frmMaster
         Me.RbActiveY.Checked = True
         Me.RbActiveY.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.RbActiveY.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.RbActiveY.Location = New System.Drawing.Point(104, 448)
+        Me.RbActiveY.Location = New System.Drawing.Point(440, 288)
         Me.RbActiveY.Name = "RbActiveY"
         Me.RbActiveY.Size = New System.Drawing.Size(32, 16)
         Me.RbActiveY.TabIndex = 25
@@ -391,7 +391,7 @@ Partial Class frmMaster
         '
         Me.Label26.BackColor = System.Drawing.Color.Transparent
         Me.Label26.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label26.Location = New System.Drawing.Point(8, 448)
+        Me.Label26.Location = New System.Drawing.Point(344, 288)
         Me.Label26.Name = "Label26"
         Me.Label26.Size = New System.Drawing.Size(48, 16)
         Me.Label26.TabIndex = 53
