@@ -41,11 +41,19 @@ Public Class frmMaster
 
     Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object) As Object
         Dim img As Drawing.Image
-        ctr(1).BackgroundImage = Drawing.Image.FromFile(imgpath)
-        ctr(2).BackgroundImage = Drawing.Image.FromFile(imgpath)
-        ctr(3).BackgroundImage = Drawing.Image.FromFile(imgpath)
-        ctr(4).BackgroundImage = Drawing.Image.FromFile(imgpath)
+        Using src As Drawing.Image = Drawing.Image.FromFile(imgpath)
+            img = New Drawing.Bitmap(src)
+        End Using
+        ctr(1).BackgroundImage = img
+        ctr(2).BackgroundImage = img
+        ctr(3).BackgroundImage = img
+        ctr(4).BackgroundImage = img
     End Function
+    Private Sub frmMaster_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If Me.BackgroundImage IsNot Nothing Then
+            Me.BackgroundImage.Dispose()
+        End If
+    End Sub
     Private Sub frmMaster_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.KeyPreview = True
         Call path()
@@ -72,6 +80,9 @@ Public Class frmMaster
             If e.KeyCode = Keys.Enter Then 'press enter key
                 Exit Sub
             End If
+            If e.KeyCode = Keys.S And Control.ModifierKeys = Keys.Control Then  'ctl+s =save record
+                Call SaveRecord()
+            End If
 
             If e.KeyCode = Keys.Escape Then 'press esc key
                 If MsgBox("Are you sure? ", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
@@ -87,9 +98,6 @@ Public Class frmMaster
                 End If
             Else
                 lvwBispl.Focus()
-            End If
-            If e.KeyCode = Keys.S And Control.ModifierKeys = Keys.Control Then  'ctl+s =save record
-                Call SaveRecord()
             End If
         End If
     End Sub
@@ -454,6 +462,7 @@ Public Class frmMaster
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
+        cmbCat.Items.Clear()
         cmbCat.Items.Add(Displayfld(0))
         cmbCat.Items.Add(Displayfld(1))
         cmbCat.Items.Add(Displayfld(2))
@@ -544,6 +553,7 @@ Public Class frmMaster
             MsgBox(ex.Message)
         End Try
         If Mode = False Then
+            Lvw.Columns.Clear()
             Lvw.Columns.Add(Displayfld(0).ToString, 110, HorizontalAlignment.Left)
             Lvw.Columns.Add(Displayfld(1).ToString, 140, HorizontalAlignment.Left)
             Lvw.Columns.Add(Displayfld(2).ToString, 60, HorizontalAlignment.Left)
@@ -641,7 +651,7 @@ Public Class frmMaster
                                                & "FaxNo='" & Val(txtFaxNo.Text) & "'," _
                                                & "TinNo='" & Val(txtTinNo.Text) & "'," _
                                                & "CstNo='" & Val(txtCstNo.Text) & "'," _
-                                               & "BankAcNo='" & Val(txtBankAccountNo.Text) & "'," _
+                                               & "BankAcNo=@BankAcNo," _
                                                & "BankName=@BankName," _
                                                & "RequestTo='" & SoldCode & "'," _
                                                & "AccountVerify='" & SoldCode & "'," _
@@ -655,6 +665,7 @@ Public Class frmMaster
                 cmdCheck.Parameters.AddWithValue("@Address1", txtAddress1.Text)
                 cmdCheck.Parameters.AddWithValue("@Address2", txtAddress2.Text)
                 cmdCheck.Parameters.AddWithValue("@Tehsil", txtTehsil.Text)
+                cmdCheck.Parameters.AddWithValue("@BankAcNo", Trim(txtBankAccountNo.Text))
                 cmdCheck.Parameters.AddWithValue("@BankName", txtBankName.Text)
                 cmdCheck.Parameters.AddWithValue("@ContactPerson", txtContactPerson.Text)
                 cmdCheck.Parameters.AddWithValue("@Remarks", txtRemarks.Text)
@@ -673,6 +684,11 @@ Public Class frmMaster
         Else
             'ModeModify = False it is in insert mode
             If ValidateData() = False Then
+                Exit Sub
+            End If
+            If Trim(txtCodeNo.Text) = "" Then
+                MsgBox("Party Code not generated. Please Enter Party Name")
+                txtName.Focus()
                 Exit Sub
             End If
             'Step1 get the data from the server to fill the dataset with the data
@@ -707,7 +723,7 @@ Public Class frmMaster
                     .Item("TinNo") = txtTinNo.Text
                 End If
                 .Item("CstNo") = txtCstNo.Text
-                .Item("BankAcNo") = Val(txtBankAccountNo.Text)
+                .Item("BankAcNo") = Trim(txtBankAccountNo.Text)
                 .Item("BankName") = Trim(txtBankName.Text)
                 .Item("RequestTo") = SoldCode
                 .Item("AccountVerify") = SoldCode
@@ -719,7 +735,9 @@ Public Class frmMaster
                 .Item("E_MailAdd") = txtEMailAdd.Text
             End With
             DrLedgerMaster("PartyCode") = txtCodeNo.Text
-            ds.Tables("M_LedgerMaster").Rows.Add(DrLedgerMaster)
+            If DrLedgerMaster.RowState = DataRowState.Detached Then
+                ds.Tables("M_LedgerMaster").Rows.Add(DrLedgerMaster)
+            End If
 
             MyWs.SaveData(ds, "M_LedgerMaster", Qry, DsnName, UserName, Passw, ChkStr)
             Try
@@ -833,7 +851,9 @@ Public Class frmMaster
             If lvwBispl.Items.Count > 0 Then
                 For i As Integer = 0 To lvwBispl.Items.Count - 1
                     lvwBispl.Items(i).BackColor = Color.LightGray
-                    lvwBispl.Items(i).ForeColor = Color.Black
+                    If lvwBispl.Items(i).ForeColor <> Color.Red Then
+                        lvwBispl.Items(i).ForeColor = Color.Black
+                    End If
                 Next
             End If
         End If
