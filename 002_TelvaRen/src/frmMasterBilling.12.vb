@@ -57,9 +57,13 @@ Partial Public Class FrmMasterBilling
                 ' The Case keeps a null Address1 from reaching the string sMemAdd.
                 sQry1 = "Select IdNo,MemName,Case When(Address1) is Null then '' else Address1 end as Address1,MobileNo From Velratec..MstDist Where IdNo='" & Replace(IdNo, "'", "''") & "'"
                 MyWs.RetrData(myDataSet1, "GetMemberDetail", sQry1, DsnName, UserName, Passw)
-                DName = myDataSet1.Tables("GetMemberDetail").Rows(0)("MemName")
-                sMemAdd = myDataSet1.Tables("GetMemberDetail").Rows(0)("Address1")
-                sMemMobNo = myDataSet1.Tables("GetMemberDetail").Rows(0)("MobileNo")
+                If myDataSet1.Tables("GetMemberDetail").Rows.Count > 0 Then
+                    DName = myDataSet1.Tables("GetMemberDetail").Rows(0)("MemName")
+                    sMemAdd = myDataSet1.Tables("GetMemberDetail").Rows(0)("Address1")
+                    If Not IsDBNull(myDataSet1.Tables("GetMemberDetail").Rows(0)("MobileNo")) Then
+                        sMemMobNo = myDataSet1.Tables("GetMemberDetail").Rows(0)("MobileNo")
+                    End If
+                End If
             End If
         End If
 
@@ -153,6 +157,11 @@ Partial Public Class FrmMasterBilling
                 ChkBxEMoney.Enabled = False
                 TxtPassword.Enabled = False
         End Select
+        If TxtPassword.Enabled = False Then
+            TxtPassword.BackColor = Color.WhiteSmoke
+        Else
+            TxtPassword.BackColor = SystemColors.Window
+        End If
         cmbCategory.Enabled = True
         dtpBillDate.Enabled = True
         txtPartyName.Enabled = True
