@@ -7,8 +7,8 @@ Partial Public Class FrmMasterBilling
                 If cl = 1 Then
                     ' Clamps the row to the last grid row when the tracked row has run past the
                     ' end.
-                    If rw > dtInward.Rows Then
-                        rw = dtInward.Rows
+                    If rw >= dtInward.Rows Then
+                        rw = dtInward.Rows - 1
                     End If
                     dtInward.Cell(rw, 2).Locked = False
                     ' Pressing Enter on an empty product cell ends entry and moves to Save.
@@ -172,7 +172,7 @@ Partial Public Class FrmMasterBilling
                         ' then recomputed without the removed line.
                         dtInward.Rows = dtInward.Rows + 1
                         dtInward.Focus()
-                        dtInward.Cell(dtInward.Rows + 1, 1).SetFocus()
+                        dtInward.Cell(dtInward.Rows - 1, 1).SetFocus()
                         CalculateAmount()
                         Display()
                         dtInward.Focus()
@@ -182,7 +182,7 @@ Partial Public Class FrmMasterBilling
                         dtInward.Row(rw).Delete()
                         dtInward.Rows = dtInward.Rows + 1
                         dtInward.Focus()
-                        dtInward.Cell(dtInward.Rows + 1, 1).SetFocus()
+                        dtInward.Cell(dtInward.Rows - 1, 1).SetFocus()
                         rw = dtInward.Rows
                         CalculateAmount()
                         Display()
@@ -236,7 +236,7 @@ Partial Public Class FrmMasterBilling
         dtInward.ComboBox(2).DataSource = ds.Tables("M_BatchMaster")
         dtInward.ComboBox(2).DisplayMember = "BatchCode"
         dtInward.ComboBox(2).ValueMember = "BatchCode"
-        dtInward.ComboBox(2).SelectedIndex = 1
+        dtInward.ComboBox(2).SelectedIndex = 0
 
     End Function
     ''' <summary>
@@ -519,8 +519,9 @@ Partial Public Class FrmMasterBilling
 
 
                 GroupId = LGroup(cmbCategory.SelectedIndex)
-                ' Rows(0) requires at least one M_PartyDiscount row for the selected group.
-                Dim Commission As Double = DsP.Tables("M_PartyDiscount").Rows(0)("Commission")
+                ' Commission stays 0 when the selected group has no M_PartyDiscount row.
+                Dim Commission As Double
+                If DsP.Tables("M_PartyDiscount").Rows.Count > 0 Then Commission = DsP.Tables("M_PartyDiscount").Rows(0)("Commission")
                 ' Here every group except 1 gets the commission and tax removal. There is no extra
                 ' discount and no group-specific branch.
                 If GroupId = 1 Then
