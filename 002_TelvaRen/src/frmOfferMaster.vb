@@ -25,12 +25,16 @@ Public Class frmOfferMaster
     End Sub
 #Region "Background Image"
     Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object)
-        ' Each control gets its own image loaded from the file, so the file is read five times.
-        ctr(0).BackgroundImage = Image.FromFile(imgpath)
-        ctr(1).BackgroundImage = Image.FromFile(imgpath)
-        ctr(2).BackgroundImage = Image.FromFile(imgpath)
-        ctr(3).BackgroundImage = Image.FromFile(imgpath)
-        ctr(4).BackgroundImage = Image.FromFile(imgpath)
+        ' The file is read once and the same copy is shared by all five controls.
+        Dim img As Image
+        Using src As Image = Image.FromFile(imgpath)
+            img = New Bitmap(src)
+        End Using
+        ctr(0).BackgroundImage = img
+        ctr(1).BackgroundImage = img
+        ctr(2).BackgroundImage = img
+        ctr(3).BackgroundImage = img
+        ctr(4).BackgroundImage = img
 
     End Function
 #End Region
@@ -268,7 +272,7 @@ Public Class frmOfferMaster
         Me.cmbCardIssue.Text = dt.Rows(0).Item("IsCardIssue")
         ' The hidden radio buttons take the stored status, so an edit writes it back unchanged
         ' unless RbActiveN is changed.
-        If dt.Rows(0).Item("ActiveStatus") = "Y" Then
+        If dt.Rows(0).Item("Status") = "Y" Then
             Me.RbActiveY.Checked = True
         Else
             RbActiveY.Checked = False
@@ -304,11 +308,11 @@ Public Class frmOfferMaster
     End Sub
 
     ''' <summary>
-    ''' Dates are enabled only when the offer type text is "Till Date". Any other type disables
+    ''' Dates are enabled only when the offer type text is "TimePeriod". Any other type disables
     ''' them, and a new save then stores the current moment for both dates.
     ''' </summary>
     Private Sub cmbOfferType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbOfferType.SelectedIndexChanged
-        If cmbOfferType.Text = "Till Date" Then
+        If cmbOfferType.Text = "TimePeriod" Then
             dtpOfferFrom.Enabled = True
             dtpOfferTo.Enabled = True
             dtpOfferFrom.Focus()
@@ -464,9 +468,9 @@ Public Class frmOfferMaster
             ' SubProdId, so every row for that free product is copied and updated.
             SQlCmd = New SqlCommand("Insert Into TempChildProductRegistration Select * from ChildProductRegistration where SubProdId=@SubProdId", cnn)
             SQlCmd.Parameters.AddWithValue("@SubProdId", txtCprodId.Text)
-            ' TaxApplied, BvApplied, Scheme and ProductOfferId are not in the SET list, so an edit
-            ' leaves them as they were when the offer was first saved.
-            Sql = "Update ChildProductRegistration Set ParentProdId=@ParentProdId,ParentBatchNo=@ParentBatchNo,SubProdId=@SubProdId,SubBatchNo=@SubBatchNo,OfferId=@OfferId,ParentProdQty=@ParentProdQty,SubProdQty=@SubProdQty,FromDate=@FromDate,ToDate=@ToDate,IsCardIssue=@IsCardIssue,RecTimeStamp=@RecTimeStamp,ActiveStatus=@ActiveStatus,Remarks=@Remarks where SubProdId=@SubProdId"
+            ' TaxApplied, BvApplied, Scheme and ProductOfferId are in the SET list, so an edit
+            ' stores the values shown on the form.
+            Sql = "Update ChildProductRegistration Set ParentProdId=@ParentProdId,ParentBatchNo=@ParentBatchNo,SubProdId=@SubProdId,SubBatchNo=@SubBatchNo,OfferId=@OfferId,ParentProdQty=@ParentProdQty,SubProdQty=@SubProdQty,FromDate=@FromDate,ToDate=@ToDate,IsCardIssue=@IsCardIssue,RecTimeStamp=@RecTimeStamp,ActiveStatus=@ActiveStatus,Remarks=@Remarks,TaxApplied=@TaxApplied,BvApplied=@BvApplied,Scheme=@Scheme,ProductOfferId=@ProductOfferId where SubProdId=@SubProdId"
             SqlCmdT = New SqlCommand(Sql, cnn)
             SqlCmdT.Parameters.AddWithValue("@ParentProdId", txtProdId.Text)
             SqlCmdT.Parameters.AddWithValue("@ParentBatchNo", txtBatchNo.Text)
@@ -483,6 +487,10 @@ Public Class frmOfferMaster
             ' The stored status becomes N only when RbActiveN is checked. Otherwise Y is saved.
             SqlCmdT.Parameters.AddWithValue("@ActiveStatus", IIf(RbActiveN.Checked = True, "N", "Y"))
             SqlCmdT.Parameters.AddWithValue("@Remarks", txtRemarks.Text)
+            SqlCmdT.Parameters.AddWithValue("@TaxApplied", cmbTax.Text)
+            SqlCmdT.Parameters.AddWithValue("@BvApplied", cmbBv.Text)
+            SqlCmdT.Parameters.AddWithValue("@Scheme", lblOffer.Text.Split("*")(0))
+            SqlCmdT.Parameters.AddWithValue("@ProductOfferId", cmbProductType.SelectedValue)
             Try
                 SQlCmd.ExecuteNonQuery()
                 SqlCmdT.ExecuteNonQuery()
@@ -705,6 +713,7 @@ Public Class frmOfferMaster
 
     Private Sub cmbOfferType_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbOfferType.KeyDown
         If e.KeyCode = Keys.Enter Then
+            OfferId = cmbOfferType.SelectedValue
             If OfferId = 1 Then
                 Me.dtpOfferFrom.Focus()
             Else
@@ -715,8 +724,10 @@ Public Class frmOfferMaster
     End Sub
 
     Private Sub RbActiveN_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles RbActiveN.KeyDown
-        If (MsgBox("Do you want to save?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes) Then
-            SaveRecord()
+        If e.KeyCode = Keys.Enter Then
+            If (MsgBox("Do you want to save?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes) Then
+                SaveRecord()
+            End If
         End If
     End Sub
 
@@ -756,6 +767,7 @@ Public Class frmOfferMaster
         Me.txtCQty.Text = ""
         Me.cmbTax.Text = ""
         Me.txtRemarks.Text = ""
+        Final = ""
     End Sub
 
    
