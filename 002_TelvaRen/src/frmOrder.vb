@@ -201,7 +201,7 @@ Public Class frmOrder
                     Exit Sub
                 Else
                     ' StockUpdate changes only its own in-memory copy and saves nothing. It warns
-                    ' when the order would bring that batch to zero or below.
+                    ' when the order would bring the product's total stock to zero or below.
                     StockUpdate(dtInward.Cell(rw, 1).Text, dtInward.Cell(rw, 3).IntegerValue)
                 End If
 
@@ -300,11 +300,10 @@ Public Class frmOrder
                 TaxType = "Stock Transfer"
                 dtInward.Cell(rw, 11).Text = TaxType
                 LoadTax = True
-            End If
             ' Party and seller in different states get the CST rate, and the same state gets VAT.
-            ' This branch still runs when LId is 1, so a matching tax row replaces the
-            ' stock-transfer values set above.
-            If PartyStateCode <> SoldStateCode Then
+            ' This branch does not run when LId is 1, so the stock-transfer values set above
+            ' stay.
+            ElseIf PartyStateCode <> SoldStateCode Then
                 Dim DtSaleTax As New DataTable
                 DtSaleTax = GroupDs.Tables("M_TaxMaster").Clone()
                 Dim Rows1() As DataRow
@@ -370,6 +369,7 @@ Public Class frmOrder
             MyWs.RetrData(Ds, "TrnOrderMain", sqlstr, DsnName, UserName, Passw)
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return ""
         End Try
         OrderNo = Ds.Tables("TrnOrderMain").Rows(0)("OrderNo")
         GenerateOrderNo = OrderNo
@@ -380,9 +380,13 @@ Public Class frmOrder
         Dim sqlstr As String
         Dim rw1, Mrw As DataRow
         Dim SaveMsg As String
+        If txtPayable.Text = "" Then
+            MsgBox("Please enter a product before saving", MsgBoxStyle.Information, "Order Form")
+            Exit Sub
+        End If
         ' The number is fixed before any line is written, so every detail row and the header share
         ' it.
-        GenerateOrderNo()
+        If GenerateOrderNo() = "" Then Exit Sub
         ' Row 0 is the header. When the current row's code is empty the last grid row is skipped.
         ' With Rows = 4 this writes rows 1 to 2, otherwise rows 1 to 3.
         If dtInward.Cell(rw, 1).Text = "" Then
@@ -556,7 +560,7 @@ Public Class frmOrder
         Dim dt As New DataTable
         Dim da As SqlClient.SqlDataAdapter
         Dim Ds As New DataSet, sqlstr As String, dr As DataRow
-        sqlstr = "Select ProdId,Sum(Qty) as 'CurrentStock' from Im_CurrentStock where FCode='" & Replace(SoldTo, "'", "''") & "' and ProdId='" & Replace(ProductCode, "'", "''") & "'  Group By ProdId,BatchCode"
+        sqlstr = "Select ProdId,Sum(Qty) as 'CurrentStock' from Im_CurrentStock where FCode='" & Replace(SoldTo, "'", "''") & "' and ProdId='" & Replace(ProductCode, "'", "''") & "'  Group By ProdId"
         MyWs.RetrData(Ds, "IM_CurrentStock", sqlstr, DsnName, UserName, Passw)
         If Ds.Tables("Im_CurrentStock").Rows.Count > 0 Then
             dr = Ds.Tables("Im_CurrentStock").Rows(0)
