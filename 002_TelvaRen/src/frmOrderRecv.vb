@@ -51,6 +51,8 @@ Public Class frmOrderRecv
                 If Cnt = dtGR.Rows Then Exit Sub
             Next
 
+        Else
+            dtGR.Rows = 1
         End If
     End Sub
 
@@ -218,7 +220,7 @@ Public Class frmOrderRecv
 
         If dtInward.Cell(rw, 1).Text = "0" Then
             GridDisableRow(1, rw, 10, dtInward)
-        ElseIf dtInward.Cell(rw, 1).Text = "1" Then
+        ElseIf dtInward.Cell(rw, 1).Text = "1" And cl = 1 Then
             GridEnableRow(1, rw, 10, dtInward)
             LoadBatch(dtInward.ComboBox(5))
             dtInward.Cell(rw, 5).SetFocus()
@@ -239,7 +241,7 @@ Public Class frmOrderRecv
         dtInward.ComboBox(5).DataSource = ds.Tables("M_BatchMaster")
         dtInward.ComboBox(5).DisplayMember = "BatchNo"
         dtInward.ComboBox(5).ValueMember = "BatchNo"
-        dtInward.ComboBox(5).SelectedIndex = 1
+        dtInward.ComboBox(5).SelectedIndex = 0
 
     End Sub
 
@@ -364,7 +366,7 @@ Public Class frmOrderRecv
         Dim Amt, BvVal, TAmt As Double
         Amt = dtInward.Cell(rw, 6).DoubleValue * dtInward.Cell(rw, 8).DoubleValue
         dtInward.Cell(rw, 10).Text = Amt 'Amount
-        BvVal = dtInward.Cell(rw, 8).IntegerValue * dtInward.Cell(rw, 7).IntegerValue
+        BvVal = dtInward.Cell(rw, 8).IntegerValue * dtInward.Cell(rw, 7).DoubleValue
         TAmt = Format(Amt * dtInward.Cell(rw, 9).DoubleValue / 100, ".00")
         dtInward.Cell(rw, 13).Text = TAmt 'Tax
         dtInward.Cell(rw, 14).Text = CDbl(Amt + TAmt) 'NetAmt
@@ -386,7 +388,7 @@ Public Class frmOrderRecv
         For a = 1 To dtInward.Rows - 1
             Tot = Tot + dtInward.Cell(a, 10).DoubleValue
             TotTax = TotTax + dtInward.Cell(a, 13).DoubleValue
-            Bv = Bv + dtInward.Cell(a, 11).IntegerValue
+            Bv = Bv + dtInward.Cell(a, 11).DoubleValue
             KitBv = KitBv + dtInward.Cell(a, 12).DoubleValue
         Next
         Pay = Tot + TotTax
@@ -559,7 +561,9 @@ Public Class frmOrderRecv
 
         'COde added to save details in Im_Currentstock for each product with Qty entered by usr at time of billing
         Try
+            Status = "C"c
             For rw = 1 To TotalCnt - 2
+                If dtInward.Cell(rw, 1).Text <> "1" Then Status = "P"c : Continue For
 
                 Qty = dtInward.Cell(rw, 8).IntegerValue
                 StockQty = MyWs.GetData("Select Sum(Qty) as CurrentStock from Im_CurrentStock where FCode='" & modObj.SoldCode & "' and ProdId='" & dtInward.Cell(rw, 2).Text & "' Group By ProdId,BatchCode", modObj.DsnName, modObj.UserName, modObj.Passw)
@@ -629,6 +633,7 @@ Public Class frmOrderRecv
                             'Code to update M_FormGeneration table executed here
                             MyWs.FireQuery(FinalFm, modObj.DsnName, modObj.UserName, modObj.Passw)
                         Catch ex As Exception
+                            Throw
                         End Try
                     End If
                 End If
@@ -664,9 +669,10 @@ Public Class frmOrderRecv
                 MyWs.FireQuery(ChallanStock, modObj.DsnName, modObj.UserName, modObj.Passw)
 
                 MyWs.FireQuery("Update TrnOrderDetail Set DispatchQty=" & dtInward.Cell(rw, 8).IntegerValue & ",RemQty=Qty-" & dtInward.Cell(rw, 8).IntegerValue & ",OrdType='D',Status='" & dtInward.Cell(rw, 16).Text & "' Where OrderNo='" & Microsoft.VisualBasic.Right(dtGR.Cell(GrRw, 2).Text, 5) & "' and OrderBy='" & dtGR.Cell(GrRw, 3).Text & "'and ProductCode='" & dtInward.Cell(rw, 2).Text & "'", DsnName, UserName, Passw)
-                MyWs.FireQuery("Update TrnOrderMain Set Status='" & dtInward.Cell(rw, 16).Text & "', OType='D' Where OrderNo='" & Microsoft.VisualBasic.Right(dtGR.Cell(GrRw, 2).Text, 5) & "' and OrderBy='" & dtGR.Cell(GrRw, 3).Text & "'", DsnName, UserName, Passw)
+                If dtInward.Cell(rw, 16).Text <> "C" Then Status = "P"c
 
             Next
+            MyWs.FireQuery("Update TrnOrderMain Set Status='" & Status & "', OType='D' Where OrderNo='" & Microsoft.VisualBasic.Right(dtGR.Cell(GrRw, 2).Text, 5) & "' and OrderBy='" & dtGR.Cell(GrRw, 3).Text & "'", DsnName, UserName, Passw)
 
 
             ds = New DataSet
@@ -742,6 +748,8 @@ Public Class frmOrderRecv
             MyWs.FireQuery("Delete from TrnFormGeneration where InvoiceNo='" & BillNo & "'", DsnName, UserName, Passw)
             MyWs.FireQuery("Delete from TrnVoucher where RefNo='" & BillNo & "'", DsnName, UserName, Passw)
             MyWs.FireQuery("Update TrnOrderMain Set Status='P', OType='O' Where OrderNo='" & Microsoft.VisualBasic.Right(dtGR.Cell(GrRw, 2).Text, 5) & "' and OrderBy='" & dtGR.Cell(GrRw, 3).Text & "'", DsnName, UserName, Passw)
+            Me.Cursor = Cursors.Default
+            cmbSave.Enabled = True
         End Try
     End Sub
 #End Region
@@ -790,7 +798,7 @@ Public Class frmOrderRecv
     End Sub
 
     Private Sub cmbSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSave.Click
-        If CDbl(txtAvalBal.Text) > 0 Then
+        If txtAvalBal.Text <> "" AndAlso CDbl(txtAvalBal.Text) > 0 Then
             Me.Cursor = Cursors.WaitCursor
             cmbSave.Enabled = False
             SaveRecord()
