@@ -98,6 +98,12 @@ Public Class frmOrderRequestReport
         ctr(3).BackgroundImage = Image.FromFile(imgpath)
     End Function
 
+    Private Sub frmOrderRequestReport_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        If Not pnlControls.BackgroundImage Is Nothing Then pnlControls.BackgroundImage.Dispose()
+        If Not pnlBorder.BackgroundImage Is Nothing Then pnlBorder.BackgroundImage.Dispose()
+        If Not Me.BackgroundImage Is Nothing Then Me.BackgroundImage.Dispose()
+    End Sub
+
     Private Sub PrintReport()
         Dim Ds As New DataSet
         Dim Ds1 As New DataSet
@@ -116,7 +122,11 @@ Public Class frmOrderRequestReport
         & "and b.OrderBy='" & SqlText(LParty(cmbParty.SelectedIndex)) & "'"
 
         MyWs.RetrData(Ds, "OrderDetail", Qry, DsnName, UserName, Passw)
-        ' If the order has no detail rows, Rows(0) throws.
+        ' An order with no detail rows has nothing to print.
+        If Ds.Tables("OrderDetail").Rows.Count = 0 Then
+            MsgBox("No details found for this order.", MsgBoxStyle.Information, Title:="OrderReport")
+            Exit Sub
+        End If
         SBill = Ds.Tables("OrderDetail").Rows(0).Item("OrderBy")
         Qry = "Select * from M_LedgerMaster where PartyCode='" & SqlText(SBill) & "'"
         MyWs.RetrData(Ds2, "M_LedgerMaster", Qry, DsnName, UserName, Passw)
