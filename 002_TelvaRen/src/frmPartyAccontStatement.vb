@@ -76,10 +76,13 @@ Public Class frmPartyAccontStatement
     Private Sub cmdShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShow.Click
         cmdShow.Enabled = False
         Me.Cursor = Cursors.WaitCursor
-        ' An exception here skips the next two lines, so the button stays disabled.
-        PrintReport()
-        cmdShow.Enabled = True
-        Me.Cursor = Cursors.Default
+        ' The Finally block re-enables the button even if the report throws.
+        Try
+            PrintReport()
+        Finally
+            cmdShow.Enabled = True
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub CtrImg()
@@ -90,10 +93,17 @@ Public Class frmPartyAccontStatement
     End Sub
 
     Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object)
-        ctr(1).BackgroundImage = Image.FromFile(imgpath)
-        ctr(2).BackgroundImage = Image.FromFile(imgpath)
-        ctr(3).BackgroundImage = Image.FromFile(imgpath)
+        Dim img As Image = Image.FromFile(imgpath)
+        ctr(1).BackgroundImage = img
+        ctr(2).BackgroundImage = img
+        ctr(3).BackgroundImage = img
     End Function
+
+    Private Sub frmPartyAccontStatement_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If Me.BackgroundImage IsNot Nothing Then
+            Me.BackgroundImage.Dispose()
+        End If
+    End Sub
 
     Private Sub frmPartyAccontStatement_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         dtpFrom.Value = Format(Now.Date, "dd-MMM-yyyy")
