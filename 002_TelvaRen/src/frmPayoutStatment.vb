@@ -40,6 +40,15 @@ Public Class FrmPayoutStatment
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         Me.Close()
     End Sub
+
+    Private Sub FrmPayoutStatment_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        Dim Img As System.Drawing.Image
+        For Each c As Control In New Control() {pnlControls, pnlBorder, Me}
+            Img = c.BackgroundImage
+            c.BackgroundImage = Nothing
+            If Img IsNot Nothing Then Img.Dispose()
+        Next
+    End Sub
     Private Sub Fill_SessnCombo()
         Dim SelStr As String
         ' Only closed sessions, those with an EndDate, are listed, newest first. Each entry reads
