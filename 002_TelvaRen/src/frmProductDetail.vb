@@ -103,9 +103,13 @@ Public Class frmProductDetail
 
     Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object) As Object
         'It accepts bakimage and controls and set image to back and control transparent
-        ctr(1).BackgroundImage = Image.FromFile(imgpath)
-        ctr(2).BackgroundImage = Image.FromFile(imgpath)
-        ctr(3).BackgroundImage = Image.FromFile(imgpath)
+        Dim img As Image
+        Using src As Image = Image.FromFile(imgpath)
+            img = New Bitmap(src)
+        End Using
+        ctr(1).BackgroundImage = img
+        ctr(2).BackgroundImage = img
+        ctr(3).BackgroundImage = img
     End Function
     Private Sub PrintReport()
         Dim Qry As String
@@ -116,7 +120,7 @@ Public Class frmProductDetail
         If cmbCategory.SelectedIndex > 0 Or cmbProduct.SelectedIndex > 0 Then
             If cmbProduct.Text = "Show All" And cmbCategory.Text = "Show All" Then
                 Qry = "Select A.ProdId, A.CatId, A.ProductName, A.Mrp, A.DP, A.BV, B.CatName From M_ProductMaster As A, M_CatMaster As B Where A.CatId = B.CatId And A.ActiveStatus = 'Y' and a.Company='S'"
-            ElseIf cmbProduct.Text = "Show All" And cmbCategory.Text <> "Show All" Then
+            ElseIf (cmbProduct.Text = "Show All" Or cmbProduct.SelectedIndex <= 0) And cmbCategory.Text <> "Show All" Then
                 Qry = "Select A.ProdId, A.CatId, A.ProductName, A.Mrp, A.DP, A.BV, B.CatName From M_ProductMaster As A, M_CatMaster As B Where A.CatId = B.CatId And A.ActiveStatus = 'Y' and a.CatId='" & Replace(LCat(cmbCategory.SelectedIndex), "'", "''") & "' and a.Company='S'"
             ElseIf cmbProduct.Text <> "Show All" Then
                 Qry = "Select A.ProdId, A.CatId, A.ProductName, A.Mrp, A.DP, A.BV, B.CatName From M_ProductMaster As A, M_CatMaster As B Where A.CatId = B.CatId And A.ActiveStatus = 'Y' and a.ProdId='" & Replace(LProduct(cmbProduct.SelectedIndex), "'", "''") & "' and a.Company='S'"
@@ -136,9 +140,12 @@ Public Class frmProductDetail
         ' another.
         cmdShow.Enabled = False
         Me.Cursor = Cursors.WaitCursor
-        PrintReport()
-        Me.Cursor = Cursors.Arrow
-        cmdShow.Enabled = True
+        Try
+            PrintReport()
+        Finally
+            Me.Cursor = Cursors.Arrow
+            cmdShow.Enabled = True
+        End Try
     End Sub
 
     Private Sub cmbCategory_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCategory.Click
