@@ -22,9 +22,13 @@ Public Class frmReturnRequest
     ''' </summary>
     Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object)
         'ctr contain all form controls
-        ctr(1).BackgroundImage = System.Drawing.Image.FromFile(imgpath)
-        ctr(2).BackgroundImage = System.Drawing.Image.FromFile(imgpath)
-        ctr(3).BackgroundImage = System.Drawing.Image.FromFile(imgpath)
+        Dim img As System.Drawing.Image
+        Using src As System.Drawing.Image = System.Drawing.Image.FromFile(imgpath)
+            img = New System.Drawing.Bitmap(src)
+        End Using
+        ctr(1).BackgroundImage = img
+        ctr(2).BackgroundImage = img
+        ctr(3).BackgroundImage = img
     End Function
 
 #End Region
@@ -40,14 +44,21 @@ Public Class frmReturnRequest
         Me.CtrImg()
         ''this function procedure is used to set background images
         BackImage(Me, AppPath & "FormBg2.Jpg", ctr)
+        LoadReturn(Me.cmbReturnNo, LReturn)
 
+    End Sub
+
+    Private Sub frmReturnRequest_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If Me.BackgroundImage IsNot Nothing Then
+            Me.BackgroundImage.Dispose()
+        End If
     End Sub
 
 #End Region
 
 #Region "Load Return No. Combo box"
 
-    Private Function LoadReturn(ByVal cmb As ComboBox, ByVal OrdCd() As String)
+    Private Function LoadReturn(ByVal cmb As ComboBox, ByRef OrdCd() As String)
         Dim DsOrd As New DataSet
         Dim DtOrd As New DataTable
         Dim i As Integer
@@ -62,9 +73,9 @@ Public Class frmReturnRequest
         If LId = 1 Then
             ' LId 1 lists returns to 'WR'; LId 2, 3, 4 and 8 list returns to PReQuest whose detail
             ' rows have Status 'C'.
-            Qry = "Select * from TrnSalesReturnMain where ReturnTo='WR' and Cast(RecTimeStamp as DateTime)>='" & Format(dtpFrom.Value, "dd-MMM-yyyy") & "' and Cast(RecTimeStamp as DateTime)<='" & Format(dtpTo.Value, "dd-MMM-yyyy") & "'and ReturnBy='" & QuoteText(SoldCode) & "' and SrNo in(Select SrNo from TrnSalesReturnDetail where ReturnBy='" & QuoteText(SoldCode) & "')"
+            Qry = "Select * from TrnSalesReturnMain where ReturnTo='WR' and Cast(RecTimeStamp as DateTime)>='" & Format(dtpFrom.Value, "dd-MMM-yyyy") & "' and Cast(RecTimeStamp as DateTime)<'" & Format(dtpTo.Value.AddDays(1), "dd-MMM-yyyy") & "'and ReturnBy='" & QuoteText(SoldCode) & "' and SrNo in(Select SrNo from TrnSalesReturnDetail where ReturnBy='" & QuoteText(SoldCode) & "')"
         ElseIf LId = 2 Or LId = 3 Or LId = 4 Or LId = 8 Then
-            Qry = "Select * from TrnSalesReturnMain where ReturnTo='" & QuoteText(PReQuest) & "' and Cast(RecTimeStamp as DateTime)>='" & Format(dtpFrom.Value, "dd-MMM-yyyy") & "' and Cast(RecTimeStamp as DateTime)<='" & Format(dtpTo.Value, "dd-MMM-yyyy") & "'and ReturnBy='" & QuoteText(SoldCode) & "' and SrNo in(Select SrNo from TrnSalesReturnDetail where Status='C' and ReturnBy='" & QuoteText(SoldCode) & "')"
+            Qry = "Select * from TrnSalesReturnMain where ReturnTo='" & QuoteText(PReQuest) & "' and Cast(RecTimeStamp as DateTime)>='" & Format(dtpFrom.Value, "dd-MMM-yyyy") & "' and Cast(RecTimeStamp as DateTime)<'" & Format(dtpTo.Value.AddDays(1), "dd-MMM-yyyy") & "'and ReturnBy='" & QuoteText(SoldCode) & "' and SrNo in(Select SrNo from TrnSalesReturnDetail where Status='C' and ReturnBy='" & QuoteText(SoldCode) & "')"
         End If
         MyWs.RetrData(DsOrd, "TrnSalesReturnMain", Qry, DsnName, UserName, Passw)
         ReDim Preserve OrdCd(1)
@@ -86,8 +97,8 @@ Public Class frmReturnRequest
 
 #Region "ValueChanged Event of dtpTo"
 
-    Private Sub dtpTo_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpTo.ValueChanged
-        ' The list is rebuilt only here, so a new From date applies once To changes.
+    Private Sub dtpTo_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpTo.ValueChanged, dtpFrom.ValueChanged
+        ' The list is rebuilt whenever the From or To date changes.
         LoadReturn(Me.cmbReturnNo, LReturn)
 
     End Sub
@@ -129,6 +140,7 @@ Public Class frmReturnRequest
         MyWs.RetrData(dsret, "TrnSalesReturnDetail", Dfm, DsnName, UserName, Passw)
         ' Rows(0) requires at least one detail row; an empty result throws here.
         PartyCode = dsret.Tables("TrnSalesReturnDetail").Rows(0).Item("ReturnBy")
+        retdate = dsret.Tables("TrnSalesReturnDetail").Rows(0).Item("ReturnDate")
 
         Qry = "Select * from M_LedgerMaster where PartyCode='" & QuoteText(PartyCode) & "'"
         MyWs.RetrData(dsledger, "M_LedgerMaster", Qry, DsnName, UserName, Passw)
@@ -144,6 +156,7 @@ Public Class frmReturnRequest
             .SetParameterValue(4, PartyName)
             .SetParameterValue(5, PartyAdd)
             .SetParameterValue(0, TinNo)
+            .SetParameterValue(6, retdate)
             .SetParameterValue(7, Retno)
             .SetParameterValue(1, RegDate)
             .SetParameterValue(2, SoldName)
