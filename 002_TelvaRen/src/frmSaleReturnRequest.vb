@@ -74,12 +74,12 @@ Public Class frmSaleReturnRequest
             ' combo's index, so LParty must be filled in step with cmbParty.
             Scm = "Select * from TrnSalesReturnMain where ReturnTo='" & SqlText(PCode) & "' " & _
             "and Cast(RecTimeStamp as DateTime)>='" & Format(dtpFrom.Value, "dd-MMM-yyyy") & "' and " & _
-            "Cast(RecTimeStamp as DateTime)<='" & Format(dtpTo.Value, "dd-MMM-yyyy") & "'and ReturnBy='" & SqlText(LParty(cmbParty.SelectedIndex)) & "'" & _
+            "Cast(RecTimeStamp as DateTime)<'" & Format(dtpTo.Value.AddDays(1), "dd-MMM-yyyy") & "'and ReturnBy='" & SqlText(LParty(cmbParty.SelectedIndex)) & "'" & _
             " and SrNo in(Select SrNo from TrnSalesReturnDetail where ReturnBy='" & SqlText(LParty(cmbParty.SelectedIndex)) & "')"
         ElseIf rbReceive.Checked = True Then
             Scm = "Select * from TrnSalesReturnMain where ReturnTo='" & SqlText(PCode) & "' " & _
             "and Cast(RecTimeStamp as DateTime)>='" & Format(dtpFrom.Value, "dd-MMM-yyyy") & "' and " & _
-            "Cast(RecTimeStamp as DateTime)<='" & Format(dtpTo.Value, "dd-MMM-yyyy") & "'and ReturnBy='" & SqlText(LParty(cmbParty.SelectedIndex)) & "'" & _
+            "Cast(RecTimeStamp as DateTime)<'" & Format(dtpTo.Value.AddDays(1), "dd-MMM-yyyy") & "'and ReturnBy='" & SqlText(LParty(cmbParty.SelectedIndex)) & "'" & _
             " and SrNo in(Select SrNo from TrnSalesReturnDetail where Status='C' and ReturnBy='" & SqlText(LParty(cmbParty.SelectedIndex)) & "')"
         End If
         MyWs.RetrData(Ds, "TrnSalesReturnMain", Scm, DsnName, UserName, Passw)
@@ -99,6 +99,12 @@ Public Class frmSaleReturnRequest
     Private Sub cmbParty_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbParty.SelectedIndexChanged
         ' Choosing the blank party entry queries with LParty(0), the empty placeholder.
         LoadReturn(cmbReturnNo, LReturn)
+    End Sub
+
+    Private Sub frmSaleReturnRequest_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If pnlControls.BackgroundImage IsNot Nothing Then pnlControls.BackgroundImage.Dispose()
+        If pnlBorder.BackgroundImage IsNot Nothing Then pnlBorder.BackgroundImage.Dispose()
+        If Me.BackgroundImage IsNot Nothing Then Me.BackgroundImage.Dispose()
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
