@@ -104,14 +104,14 @@ Public Class frmSalesReturn
         Dim j As Integer
         Dim ProdCode, BatchNo As String
 
-        If cl = 1 Then
+        If cl = 1 Or cl = 3 Then
             ProdCode = UCase(Trim(dtInward.Cell(rw, 2).Text))
             BatchNo = UCase(Trim(dtInward.Cell(rw, 3).Text))
 
             If ProdCode <> "" And BatchNo <> "" Then
                 ' Compares product and batch, ignoring case, only against rows above the current
                 ' one. On a match it clears the row's entry cells and returns True. Nothing is
-                ' checked unless the active column is 1.
+                ' checked unless the active column is 1 or 3.
                 For j = 1 To rw - 1
                     If UCase(dtInward.Cell(j, 2).Text) = ProdCode And UCase(dtInward.Cell(j, 3).Text) = BatchNo Then
                         MsgBox("Product '" & dtInward.Cell(rw, 2).Text & "' with '" & dtInward.Cell(rw, 3).Text & "' Batch No. exists already.", MsgBoxStyle.Critical)
@@ -331,7 +331,7 @@ Public Class frmSalesReturn
 
                 sSql = "Select a.ProdId,a.ProductName,a.Mrp,b.BatchNo,a.DP,a.Bv,a.IsCardIssue,c.CatId from M_ProductMaster as a,M_BatchMaster as b,M_CatMaster as c where a.ProdId=b.ProdId and a.ProdId='" & SqlText(dtInward.Cell(rw, 2).Text) & "' "
                 modCon.MyWs.RetrData(Dst, "M_ProductMaster", sSql, DsnName, UserName, Passw)
-                CardIssue = Dst.Tables("M_ProductMaster").Rows(0).Item("IsCardIssue")
+                If Dst.Tables("M_ProductMaster").Rows.Count > 0 Then CardIssue = Dst.Tables("M_ProductMaster").Rows(0).Item("IsCardIssue")
 
                 If Dst.Tables("M_ProductMaster").Rows.Count = 0 Then
                     MsgBox("Please Create Batch First")
@@ -462,8 +462,8 @@ Public Class frmSalesReturn
                     CalculateAmount()
                     Display()
                 End If
-                ' CurrentStock is the figure CheckStock loaded when this row's product and batch
-                ' were entered.
+                ' CurrentStock is reloaded by CheckStock for this row's product and batch.
+                If CheckStock(dtInward.Cell(rw, 2).Text) = False Then Exit Sub
                 If dtInward.Cell(rw, 7).IntegerValue > CurrentStock Then
                     MsgBox("Stock Not Available Plz Adjust Quantity", MsgBoxStyle.Information, "Check Stock")
                     dtInward.Focus()
@@ -509,7 +509,7 @@ Public Class frmSalesReturn
         dtInward.ComboBox(3).DataSource = Ds.Tables("M_BatchMaster")
         dtInward.ComboBox(3).DisplayMember = "BatchNo"
         dtInward.ComboBox(3).ValueMember = "BatchNo"
-        dtInward.ComboBox(3).SelectedIndex = 1
+        dtInward.ComboBox(3).SelectedIndex = 0
     End Function
     ''' <summary>
     ''' Works only on row rw. Fills Amount, Tax Amount and Total Amount from the rate, quantity and
@@ -585,7 +585,7 @@ Public Class frmSalesReturn
 
                 sSql = "Select a.ProdId,a.ProductName,a.Mrp,b.BatchNo,a.DP,a.Bv,a.IsCardIssue,c.CatId from M_ProductMaster as a,M_BatchMaster as b,M_CatMaster as c where a.ProdId=b.ProdId and a.ProdId='" & SqlText(dtInward.Cell(rw, 2).Text) & "' and b.BatchNo='" & SqlText(dtInward.Cell(rw, 3).Text) & "'  "
                 modCon.MyWs.RetrData(Dst, "M_ProductMaster", sSql, DsnName, UserName, Passw)
-                CardIssue = Dst.Tables("M_ProductMaster").Rows(0).Item("IsCardIssue")
+                If Dst.Tables("M_ProductMaster").Rows.Count > 0 Then CardIssue = Dst.Tables("M_ProductMaster").Rows(0).Item("IsCardIssue")
                 If Dst.Tables("M_ProductMaster").Rows.Count = 0 Then
                     MsgBox("Please Create Batch First")
                     dtInward.Cell(rw, 0).SetFocus()
@@ -709,6 +709,7 @@ Public Class frmSalesReturn
             modCon.MyWs.RetrData(Ds, "TrnSalesReturnMain", sSql, DsnName, UserName, Passw)
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return ""
         End Try
         SrSerial = Ds.Tables("TrnSalesReturnMain").Rows(0).Item("SrNo")
         SrNo = Ds.Tables("TrnSalesReturnMain").Rows(0).Item("SrNo")
@@ -721,19 +722,20 @@ Public Class frmSalesReturn
         ' These two calls fill FType and SrNo, which every statement below uses, so they must come
         ' first.
         GetFtype()
-        GenerateReturnNo()
+        If GenerateReturnNo() = "" Then Exit Sub
 
         Dim sSqlM As String = ""
 
         Try
 
-            ' Row 0 is the header, and the last row is the blank entry row added after each
-            ' quantity, so neither is saved. The loop reuses the shared rw cursor.
-            For rw = 1 To dtInward.Rows - 2
+            ' Every line's detail row and stock movement, and then the header row, are sent in
+            ' one transaction.
+            sSqlM = "DECLARE @TranName VARCHAR(20);SELECT @TranName = 'MyTransaction';BEGIN TRANSACTION @TranName"
 
-                ' Each line's detail row and stock movement are sent in one transaction. The
-                ' header row is written after all lines, in its own transaction.
-                sSqlM = "DECLARE @TranName VARCHAR(20);SELECT @TranName = 'MyTransaction';BEGIN TRANSACTION @TranName"
+            ' Row 0 is the header, and rows with an empty barcode cell, such as the blank entry
+            ' row added after each quantity, are not saved. The loop reuses the shared rw cursor.
+            For rw = 1 To dtInward.Rows - 1
+                If dtInward.Cell(rw, 1).Text = "" Then Continue For
 
                 sSqlM = sSqlM & ";Insert Into TrnSalesReturnDetail(SRNo,ReturnBy,FType,ReturnDate,ProdId,BatchNo,ProductName," & _
                 "ReturnQty,Rate,Tax,Amount,TaxAmount,Status)Values("
@@ -787,14 +789,7 @@ Public Class frmSalesReturn
                 sSqlM = sSqlM & ",'Sales Return'"
 
                 sSqlM = sSqlM & ",'Y')"
-
-
-                sSqlM = sSqlM & ";COMMIT TRANSACTION MyTransaction"
-
-                modCon.MyWs.FireQuery(sSqlM, DsnName, UserName, Passw)
             Next
-
-            sSqlM = "DECLARE @TranName VARCHAR(20);SELECT @TranName = 'MyTransaction';BEGIN TRANSACTION @TranName"
 
             sSqlM = sSqlM & "; Insert Into TrnSalesReturnMain(SReturnNo,SrNo,ReturnBy,Ftype,ReturnDate,RefNo,ReturnTo,RndOff,TotalAmount,TaxAmount,NetPayable,ActiveStatus,Status)values("
 
@@ -820,13 +815,13 @@ Public Class frmSalesReturn
 
             modCon.MyWs.FireQuery(sSqlM, DsnName, UserName, Passw)
             MsgBox("Goods Return No. is" & "RBCGR/" & txtPartyCode.Text & "/" & SrNo, MsgBoxStyle.Information, "Sale Return")
+            GridClear(2, 12, dtInward)
+            Clear()
 
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
 
-        GridClear(2, 12, dtInward)
-        Clear()
     End Sub
     Private Sub GetFtype()
         Dim Sds As New DataSet
