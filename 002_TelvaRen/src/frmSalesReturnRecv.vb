@@ -9,7 +9,7 @@ Public Class frmSalesReturnRecv
 
 
     Private Sub LoadGridProperty()
-        dtInward.Cols = 13
+        dtInward.Cols = 15
         dtInward.Rows = 2
         dtGR.Cols = 7
         dtGR.Rows = 2
@@ -26,6 +26,11 @@ Public Class frmSalesReturnRecv
             .Column(2).Width = 150
             .Column(4).Width = 180
             .Column(6).Width = 0
+            .Column(2).Locked = True
+            .Column(3).Locked = True
+            .Column(4).Locked = True
+            .Column(5).Locked = True
+            .Column(6).Locked = True
         End With
 
         With dtInward
@@ -72,11 +77,15 @@ Public Class frmSalesReturnRecv
 
     End Sub
     Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object) As Object
-        ctr(1).BackgroundImage = Image.FromFile(imgpath)
-        ctr(2).BackgroundImage = Image.FromFile(imgpath)
-        ctr(3).BackgroundImage = Image.FromFile(imgpath)
-        ctr(4).BackgroundImage = Image.FromFile(imgpath)
-        ctr(5).BackgroundImage = Image.FromFile(imgpath)
+        Dim img As Image
+        Using src As Image = Image.FromFile(imgpath)
+            img = New Bitmap(src)
+        End Using
+        ctr(1).BackgroundImage = img
+        ctr(2).BackgroundImage = img
+        ctr(3).BackgroundImage = img
+        ctr(4).BackgroundImage = img
+        ctr(5).BackgroundImage = img
     End Function
 
     Private Sub frmSalesReturnRecv_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
@@ -106,6 +115,8 @@ Public Class frmSalesReturnRecv
         Dim strTemp, sql As String
         sql = "Select a.*,b.PartyName from TrnSalesReturnMain as a,M_LedgerMaster as b where a.ReturnTo='" & PCode & "' and a.Status='P' and a.ReturnBy=b.PartyCode and b.ActiveStatus='Y'"
         MyWs.RetrData(ds, "TrnSalesReturnMain", sql, DsnName, UserName, Passw)
+        dtGR.Rows = 1
+        dtGR.Rows = 2
         If ds.Tables("TrnSalesReturnMain").Rows.Count > 0 Then
             k = 1
             For i = 0 To ds.Tables("TrnSalesReturnMain").Rows.Count - 1
@@ -223,7 +234,9 @@ Public Class frmSalesReturnRecv
                 End If
                 CalculateAmount()
                 Display()
-                dtInward.Cell(rw + 1, 4).SetFocus()
+                If rw < dtInward.Rows - 1 Then
+                    dtInward.Cell(rw + 1, 5).SetFocus()
+                End If
             End If
         End If
     End Sub
@@ -256,12 +269,9 @@ Public Class frmSalesReturnRecv
         Dim ds As New DataSet
         Dim strSQLDisp As String
         Dim ex As Exception
+        Dim Sts As String = "C"
 
-        If dtInward.Cell(rw, 1).Text = "" Then
-            Total = dtInward.Rows
-        Else
-            Total = dtInward.Rows + 1
-        End If
+        Total = dtInward.Rows + 1
 
         Try
             For rw = 1 To Total - 2
@@ -290,12 +300,13 @@ Public Class frmSalesReturnRecv
                     strSql1 = strSql1 + " '" & "Return Accept" & "',"
                     strSql1 = strSql1 + "'Y')"
 
-                    strSQLDisp = "Update TrnSalesReturnDetail Set AcceptQty='" & dtInward.Cell(rw, 5).IntegerValue & "',RemainingQty=ReturnQty-'" & dtInward.Cell(rw, 5).IntegerValue & "',Amount='" & dtInward.Cell(rw, 7).DoubleValue & "',TaxAmount='" & dtInward.Cell(rw, 9).DoubleValue & "' Where SrNo='" & Strings.Right(dtGR.Cell(GrRw, 2).Text, 4) & "' and ReturnBy='" & dtGR.Cell(GrRw, 3).Text & "' and ProdId='" & dtInward.Cell(rw, 1).Text & "' and BatchNo='" & dtInward.Cell(rw, 2).Text & "'"
+                    strSQLDisp = "Update TrnSalesReturnDetail Set AcceptQty=AcceptQty+" & dtInward.Cell(rw, 5).IntegerValue & ",RemainingQty=ReturnQty-AcceptQty-" & dtInward.Cell(rw, 5).IntegerValue & ",Amount='" & dtInward.Cell(rw, 7).DoubleValue & "',TaxAmount='" & dtInward.Cell(rw, 9).DoubleValue & "' Where SrNo='" & Strings.Right(dtGR.Cell(GrRw, 2).Text, 4) & "' and ReturnBy='" & dtGR.Cell(GrRw, 3).Text & "' and ProdId='" & dtInward.Cell(rw, 1).Text & "' and BatchNo='" & dtInward.Cell(rw, 2).Text & "'"
                     MyWs.FireQuery(strSQLDisp, DsnName, UserName, Passw)
                     MyWs.FireQuery(strSql2, DsnName, UserName, Passw)
                     MyWs.FireQuery(strSql1, DsnName, UserName, Passw)
 
-                    strSQLDisp = "Update TrnSalesReturnMain Set Status='" & dtInward.Cell(rw, 11).Text & "' Where SrNo='" & Strings.Right(dtGR.Cell(GrRw, 2).Text, 4) & "' and ReturnBy='" & dtGR.Cell(GrRw, 3).Text & "'"
+                    Sts = "P"
+                    strSQLDisp = "Update TrnSalesReturnMain Set Status='" & Sts & "' Where SrNo='" & Strings.Right(dtGR.Cell(GrRw, 2).Text, 4) & "' and ReturnBy='" & dtGR.Cell(GrRw, 3).Text & "'"
                     MyWs.FireQuery(strSQLDisp, DsnName, UserName, Passw)
                 Else
                     strSql2 = "Insert Into Im_CurrentStock(SupplierCode,RefNo,StockDate,FCode,ProdID,BatchCode,Qty,STYpe,Remarks,ActiveStatus) Values("
@@ -311,10 +322,10 @@ Public Class frmSalesReturnRecv
                     strSql2 = strSql2 + "'Y')"
 
                     MyWs.FireQuery(strSql2, DsnName, UserName, Passw)
-                    strSQLDisp = "Update TrnSalesReturnDetail Set AcceptQty=" & dtInward.Cell(rw, 5).IntegerValue & ",RemainingQty=ReturnQty-" & dtInward.Cell(rw, 5).IntegerValue & ",Status='C' Where SrNo='" & Strings.Right(dtGR.Cell(GrRw, 2).Text, 4) & "' and ReturnBy='" & dtGR.Cell(GrRw, 3).Text & "' and ProdId='" & dtInward.Cell(rw, 1).Text & "' and BatchNo='" & dtInward.Cell(rw, 2).Text & "'"
+                    strSQLDisp = "Update TrnSalesReturnDetail Set AcceptQty=AcceptQty+" & dtInward.Cell(rw, 5).IntegerValue & ",RemainingQty=ReturnQty-AcceptQty-" & dtInward.Cell(rw, 5).IntegerValue & ",Status='C' Where SrNo='" & Strings.Right(dtGR.Cell(GrRw, 2).Text, 4) & "' and ReturnBy='" & dtGR.Cell(GrRw, 3).Text & "' and ProdId='" & dtInward.Cell(rw, 1).Text & "' and BatchNo='" & dtInward.Cell(rw, 2).Text & "'"
                     MyWs.FireQuery(strSQLDisp, DsnName, UserName, Passw)
 
-                    MyWs.FireQuery("Update TrnSalesReturnMain Set Status='" & dtInward.Cell(rw, 11).Text & "' Where SrNo='" & Strings.Right(dtGR.Cell(GrRw, 2).Text, 4) & "' and ReturnBy='" & dtGR.Cell(GrRw, 3).Text & "'", DsnName, UserName, Passw)
+                    MyWs.FireQuery("Update TrnSalesReturnMain Set Status='" & Sts & "' Where SrNo='" & Strings.Right(dtGR.Cell(GrRw, 2).Text, 4) & "' and ReturnBy='" & dtGR.Cell(GrRw, 3).Text & "'", DsnName, UserName, Passw)
                 End If
             Next
             MaxCode("TrnVoucher", "VoucherNo")
