@@ -87,13 +87,13 @@ Public Class frmSmallBillPrint
         Dim I As Integer
         ' With no rows returned, LB keeps only index 0, so PrintReport rejects every selection.
         ReDim LB(0)
+        Cmb.Items.Clear()
         Str = "Select BillNo From TrnBillMain Where SoldBy = '" & SqlText(SoldCode) & "' and Cast(BillDate as DateTime)>='" & Format(dtpFrom.Value, "dd-MMM-yyyy") & "' and Cast(BillDate as DateTime)<='" & Format(dtpTo.Value, "dd-MMM-yyyy") & "'"
         StrEx = MyWs.GetRow(Str, DsnName, UserName, Passw)
         If StrEx <> "" Then
             DtTrnBillMain = New DataTable("TrnBillMain")
             CreateTable(StrEx, DtTrnBillMain)
             Ds.Tables.Add(DtTrnBillMain)
-            Cmb.Items.Clear()
             ' The blank first item keeps combo indexes in step with LB, whose slot 0 stays empty.
             Cmb.Items.Add(" ")
             ReDim Preserve LB(1)
