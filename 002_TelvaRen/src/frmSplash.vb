@@ -24,6 +24,7 @@ Public Class frmSplash
         CmdUpdate.Visible = False
         If FetchIP() = False Then
             Application.Exit()
+            Exit Sub
         End If
         cmdLogin.Focus()
         Call CheckProcess()
@@ -62,6 +63,7 @@ Public Class frmSplash
         If ProcessArray.Length <> 1 Then
             MsgBox("Process already running")
             Application.Exit()
+            Environment.Exit(0)
         Else
 
         End If
@@ -135,6 +137,8 @@ Public Class frmSplash
             rString = MyWs.LoginWithoutCard(txtLoginName.Text, DsnName, UserName, Passw, CVersion)
             If rString <> "OK" Then
                 MsgBox(rString)
+                Login = False
+                Exit Function
             End If
             sCmdstring = "Update M_UserMaster Set LoginStatus='Y' where FCode='" & SafeLogin & "'  and Status='Y'"
             MyWs.FireQuery(sCmdstring, DsnName, UserName, Passw)

@@ -112,6 +112,7 @@ Public Class frmZALVOLOROnlineSplash
         If ProcInst.Length <> 1 Then
             MsgBox("Process already running")
             Application.Exit()
+            Environment.Exit(0)
         Else
         End If
     End Sub
