@@ -19,14 +19,25 @@ Public Class frmStockDetail
         ctr(3) = Me
     End Sub
     ''' <summary>
-    ''' ctr(1) to ctr(3) must already be filled by CtrImg. Each control loads the image file
-    ''' separately.
+    ''' ctr(1) to ctr(3) must already be filled by CtrImg. The image file is read once into an
+    ''' in-memory copy that the three controls share.
     ''' </summary>
     Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object)
-        ctr(1).BackgroundImage = System.Drawing.Image.FromFile(imgpath)
-        ctr(2).BackgroundImage = System.Drawing.Image.FromFile(imgpath)
-        ctr(3).BackgroundImage = System.Drawing.Image.FromFile(imgpath)
+        Dim img As System.Drawing.Image
+        Using src As System.Drawing.Image = System.Drawing.Image.FromFile(imgpath)
+            img = New System.Drawing.Bitmap(src)
+        End Using
+        ctr(1).BackgroundImage = img
+        ctr(2).BackgroundImage = img
+        ctr(3).BackgroundImage = img
     End Function
+    Private Sub frmStockDetail_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        Dim img As System.Drawing.Image = Me.BackgroundImage
+        pnlControls.BackgroundImage = Nothing
+        pnlBorder.BackgroundImage = Nothing
+        Me.BackgroundImage = Nothing
+        If img IsNot Nothing Then img.Dispose()
+    End Sub
     Private Sub frmStockDetail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         path()
         ' CtrImg must fill ctr before BackImage reads it.
@@ -149,6 +160,7 @@ Public Class frmStockDetail
 
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
 
@@ -166,14 +178,17 @@ Public Class frmStockDetail
         Dim Dt1 As DataTable = New DataTable()
         ' This row is added to GroupDs's own table, not a copy, so the table keeps the row after
         ' the form closes.
-        mrow = GroupDs.Tables("M_CatMaster").NewRow
-        mrow("CatName") = "Show All"
-        GroupDs.Tables("M_CatMaster").Rows.Add(mrow)
+        If GroupDs.Tables("M_CatMaster").Select("CatName = 'Show All'").Length = 0 Then
+            mrow = GroupDs.Tables("M_CatMaster").NewRow
+            mrow("CatName") = "Show All"
+            GroupDs.Tables("M_CatMaster").Rows.Add(mrow)
+        End If
 
         cmb.DataSource = GroupDs.Tables("M_CatMaster")
         cmb.DisplayMember = "CatName"
         cmb.ValueMember = "CatId"
         MyFlag = 1
+        LoadProduct(cmbProduct)
     End Sub
 
 
