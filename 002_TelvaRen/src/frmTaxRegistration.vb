@@ -139,9 +139,9 @@ Public Class frmTaxRegistration
                     dtInward.Focus()
                     dtInward.Cell(rw + 1, 0).SetFocus()
                 End If
-                ' Uses the combo's current selection, not the row's text; category 5 products must
+                ' Uses the row's product code; category 5 products must
                 ' carry 0 % VAT.
-                If LoadCategory(dtInward.ComboBox(1).GetItemValue(dtInward.ComboBox(1).SelectedIndex)) = True Then
+                If LoadCategory(dtInward.Cell(rw, 2).Text) = True Then
                     If Val(dtInward.Cell(rw, 3).Text) > 0 Then
                         MsgBox("Kit Cloths having 0 % Tax", MsgBoxStyle.OKOnly)
                         dtInward.Focus()
@@ -188,8 +188,8 @@ Public Class frmTaxRegistration
     End Sub
 
     Private Sub dtInward_LeaveRow(ByVal Sender As Object, ByVal e As FlexCell.Grid.LeaveRowEventArgs) Handles dtInward.LeaveRow
-        ' Removes the last grid row when row rw has no product.
-        If dtInward.Cell(rw, 1).Text = "" Then
+        ' Removes the last grid row when row rw is that last row and has no product.
+        If dtInward.Cell(rw, 1).Text = "" And rw = dtInward.Rows - 1 Then
             dtInward.Rows -= 1
         End If
     End Sub
@@ -242,7 +242,8 @@ Public Class frmTaxRegistration
 
             MyWs.SaveData(dsDet, "M_TaxMaster", Strsql, DsnName, UserName, Passw, ErrMsg)
             If Not ErrMsg = "" Then
-
+                MsgBox(ErrMsg, MsgBoxStyle.Critical, "Tax Registration")
+                Exit Sub
             End If
 
         Next
@@ -298,6 +299,15 @@ Public Class frmTaxRegistration
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         Me.Close()
+    End Sub
+
+    Private Sub frmTaxRegistration_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        Dim img As System.Drawing.Image
+        For Each c As System.Windows.Forms.Control In New System.Windows.Forms.Control() {pnlControls, pnlBorder, Me}
+            img = c.BackgroundImage
+            c.BackgroundImage = Nothing
+            If img IsNot Nothing Then img.Dispose()
+        Next
     End Sub
 
     Private Sub frmTaxRegistration_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
