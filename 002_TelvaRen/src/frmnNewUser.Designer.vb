@@ -106,6 +106,7 @@ Partial Class frmnNewUser
         Me.txtUserName.MyText = Nothing
         Me.txtUserName.MyTextBoxColor = System.Drawing.Color.White
         Me.txtUserName.Name = "txtUserName"
+        Me.txtUserName.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtUserName.SecurityCode = Nothing
         Me.txtUserName.Size = New System.Drawing.Size(232, 22)
         Me.txtUserName.TabIndex = 2
