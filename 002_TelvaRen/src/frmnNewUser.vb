@@ -6,6 +6,7 @@ Partial Public Class frmnNewUser
     Dim PGId As Integer
     Dim Flag As Integer
     Dim OldPassword As String
+    Dim BgImage As Image
 
     Public Sub New()
         MyBase.New()
@@ -22,10 +23,18 @@ Partial Public Class frmnNewUser
         ctr(3) = Me
     End Sub
     Function BackImage(ByVal frm As System.Windows.Forms.Form, ByVal imgpath As String, ByRef ctr As Object)
-        ctr(1).BackgroundImage = Image.FromFile(imgpath)
-        ctr(2).BackgroundImage = Image.FromFile(imgpath)
-        ctr(3).BackgroundImage = Image.FromFile(imgpath)
+        BgImage = Image.FromFile(imgpath)
+        ctr(1).BackgroundImage = BgImage
+        ctr(2).BackgroundImage = BgImage
+        ctr(3).BackgroundImage = BgImage
     End Function
+
+    Private Sub frmnNewUser_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        If BgImage IsNot Nothing Then
+            BgImage.Dispose()
+            BgImage = Nothing
+        End If
+    End Sub
     Private Sub LoadGridProperty()
         With dtInward
             .Cols = 4
