@@ -469,7 +469,7 @@ Partial Public Class frmnewDiscountBill
                     ' an empty row for the next entry.
                     dtInward.Rows = dtInward.Rows + 1
                     dtInward.Focus()
-                    dtInward.Cell(dtInward.Rows + 1, 1).SetFocus()
+                    dtInward.Cell(dtInward.Rows - 1, 1).SetFocus()
                     CalculateAmount()
                     Display()
                     dtInward.Focus()
@@ -479,7 +479,7 @@ Partial Public Class frmnewDiscountBill
                     dtInward.Row(rw).Delete()
                     dtInward.Rows = dtInward.Rows + 1
                     dtInward.Focus()
-                    dtInward.Cell(dtInward.Rows + 1, 1).SetFocus()
+                    dtInward.Cell(dtInward.Rows - 1, 1).SetFocus()
                     rw = dtInward.Rows
                     CalculateAmount()
                     Display()
