@@ -33,7 +33,7 @@ Partial Public Class frmnewDiscountBill
                 Else
                     j = dtInward.Rows
                     For i = 1 To j - 1
-                        If UCase(dtInward.Cell(i - 1, 1).Text) = ProductCode And UCase(dtInward.Cell(i - 1, 2).Text) = BatchCode Then
+                        If i - 1 <> rw And UCase(dtInward.Cell(i - 1, 1).Text) = ProductCode And UCase(dtInward.Cell(i - 1, 2).Text) = BatchCode Then
                             MsgBox("Product '" & dtInward.Cell(rw, 1).Text & "' With Batch No. '" & dtInward.Cell(rw, 2).Text & "' exists already.", MsgBoxStyle.Critical)
                             CheckDuplicate = True
                             dtInward.Cell(rw, 1).Text = ""
@@ -71,7 +71,7 @@ Partial Public Class frmnewDiscountBill
         dtInward.ComboBox(2).DataSource = Ds.Tables("M_BatchMaster")
         dtInward.ComboBox(2).DisplayMember = "BatchCode"
         dtInward.ComboBox(2).ValueMember = "BatchCode"
-        dtInward.ComboBox(2).SelectedIndex = 1
+        If Ds.Tables("M_BatchMaster").Rows.Count > 0 Then dtInward.ComboBox(2).SelectedIndex = 0
     End Function
 
 #Region " Function Calculate Amount to be Paid for every Item with Every no. of Items "
@@ -143,9 +143,10 @@ Partial Public Class frmnewDiscountBill
             NetAmt = txtTotalAmt.Text
             NetAmt = NetAmt - VValue * Cnt
             txtCardAmt.Text = VValue * Cnt
-            txtCashAmt.Text = CDbl(txtTotalAmt.Text) - NetAmt
+            txtCashAmt.Text = NetAmt
         Else
             txtCardAmt.Text = 0
+            txtCashAmt.Text = txtTotalAmt.Text
         End If
         If txtCardAmt.Text <> "" Then
             txtTAmt.Text = CDbl(txtTotalAmt.Text) - CDbl(txtCardAmt.Text)
@@ -339,14 +340,14 @@ Partial Public Class frmnewDiscountBill
         ' Rows(0) throws when no registration exists for this parent and sub-product pair.
         ParentProdQty = Ds.Tables("ChildProductRegistration").Rows(0)("ParentProdQty")
         SubProdQty = Ds.Tables("ChildProductRegistration").Rows(0)("SubProdQty")
-        ' Sub-product quantity scales with the parent quantity. Example: PQty 6, ParentProdQty 3,
+        ' Sub-product quantity counts whole offer units. Example: PQty 7, ParentProdQty 3,
         ' SubProdQty 1 gives 2.
-        OfferQty = ((PQty / ParentProdQty) * SubProdQty) 'for Sub product
+        OfferQty = ((PQty \ ParentProdQty) * SubProdQty) 'for Sub product
         dtInward.Cell(rw + 1, 8).Text = OfferQty ' for qty
         dtInward.Cell(rw + 1, 12).Text = (dtInward.Cell(rw + 1, 6).DoubleValue * dtInward.Cell(rw + 1, 8).DoubleValue) 'Multiple with no of boxes purchased
-        ' Column 7 is replaced by quantity times itself, so running this again on the same row
-        ' multiplies it again.
-        dtInward.Cell(rw + 1, 7).Text = (dtInward.Cell(rw + 1, 8).IntegerValue * dtInward.Cell(rw + 1, 7).DoubleValue)
+        ' Column 9 receives the line BV. Column 7 stays a per-unit value, so CalculateAmount can
+        ' reuse it.
+        dtInward.Cell(rw + 1, 9).Text = (dtInward.Cell(rw + 1, 8).IntegerValue * dtInward.Cell(rw + 1, 7).DoubleValue)
         ' Unlike CalculateAmount, this tax is not rounded to two decimals.
         dtInward.Cell(rw + 1, 13).Text = ((dtInward.Cell(rw + 1, 12).DoubleValue * dtInward.Cell(rw + 1, 11).DoubleValue) / 100)
         dtInward.Cell(rw + 1, 14).Text = dtInward.Cell(rw + 1, 12).DoubleValue + dtInward.Cell(rw + 1, 13).DoubleValue
