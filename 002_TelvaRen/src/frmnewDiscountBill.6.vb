@@ -116,8 +116,8 @@ Partial Public Class frmnewDiscountBill
                     .Focus()
                     .Cell(rw, 0).SetFocus()
                     GridClearSingleRow(rw, 1, 15, Me.dtInward, rw)
-                    ' After the row is cleared, rw points at the row count, not at a grid row.
-                    rw = .Rows
+                    ' After the row is cleared, rw points at the last grid row.
+                    rw = .Rows - 1
                 End With
 
                 Me.dtInward.AutoRedraw = True
@@ -228,7 +228,7 @@ Partial Public Class frmnewDiscountBill
         Dim cmd As SqlClient.SqlDataAdapter
         If LId = 1 Then
             str = "Select * from M_Initials where CompId=1 and RefType='ZALVOLOR'"
-        ElseIf LId = 2 Or LId = 3 Or LId = 4 Then
+        ElseIf LId = 2 Then
             str = "Select * from M_Initials where CompId=2 and RefType='PUC'"
         ElseIf LId = 3 Then
             str = "Select * from M_Initials where CompId=3 and RefType='ADC'"
