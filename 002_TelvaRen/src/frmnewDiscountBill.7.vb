@@ -142,6 +142,8 @@ Partial Public Class frmnewDiscountBill
             MyWs.SaveData(dsnew, "TrnBillMain", strSql, DsnName, UserName, Passw, ErrStr)
             If ErrStr <> "" Then
                 MsgBox(ErrStr)
+                cmbSave.Enabled = True
+                Me.Cursor = Cursors.Default
                 Exit Sub
             End If
             For rw = 1 To N - 2
@@ -201,6 +203,9 @@ Partial Public Class frmnewDiscountBill
                 DTR.Item("BillNo") = txtBillNo.Text
                 dsnew.Tables("TrnBillDetails").Rows.Add(DTR)
                 MyWs.SaveData(dsnew, "TrnBillDetails", strSql, DsnName, UserName, Passw, ErrStr)
+                If ErrStr <> "" Then
+                    Throw New Exception(ErrStr)
+                End If
 
                 strSql = "Insert Into Im_CurrentStock(SupplierCode,RefNo,StockDate,FCode,ProdID,BatchCode,Qty,STYpe,Remarks,ActiveStatus) Values("
                 strSql = strSql & "'" & modObj.SoldCode & "', "
