@@ -68,7 +68,7 @@ Partial Public Class frmnewDiscountBill
                 Exit Sub
             End If
 
-            lblBillAmt.Text = MBillAmt * txtCnt.Text
+            lblBillAmt.Text = MBillAmt * Val(txtCnt.Text)
 
         End If
     End Sub
@@ -113,8 +113,8 @@ Partial Public Class frmnewDiscountBill
             End If
         End If
         If Val(txtCnt.Text) > 0 Then
-            lblBillAmt.Text = MBillAmt * txtCnt.Text
-            lblVValue.Text = VValue * txtCnt.Text
+            lblBillAmt.Text = MBillAmt * Val(txtCnt.Text)
+            lblVValue.Text = VValue * Val(txtCnt.Text)
 
             If Val(lblVValue.Text) > Val(LblMaxDiscount.Text) Then
                 MsgBox("Voucher Value Can't be greater than Total Discount.", MsgBoxStyle.Critical, "Please check")
