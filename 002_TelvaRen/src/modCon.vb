@@ -61,11 +61,11 @@ Module modCon
         Next
     End Function
     Public Function GridDeleteRow(ByVal Strt As Integer, ByVal Row As Integer, ByVal Col As Integer, ByVal GrdName As FlexCell.Grid)
-        For Row = Strt To GrdName.Rows - 1
-            GrdName.Row(Strt).Delete()
+        For Row = GrdName.Rows - 1 To Strt Step -1
             For Col = 1 To GrdName.Cols - 1
                 GrdName.Cell(Row, Col).Text = ""
             Next
+            GrdName.Row(Row).Delete()
         Next
     End Function
     Public Function GridDisable(ByVal Row As Integer, ByVal Col As Integer, ByVal Escp As Integer, ByVal GrdName As FlexCell.Grid)
@@ -344,6 +344,7 @@ loopExit:
         Dim str, s1(), s2(), s3() As String
         Dim i, j As Integer
         Dim dr As DataRow
+        Dim RowOk As Boolean
         str = a
         Dim delimStr As String = "|"
         Dim delimiter As Char() = delimStr.ToCharArray()
@@ -365,14 +366,16 @@ loopExit:
 
                 If i > 1 Then
                     dr = Mydt.NewRow
+                    RowOk = True
                     For j = 0 To UBound(s2) - 1
                         Try
                             dr.Item(Mydt.Columns(j).ColumnName) = s2(j)
                         Catch myex As System.Exception
+                            RowOk = False
                             MsgBox(myex.Message)
                         End Try
                     Next
-                    Mydt.Rows.Add(dr)
+                    If RowOk Then Mydt.Rows.Add(dr)
                 End If
             End If
         Next
@@ -383,7 +386,7 @@ loopExit:
             Case "VARCHAR"
                 Return "System.String"
             Case "INTEGER"
-                Return "System.Int16"
+                Return "System.Int32"
             Case "NUMERIC"
                 Return "System.Double"
             Case "CHAR"
@@ -430,7 +433,7 @@ loopExit:
             Case ""
                 Rupees = "No Rupees"
             Case "One"
-                Rupees = "One "
+                Rupees = "One Rupee"
             Case Else
                 Rupees = " Rupees " & Rupees
         End Select
@@ -538,6 +541,7 @@ loopExit:
 
         If DecimalPlace > 0 Then
 
+            DollarsPart = ConvertTens(Left(Mid(MyNumber, DecimalPlace + 1) & "00", 2))
             MyNumber = Trim(Left(MyNumber, DecimalPlace - 1))
 
         End If
@@ -570,6 +574,7 @@ loopExit:
                 Afford = Right(MyNumber, 2)
             End If
 
+            Temp = ConvertHundreds(Afford)
             If Temp <> "" Then Dollars = Temp & Place(Count) & Dollars
             If Count = 2 Then
                 If Len(MyNumber) = 1 Then
@@ -746,7 +751,12 @@ loopExit:
         Dim fs As FileStream = _
             New FileStream(fileName, FileMode.Open, FileAccess.Read)
         Dim br As BinaryReader = New BinaryReader(fs)
-        GetImageData = br.ReadBytes(Convert.ToInt32(br.BaseStream.Length))
+        Try
+            GetImageData = br.ReadBytes(Convert.ToInt32(br.BaseStream.Length))
+        Finally
+            br.Close()
+            fs.Close()
+        End Try
     End Function
 
     Public Function Check_File(ByVal strFileNameWithPath As String) As Boolean
@@ -944,6 +954,7 @@ loopExit:
 
         Catch myex As System.Exception
             MsgBox(myex.Message)
+            Throw
         End Try
     End Function
     Public Function Get_PartyCreditLimit(ByVal PartyCode As String) As Double
@@ -1082,7 +1093,7 @@ loopExit:
                     mysql = SMSURL
                     mysql = Replace(mysql, "<rqmbl>", Right(MobileNo, 10))
 
-                    mysql = Replace(mysql, "<rqsms>", sendMsg)
+                    mysql = Replace(mysql, "<rqsms>", Uri.EscapeDataString(sendMsg))
 
                     dataStream = webClnt.OpenRead(mysql)
                     sReader = New System.IO.StreamReader(dataStream)
