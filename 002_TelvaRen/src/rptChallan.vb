@@ -12,11 +12,26 @@ Public Class rptChallan
     End Sub
 
 #End Region
+    Private bgImg As Image
+
     Public Function BackImage(ByVal frm As Form, ByVal imgpath As String, ByRef ctr As Object) As Object
-        ctr(1).BackgroundImage = Image.FromFile(imgpath)
-        ctr(2).BackgroundImage = Image.FromFile(imgpath)
-        ctr(3).BackgroundImage = Image.FromFile(imgpath)
+        Dim src As Image = Image.FromFile(imgpath)
+        Try
+            bgImg = New Bitmap(src)
+        Finally
+            src.Dispose()
+        End Try
+        ctr(1).BackgroundImage = bgImg
+        ctr(2).BackgroundImage = bgImg
+        ctr(3).BackgroundImage = bgImg
     End Function
+
+    Private Sub rptChallan_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+        If Not bgImg Is Nothing Then
+            bgImg.Dispose()
+            bgImg = Nothing
+        End If
+    End Sub
     Private Sub CtrImg()       'SAVE PATH OF CONTROL FOR IMAGE
         ctr(1) = pnlControls                       'path of container control
         ctr(2) = pnlBorder               'path of first panel of corner container
