@@ -532,12 +532,11 @@ Public Class frmBatchMaster
     End Sub
 
     ''' <summary>
-    ''' When the row being left has no supplier, the grid is shortened by one, which removes the
-    ''' last row.
+    ''' When the row being left has no supplier, that row is removed.
     ''' </summary>
     Private Sub dtInward_LeaveRow(ByVal Sender As Object, ByVal e As FlexCell.Grid.LeaveRowEventArgs) Handles dtInward.LeaveRow
         If dtInward.Cell(rw, 1).Text = "" Then
-            dtInward.Rows = dtInward.Rows - 1
+            dtInward.Row(rw).Delete()
         End If
     End Sub
     ''' <summary>

@@ -302,10 +302,10 @@ TestExit:   rbByCash.Checked = True
     End Function
 
     Private Sub dtInward_LeaveRow(ByVal Sender As Object, ByVal e As FlexCell.Grid.LeaveRowEventArgs) Handles dtInward.LeaveRow
-        ' This checks row rw, not necessarily the row being left, and removes the last grid row
-        ' when its product cell is empty.
+        ' This checks row rw, not necessarily the row being left, and removes it when its product
+        ' cell is empty.
         If dtInward.Cell(rw, 1).Text = "" Then
-            dtInward.Rows = dtInward.Rows - 1
+            dtInward.Row(rw).Delete()
         End If
     End Sub
 

@@ -1065,11 +1065,11 @@ Public Class frmInward
     End Function
 
     ''' <summary>
-    ''' Drops the grid's last row, not row rw, when the current row has no product code.
+    ''' Drops row rw when it has no product code.
     ''' </summary>
     Private Sub dtInward_LeaveRow(ByVal Sender As Object, ByVal e As FlexCell.Grid.LeaveRowEventArgs) Handles dtInward.LeaveRow
         If dtInward.Cell(rw, 1).Text = "" Then
-            dtInward.Rows = dtInward.Rows - 1
+            dtInward.Row(rw).Delete()
         End If
     End Sub
 

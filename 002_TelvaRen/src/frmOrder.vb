@@ -525,9 +525,9 @@ Public Class frmOrder
     End Sub
 
     Private Sub dtInward_LeaveRow(ByVal Sender As System.Object, ByVal e As FlexCell.Grid.LeaveRowEventArgs) Handles dtInward.LeaveRow
-        ' Leaving a row without a product code shrinks the grid by one, which drops the last row.
+        ' Leaving a row without a product code drops that row.
         If dtInward.Cell(rw, 1).Text = "" Then
-            dtInward.Rows = dtInward.Rows - 1
+            dtInward.Row(rw).Delete()
         End If
     End Sub
 

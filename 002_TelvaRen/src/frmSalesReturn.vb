@@ -161,7 +161,7 @@ Public Class frmSalesReturn
         ' pile up.
         If dtInward.Cell(rw, 1).Text = "" Then
 
-            dtInward.Rows = dtInward.Rows - 1
+            dtInward.Row(rw).Delete()
         End If
     End Sub
     Private Sub dtInward_RowColChange(ByVal Sender As Object, ByVal e As FlexCell.Grid.RowColChangeEventArgs) Handles dtInward.RowColChange
