@@ -1,5 +1,0 @@
-Partial Public Class frmnewDiscountBill
-    Inherits System.Windows.Forms.Form
-
-
-End Class
