@@ -519,11 +519,11 @@ loopExit:
 
     Public Function SpellNumber(ByVal MyNumber)
 
-        Dim Dollars, Temp
+        Dim Rupees, Temp
         Dim DecimalPlace, Count
         Dim i
         Dim Place(9) As String
-        Dim DollarsPart
+        Dim Paise
         Dim a As String
         Dim Afford As Integer
         Place(2) = " Thousand "
@@ -541,7 +541,7 @@ loopExit:
 
         If DecimalPlace > 0 Then
 
-            DollarsPart = ConvertTens(Left(Mid(MyNumber, DecimalPlace + 1) & "00", 2))
+            Paise = ConvertTens(Left(Mid(MyNumber, DecimalPlace + 1) & "00", 2))
             MyNumber = Trim(Left(MyNumber, DecimalPlace - 1))
 
         End If
@@ -575,7 +575,7 @@ loopExit:
             End If
 
             Temp = ConvertHundreds(Afford)
-            If Temp <> "" Then Dollars = Temp & Place(Count) & Dollars
+            If Temp <> "" Then Rupees = Temp & Place(Count) & Rupees
             If Count = 2 Then
                 If Len(MyNumber) = 1 Then
                     MyNumber = ""
@@ -599,31 +599,31 @@ loopExit:
 
         Loop
 
-        Select Case Dollars
+        Select Case Rupees
             Case ""
-                Dollars = "No Rupees"
+                Rupees = "No Rupees"
             Case "One"
-                Dollars = "One Rupee"
+                Rupees = "One Rupee"
             Case Else
-                Dollars = " Rupees " & Dollars
+                Rupees = " Rupees " & Rupees
         End Select
 
-        Select Case DollarsPart
+        Select Case Paise
 
             Case ""
 
-                DollarsPart = ""
+                Paise = ""
 
             Case "One"
 
-                DollarsPart = " and One Paisa"
+                Paise = " and One Paisa"
 
             Case Else
 
-                DollarsPart = " and " & DollarsPart & " Paisas"
+                Paise = " and " & Paise & " Paisas"
 
         End Select
-        SpellNumber = Dollars & DollarsPart & " Only"
+        SpellNumber = Rupees & Paise & " Only"
         MyLoop = 0
 
     End Function
