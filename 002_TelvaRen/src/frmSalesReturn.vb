@@ -517,11 +517,11 @@ Public Class frmSalesReturn
     ''' </summary>
     Public Sub CalculateAmount()
         Dim Total, Vat As Double
-        Total = CDbl(dtInward.Cell(rw, 6).DoubleValue) * (CDbl(dtInward.Cell(rw, 7).DoubleValue))
+        Total = dtInward.Cell(rw, 6).DoubleValue * (dtInward.Cell(rw, 7).DoubleValue)
         dtInward.Cell(rw, 9).Text = Total
         ' Tax is rounded to 2 decimals before it is added, so the line total matches the tax
         ' shown. Example: rate 180.00 × qty 3 = 540, tax 5% = 27.00, total 567.00.
-        Vat = Format(Total * CDbl(dtInward.Cell(rw, 8).DoubleValue) / 100, ".00")
+        Vat = Format(Total * dtInward.Cell(rw, 8).DoubleValue / 100, ".00")
         dtInward.Cell(rw, 10).Text = Vat
         Dim SubTotal As Double
         SubTotal = Total + Vat
@@ -538,7 +538,7 @@ Public Class frmSalesReturn
 
         For j = 1 To dtInward.Rows - 1
             Tot = Tot + dtInward.Cell(j, 9).DoubleValue
-            TotTax = TotTax + CDbl(dtInward.Cell(j, 10).DoubleValue)
+            TotTax = TotTax + dtInward.Cell(j, 10).DoubleValue
 
         Next
 
@@ -750,13 +750,13 @@ Public Class frmSalesReturn
 
                 sSqlM = sSqlM & ",'" & SqlText(UCase(dtInward.Cell(rw, 4).Text)) & "' "
 
-                sSqlM = sSqlM & ", '" & dtInward.Cell(rw, 7).IntegerValue & "','" & CDbl(dtInward.Cell(rw, 6).DoubleValue) & "'"
+                sSqlM = sSqlM & ", '" & dtInward.Cell(rw, 7).IntegerValue & "','" & dtInward.Cell(rw, 6).DoubleValue & "'"
 
-                sSqlM = sSqlM & ", '" & CDbl(dtInward.Cell(rw, 8).DoubleValue) & "'"
+                sSqlM = sSqlM & ", '" & dtInward.Cell(rw, 8).DoubleValue & "'"
 
-                sSqlM = sSqlM & ", '" & CDbl(dtInward.Cell(rw, 9).DoubleValue) & "'"
+                sSqlM = sSqlM & ", '" & dtInward.Cell(rw, 9).DoubleValue & "'"
 
-                sSqlM = sSqlM & ", '" & CDbl(dtInward.Cell(rw, 10).DoubleValue) & "'"
+                sSqlM = sSqlM & ", '" & dtInward.Cell(rw, 10).DoubleValue & "'"
 
 
                 sSqlM = sSqlM & ",'P')"
