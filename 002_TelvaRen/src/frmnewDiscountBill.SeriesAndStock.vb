@@ -108,8 +108,8 @@ Partial Public Class frmnewDiscountBill
         Dim ds As New DataSet
         Dim Isop As Char
         Dim dr As DataRow
-        Dim ProdC As String = (ProdCode & "").Replace("'", "''")
-        Dim SoldC As String = (SoldCode & "").Replace("'", "''")
+        Dim PCode As String = (ProdCode & "").Replace("'", "''")
+        Dim SCode As String = (SoldCode & "").Replace("'", "''")
 
         CheckKitProduct(ProdCode)
         If KitProduct = "Y" Then
@@ -126,13 +126,13 @@ Partial Public Class frmnewDiscountBill
             Next
             If Isop = "Y" Then
                 If LId = 1 Then
-                    sql = "Select FormNo from M_FormGeneration where LastModified='' and Fcode='" + SoldC + "' and ActiveStatus='N' and ProdId='" & ProdC & "' Order By FormNo"
+                    sql = "Select FormNo from M_FormGeneration where LastModified='' and Fcode='" + SCode + "' and ActiveStatus='N' and ProdId='" & PCode & "' Order By FormNo"
                 ElseIf LId = 2 Or LId = 8 Then
-                    sql = "Select FormNo from M_FormGeneration where FCode='" + SoldC + "' and ActiveStatus='N' and ProdId='" & ProdC & "' Order By FormNo"
+                    sql = "Select FormNo from M_FormGeneration where FCode='" + SCode + "' and ActiveStatus='N' and ProdId='" & PCode & "' Order By FormNo"
                 ElseIf LId = 3 Then
-                    sql = "Select FormNo from M_FormGeneration where FCode='" + SoldC + "' and ActiveStatus='N' and ProdId='" & ProdC & "' Order By FormNo"
+                    sql = "Select FormNo from M_FormGeneration where FCode='" + SCode + "' and ActiveStatus='N' and ProdId='" & PCode & "' Order By FormNo"
                 ElseIf LId = 4 Then
-                    sql = "Select FormNo from M_FormGeneration where  FCode='" + SoldC + "' and ActiveStatus='N' and ProdId='" & ProdC & "' Order By FormNo"
+                    sql = "Select FormNo from M_FormGeneration where  FCode='" + SCode + "' and ActiveStatus='N' and ProdId='" & PCode & "' Order By FormNo"
                 End If
 
                 ds.Reset()
