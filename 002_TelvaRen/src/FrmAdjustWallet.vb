@@ -127,9 +127,8 @@ L1:
                 Dim Passwd As String
                 Passwd = ds.Tables("M_MemberMaster").Rows(0)("Passwd")
                 MemFormNo = ds.Tables("M_MemberMaster").Rows(0)("FormNo")
-                Passwd = LCase(Passwd)
 
-                If Passwd = LCase(Trim(TxtPassword.Text)) Then
+                If Passwd = Trim(TxtPassword.Text) Then
                     TxtAvailBal.Text = 0
                     TxtAmount.Text = 0
                     TxtIBCName.Text = ds.Tables("M_MemberMaster").Rows(0)("MemName")
@@ -285,9 +284,9 @@ L1:
             Clear()
         Catch ex As Exception
             MsgBox(ex.Message)
-            SqlStr = "Delete From TrnEncashmentDetail Where RefNo='" & VchNo & "'"
-            SqlStr = SqlStr & " ;Delete From M_CouponSalesDetail Where RefNo='" & VchNo & "'"
-            SqlStr = SqlStr & " ;Delete From TrnVoucher Where VoucherNo='" & VchNo & "'"
+            SqlStr = "Delete From TrnEncashmentDetail Where RefNo='" & VchNo & "' and SessId=" & MaxSessId & " and FormNo=" & MemFormNo & " and FCode='" & SoldCode & "'"
+            SqlStr = SqlStr & " ;Delete From M_CouponSalesDetail Where RefNo='" & VchNo & "' and SessId=" & MaxSessId & " and FormNo=" & MemFormNo & " and FCode='" & SoldCode & "'"
+            SqlStr = SqlStr & " ;Delete From TrnVoucher Where VoucherNo='" & VchNo & "' and DrTo='" & MemFormNo & "' and CrTo='" & SoldCode & "'"
             MyWs.FireQuery(SqlStr, DsnName, UserName, Passw)
         End Try
     End Sub

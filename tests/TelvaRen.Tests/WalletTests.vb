@@ -76,6 +76,12 @@ Public Class WalletTests
                 Encash(-50)
                 Assert.Equal("Cash Amount Can't be greater than Available Balance. | Zero Amount OR Balance Encashment Can't be Saved.", TakeMessages())
                 Assert.Equal(before - 100, CDbl(Db.Scalar(SumOf & "M_CouponSalesDetail Where AType='E' And FormNo=1001")))
+                ' The member's password is matched as typed, so the same letters in capitals are refused.
+                Dim w = Child(Of TelvaRen.FrmAdjustWallet)()
+                Member(w, "TxtIdNo").Text = "1001"
+                Member(w, "TxtPassword").Text = "PASS1"
+                Raise(w, "TxtPassword_KeyDown", New KeyEventArgs(Keys.Enter))
+                Assert.Equal("Invalid Password, Please Try Again!", TakeMessages())
             End Sub)
     End Sub
 
