@@ -40,8 +40,7 @@ TryAgain:
             Process.Start(IO.Path.Combine(Application.StartupPath, "TelvaRen.exe"))
             Application.Exit()
         Catch ex As Exception
-            MsgBox(ex.Message)
-            GoTo TryAgain
+            If MsgBox(ex.Message, MsgBoxStyle.RetryCancel) = MsgBoxResult.Retry Then GoTo TryAgain
         End Try
     End Sub
 
@@ -88,8 +87,7 @@ TryAgain:
             Process.Start(IO.Path.Combine(Application.StartupPath, "TelvaRen.exe"))
             Application.Exit()
         Catch ex As Exception
-            MsgBox(ex.Message)
-            GoTo TryAgain
+            If MsgBox(ex.Message, MsgBoxStyle.RetryCancel) = MsgBoxResult.Retry Then GoTo TryAgain
         End Try
     End Function
 End Class

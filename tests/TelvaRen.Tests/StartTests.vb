@@ -132,6 +132,24 @@ Public Class StartTests
         Assert.True(KillStarted("TelvaRen.exe"), "TelvaRen started again")
         IO.File.Delete(IO.Path.Combine(folder, "update-note.txt"))
         IO.File.Delete(IO.Path.Combine(bin, "update-note.txt"))
+        ' A listed file that cannot be written (a folder holds its name): the error is offered for
+        ' retry, and Cancel ends the update instead of asking again and again.
+        IO.File.WriteAllText(IO.Path.Combine(folder, "blocked.txt"), "x")
+        IO.Directory.CreateDirectory(IO.Path.Combine(bin, "blocked.txt"))
+        Try
+            Dim updater = Threading.Tasks.Task.Run(Sub() Run(Sub()
+                                                                 Answer = "Cancel"
+                                                                 Dim r As New CalreNix.frmReadBinary()
+                                                                 r.Show()
+                                                                 r.Close()
+                                                             End Sub))
+            Assert.True(updater.Wait(20000), "the updater stops when Cancel is pressed")
+            Assert.Equal(2, TakeMessages().Split("|"c).Length)
+        Finally
+            Answer = Nothing
+            IO.File.Delete(IO.Path.Combine(folder, "blocked.txt"))
+            IO.Directory.Delete(IO.Path.Combine(bin, "blocked.txt"))
+        End Try
     End Sub
 
     ' Ends the programs this test process started with this file name (under Mono their process name is mono's),
