@@ -37,7 +37,7 @@ Public Class RptFrmCardDetailReport
     Private Sub Fill_KitMaster()
         Dim Ds As New DataSet, Str As String, DR As DataRow
         Str = "Select UnitId,KitName From M_KitUnitMaster Where ActiveStatus='Y' Order By KitName"
-        MyWs.RetrData(Ds, "LoadKit", Str, DsnName, UserName, Passw)
+        MyWs.RetrData(Ds, "M_KitUnitMaster", Str, DsnName, UserName, Passw)
         If Ds.Tables("M_KitUnitMaster").Rows.Count > 0 Then
             CmbKit.DataSource = Ds.Tables("M_KitUnitMaster")
             CmbKit.DisplayMember = "KitName"
@@ -62,7 +62,7 @@ Public Class RptFrmCardDetailReport
         TmpHead = "Kit Wise E-Pin Detail - Report."
         Str = "Select b.UnitId as KitId,b.KitName,a.FormNo as CardNo,a.ScratchNo  From M_FormGeneration as a,M_KitUnitMaster as b"
         ' Single quotes are doubled so the code value stays inside the SQL string literal.
-        Str = Str & " Where a.UnitId=b.UnitId And a.ActiveStatus='N' And a.FCode='" & Replace(SoldCode, "'", "''") & "' Order By b.KitName,a.FormNo"
+        Str = Str & " Where a.UnitId=b.UnitId And a.ActiveStatus='N' And a.FCode='" & Replace(SoldCode, "'", "''") & "' And b.UnitId=" & Val(CmbKit.SelectedValue & "") & " Order By b.KitName,a.FormNo"
         MyWs.RetrData(Ds1, "LoadPinDetail", Str, DsnName, UserName, Passw)
         Str = "Select * from M_LedgerMaster where PartyCode='" & Replace(FCode, "'", "''") & "'"
         MyWs.RetrData(Ds, "M_LedgerMaster", Str, DsnName, UserName, Passw)

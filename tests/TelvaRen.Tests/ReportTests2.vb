@@ -33,11 +33,14 @@ Public Class ReportTests2
         For Each p In {({91001, "N"}), ({91002, "N"}), ({91003, "Y"})}
             Db.Exec("Insert Into M_FormGeneration(FormNo,ProdId,FCode,SoldBy,ChallanNo,LastModified,ActiveStatus,GeneratedBy,Remarks,Uploaded,UnitId,ScratchNo) Values(@p0,'HC10001','puc1','depot1','RT2/D/1','Y',@p1,'Y','Bill Issued Topuc1','',91,@p2)", p(0), p(1), "SC" & CStr(p(0)))
         Next
+        ' An unused e-pin of a second kit, 92.
+        Db.Exec("Insert Into M_KitUnitMaster(UnitId,KitName,ActiveStatus) Values(92,'RT2 Kit B','Y')")
+        Db.Exec("Insert Into M_FormGeneration(FormNo,ProdId,FCode,SoldBy,ChallanNo,LastModified,ActiveStatus,GeneratedBy,Remarks,Uploaded,UnitId,ScratchNo) Values(92001,'HC10001','puc1','depot1','RT2/D/1','Y','N','Y','Bill Issued Topuc1','',92,'SC92001')")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Db.Exec("Delete From M_SessnMaster Where SessId=90;Delete From TrnBillMain Where BillNo Like 'RT2/%';Delete From TrnBillDetails Where BillNo Like 'RT2/%';Delete From TrnVoucher Where RefNo Like 'RT2/%'")
-        Db.Exec("Delete From TrnChallanMain Where SReturnNo='Challan/puc1/9101';Delete From TrnChallanDetail Where ChallanNo='Challan/puc1/9101';Delete From M_KitUnitMaster Where UnitId=91;Delete From M_FormGeneration Where UnitId=91")
+        Db.Exec("Delete From TrnChallanMain Where SReturnNo='Challan/puc1/9101';Delete From TrnChallanDetail Where ChallanNo='Challan/puc1/9101';Delete From M_KitUnitMaster Where UnitId In(91,92);Delete From M_FormGeneration Where UnitId In(91,92)")
     End Sub
 
     Private Shared Sub Bill(no As String, day As Integer, soldBy As String, fcode As String, name As String, ftype As String, formNo As Integer, amount As Double, tax As Double, net As Double, card As Double, pv As Double)
@@ -230,6 +233,20 @@ Public Class ReportTests2
                 Assert.Equal("91,RT2 Kit,91001,SC91001;91,RT2 Kit,91002,SC91002", String.Join(";", Cols(r, "KitId", "KitName", "CardNo", "ScratchNo").Split(";"c).Where(Function(x) x.StartsWith("91,"))))
                 Assert.Equal("Jaipur PUC", Param(r, 0))
                 Assert.Equal("Kit Wise E-Pin Detail - Report.", Param(r, 2))
+            End Sub)
+    End Sub
+
+    ' The Kit Wise Pin Detail window lists the kits and prints the unused pins of the kit picked.
+    <Fact>
+    Public Sub KitWisePinDetailShowsThePickedKitsPins()
+        Run(Sub()
+                Fresh()
+                Login("puc1", "PASS1")
+                Program("modCon").GetField("FCode").SetValue(Nothing, "puc1")
+                Dim f As New TelvaRen.RptFrmCardDetailReport()
+                f.Show()
+                CType(Member(f, "CmbKit"), ComboBox).SelectedValue = 91
+                Assert.Equal("91001;91002", String.Join(";", Rows(Show(f)).Rows.Cast(Of DataRow)().Select(Function(x) CStr(x("CardNo")))))
             End Sub)
     End Sub
 
