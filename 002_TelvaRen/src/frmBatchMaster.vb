@@ -408,10 +408,11 @@ Public Class frmBatchMaster
         Dim Da As SqlDataAdapter
         Dim cmd As SqlCommandBuilder
         dtInward.Refresh()
-        ' Row 0 is the header, and the last row is the blank one that Enter in column 15 appends,
-        ' so both are skipped. rw is the class field, so after the loop it holds Rows - 1, and
+        ' Row 0 is the header, and a row with no supplier, such as the blank one that Enter in
+        ' column 15 appends, is skipped. rw is the class field, so after the loop it holds Rows, and
         ' that is the value GridClear receives below.
-        For rw = 1 To dtInward.Rows - 2
+        For rw = 1 To dtInward.Rows - 1
+            If dtInward.Cell(rw, 1).Text = "" Then Continue For
             ' Supplier code, product id and batch number identify a batch. A match is updated in
             ' place; otherwise a new row is added.
             Pquery = "Select * from M_BatchMaster where SupplierCode='" & Replace(dtInward.Cell(rw, 2).Text, "'", "''") & "' and ProdId='" & Replace(dtInward.Cell(rw, 4).Text, "'", "''") & "' and BatchNo='" & Replace(dtInward.Cell(rw, 5).Text, "'", "''") & "'"

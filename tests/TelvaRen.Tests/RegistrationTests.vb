@@ -170,6 +170,16 @@ Public Class RegistrationTests
                 CType(Ctl(f, "cmdSave"), Button).PerformClick()
                 Assert.Equal("Batch Generated", TakeMessages())
                 Assert.Equal("300", CDec(Db.Scalar("Select Mrp from M_BatchMaster where ProdId=@p0 and BatchNo='G01' and SupplierCode='sup1' and ActiveStatus='Y'", code)).ToString("0"))
+                ' The next batch is saved from the single entry row, with no Enter in the status column.
+                Cell(g, 1, 1, "Jaipur Supplier")
+                Cell(g, 1, 3, name)
+                Cell(g, 1, 5, "G02")
+                Cell(g, 1, 6, "N")
+                Cell(g, 1, 9, "320")
+                Cell(g, 1, 10, "160")
+                CType(Ctl(f, "cmdSave"), Button).PerformClick()
+                Assert.Equal("Batch Generated", TakeMessages())
+                Assert.Equal("320", CDec(Db.Scalar("Select Mrp from M_BatchMaster where ProdId=@p0 and BatchNo='G02' and SupplierCode='sup1'", code)).ToString("0"))
             End Sub)
     End Sub
 
