@@ -49,7 +49,7 @@ Partial Public Class FrmMasterBilling
         Next
         If GroupDs.Tables("M_LedgerMaster").Rows.Count > 0 Then
             ' A party outside the state of sale gets the C form or CST rate. A party inside it
-            ' gets the C form or VAT rate.
+            ' gets the VAT rate.
             If TaxCode <> SoldStateCode Then
 
                 Try
@@ -92,13 +92,8 @@ Partial Public Class FrmMasterBilling
                         dr = GroupDs.Tables("M_TaxMaster").Select("ProdCode='" & SearchProduct & "'and StateCode='" & SoldStateCode & "'")
                         For Each dr1 In dr
                             ch = 0
-                            If rbWithCForm.Checked = True Then
-                                ProdTax = dr1("WithCForm")
-                                TaxType = "CForm"
-                            Else
-                                ProdTax = dr1("VatTax")
-                                TaxType = "VAT"
-                            End If
+                            ProdTax = dr1("VatTax")
+                            TaxType = "VAT"
                             dtInward.Cell(rw, 11).Text = ProdTax
                         Next
                         If ch = 0 Then

@@ -17,11 +17,10 @@ Partial Public Class frmBill
 
         Dim Dt As New DataTable
 
-        ' The branches are tested in order and the first match wins. LId 3 and 4 match the second
-        ' test, so they read the CompId=2 row.
+        ' The branches are tested in order and the first match wins.
         If modCon.LId = 1 Then
             Cmd = "Select * from M_Initials where CompId=1 and RefType='ZALVOLOR'"
-        ElseIf modCon.LId = 2 Or modCon.LId = 3 Or modCon.LId = 4 Then
+        ElseIf modCon.LId = 2 Then
             Cmd = "Select * from M_Initials where CompId=2 and RefType='PUC'"
         ElseIf modCon.LId = 3 Then
             Cmd = "Select * from M_Initials where CompId=3 and RefType='ADC'"
@@ -139,7 +138,7 @@ TestExit:   rbByCash.Checked = True
         Dim Cmd1 As String
         Dim Stock As Integer
         ' The loop skips the final grid row. Column 8 is compared with the summed Qty for the
-        ' outlet, product and batch.
+        ' outlet, product and batch, and the first short row ends the check with False.
         For i = 1 To dtInward.Rows - 2
             Cmd1 = "Select Sum(Qty) as Qty from Im_CurrentStock where FCode='" & Replace(modObj.SoldCode, "'", "''") & "' and ProdId='" & Replace(dtInward.Cell(i, 1).Text, "'", "''") & "' and BatchCode='" & Replace(dtInward.Cell(i, 2).Text, "'", "''") & "'"
             Stock = modCon.MyWs.GetData(Cmd1, modObj.DsnName, modObj.UserName, modObj.Passw)
@@ -151,8 +150,8 @@ TestExit:   rbByCash.Checked = True
                 modCon.GridEnableRow(i, i, 8, dtInward)
                 Me.Cursor = Cursors.Default
                 cmbSave.Enabled = True
+                Exit Function
             Else
-                ' The returned value reflects the last row checked.
                 ValidateStock = True
             End If
         Next
@@ -198,7 +197,7 @@ TestExit:   rbByCash.Checked = True
             Dt.Columns.Add(Displayfld(3))
             Dt.Columns.Add(Displayfld(4))
             Dt.Columns.Add(Displayfld(5))
-            Dataadap.Fill(ListDs)
+            Dataadap.Fill(Dt)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -86,13 +86,8 @@ Partial Public Class frmBill
                         For i As Integer = 0 To Dr.Length - 1
                             Dim Dtr As DataRow = Dr(i)
                             Found = 0
-                            If rbWithCForm.Checked = True Then
-                                ProdTax = Dtr.Item("WithCForm")
-                                TaxType = "CForm"
-                            Else
-                                ProdTax = Dtr.Item("VatTax")
-                                TaxType = "VAT"
-                            End If
+                            ProdTax = Dtr.Item("VatTax")
+                            TaxType = "VAT"
                             dtInward.Cell(rw, 11).Text = ProdTax
                         Next
                         If Found = 0 Then

@@ -423,11 +423,7 @@ Partial Public Class frmchallanOffer
 
                     Dim rr As DataRow
                     For Each rr In GroupDs.Tables("M_TaxMaster").Select("ProdCode='" & SqlText(dtInward.Cell(rw, 2).Text) & "'and StateCode='" & SoldStateCode & "'")
-                        If ObjBilling.rbWithCForm.Checked = True Then
-                            OfferTax = rr("WithCForm")
-                        Else
-                            OfferTax = rr("VatTax")
-                        End If
+                        OfferTax = rr("VatTax")
 
                     Next
                     dtInward.Cell(rw, 8).Text = OfferTax

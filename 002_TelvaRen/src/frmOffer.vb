@@ -694,11 +694,7 @@ Public Class frmOffer
                     StDetail = GroupDs.Tables("M_TaxMaster").Select("ProdCode='" & dtInward.Cell(rw, 2).Text & "'and StateCode='" & SoldStateCode & "'")
                     For Each StStateRow In StDetail
 
-                        If ObjBilling.rbWithCForm.Checked = True Then
-                            CstTax = StStateRow("WithCForm")
-                        Else
-                            CstTax = StStateRow("VatTax")
-                        End If
+                        CstTax = StStateRow("VatTax")
                     Next
                     dtInward.Cell(rw, 8).Text = CstTax
                 Catch ex As Exception

@@ -56,7 +56,8 @@ Public Class BillingTests
         Run(Sub()
                 Dim f = OpenBill()
                 Assert.Equal("puc1", Member(f, "txtPartyCode").Text)
-                CType(Member(f, "rbWithoutCForm"), RadioButton).PerformClick()
+                ' puc1 is in depot1's state, so the C-Form option, ticked as the form opens, leaves VAT in force.
+                Assert.True(CType(Member(f, "rbWithCForm"), RadioButton).Checked)
                 AddLine(f, 1, "HC10001", "5")
                 Dim g = Lines(f)
                 ' DP 280 less the PUC commission of 10% (252), without its 5% VAT: 240.
@@ -120,6 +121,18 @@ Public Class BillingTests
                 AddLine(PickParty(b), 1, "HC10002", "1")
                 CType(Member(b, "cmbSave"), Button).PerformClick()
                 Assert.StartsWith("Are you sure you want to Save this Bill | Record Saved and BillNo is: CNF/depot1/", TakeMessages())
+                ' Stock sold elsewhere after the lines were typed: the short first line refuses the save, though the second is in stock.
+                b = OpenBill()
+                AddLine(b, 1, "HC10002", "2")
+                AddLine(b, 2, "HC10001", "1")
+                TakeMessages()
+                Db.Exec("Insert into Im_CurrentStock(SupplierCode,RefNo,StockDate,FCode,ProdId,BatchCode,Qty,SType,Remarks,ActiveStatus) Values('sup1','WT-SHORT',@p0,'depot1','HC10002','B001',@p1,'O','','Y')", Date.Today, 1 - Stock("HC10002"))
+                Try
+                    CType(Member(b, "cmbSave"), Button).PerformClick()
+                    Assert.Contains("Stock Not Available for Product 'HC10002'", TakeMessages())
+                Finally
+                    Db.Exec("Delete from Im_CurrentStock where RefNo='WT-SHORT'")
+                End Try
             End Sub)
         Assert.Equal(count + 1, Bills())
     End Sub
