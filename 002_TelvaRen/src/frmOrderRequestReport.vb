@@ -132,6 +132,7 @@ Public Class frmOrderRequestReport
         MyWs.RetrData(Ds2, "M_LedgerMaster", Qry, DsnName, UserName, Passw)
         PartyName = Ds2.Tables("M_LedgerMaster").Rows(0).Item("PartyName")
         PartyAdd = Ds2.Tables("M_LedgerMaster").Rows(0).Item("Address1")
+        AmtInWords = AmountInWords(Ds.Tables("OrderDetail").Compute("Sum(Amount)", "") + Ds.Tables("OrderDetail").Compute("Sum(TaxAmount)", ""))
         Cr = New rptOrder
         Cr.SetDataSource(Ds.Tables("OrderDetail"))
         With Cr
@@ -139,6 +140,7 @@ Public Class frmOrderRequestReport
             .SetParameterValue(1, PartyAdd)
             .SetParameterValue(2, TinNo)
             .SetParameterValue(3, Ord)
+            .SetParameterValue(4, AmtInWords)
             .SetParameterValue(5, RegDate)
             .SetParameterValue(6, SoldName)
             .SetParameterValue(7, SoldAdd)

@@ -245,6 +245,7 @@ Public Class ReportTests1
                 Assert.Equal(4D, CDec(Rows(r).Rows(0)("Qty")))
                 Assert.Equal("14 Jun 24", CStr(Rows(r).Rows(0)("OrderDate")))
                 Assert.Equal(order, Param(r, "OrderNo"))
+                Assert.Contains("Six Hundred Seventy Two", CStr(Param(r, "AmtInWords")))
                 Assert.Equal("Jaipur PUC", Param(r, "PartyName"))
                 Period(f, EmptyDay, EmptyDay)
                 Pick(f, "cmbParty", "")
