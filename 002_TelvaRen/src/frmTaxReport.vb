@@ -126,7 +126,7 @@ Public Class frmTaxReport
         If cmbCategory.SelectedIndex > 0 Or cmbProduct.SelectedIndex > 0 Then
             ' The branches compare the displayed text with "Show All", so the label must match the
             ' item the Load routines add.
-            If cmbProduct.Text = "Show All" And cmbCategory.Text = "Show All" And cmbTaxPercent.Text = "Show All" Then
+            If cmbCategory.Text = "Show All" Then
                 Da = "Select a.ProdCode,a.ProdName,a.VatTax,a.CstTax,a.WithCForm,b.CatId,b.CatName,c.CatId from M_TaxMaster as a,M_CatMaster as b,M_ProductMaster as c where a.ProdCode=c.ProdId and b.CatId=c.CatId and a.StateCode='" & SoldStateCode & "' Order By a.ProdCode,b.CatId"
             ElseIf cmbProduct.Text = "Show All" And cmbCategory.Text <> "Show All" And cmbTaxPercent.Text <> "Show All" Then
                 Da = "Select a.ProdCode,a.ProdName,a.VatTax,a.CstTax,a.WithCForm,b.CatId,b.CatName,c.CatId from M_TaxMaster as a,M_CatMaster as b,M_ProductMaster as c where a.ProdCode=c.ProdId and b.CatId=c.CatId and a.StateCode='" & SoldStateCode & "' And A.ActiveStatus = 'Y' and b.CatId='" & LCat(cmbCategory.SelectedIndex) & "' and a.VatTax='" & LTax(cmbTaxPercent.SelectedIndex) & "'"
